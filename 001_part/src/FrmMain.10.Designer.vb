@@ -1,0 +1,53 @@
+Partial Class FrmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents イメージ３へ貼付ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 拡大表示ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Screen As System.Windows.Forms.Label
+    Friend WithEvents LblText As System.Windows.Forms.Label
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents ProBar As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents TrackBar As System.Windows.Forms.TrackBar
+    Friend WithEvents PrtCoverPage As System.Drawing.Printing.PrintDocument
+    Friend WithEvents PrtDocPage As System.Drawing.Printing.PrintDocument
+    Friend WithEvents PrtPreviewCover As System.Windows.Forms.PrintPreviewDialog
+    Friend WithEvents PrtPreviewDoc As System.Windows.Forms.PrintPreviewDialog
+    Friend WithEvents lblPhotoName1 As System.Windows.Forms.Label
+    Friend WithEvents lblPhotoName3 As System.Windows.Forms.Label
+    Friend WithEvents lblPhotoName2 As System.Windows.Forms.Label
+    Friend WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider
+    Friend WithEvents Mnu_BSave As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnDown1 As System.Windows.Forms.Button
+    Friend WithEvents btnUP1 As System.Windows.Forms.Button
+    Friend WithEvents btnDown2 As System.Windows.Forms.Button
+    Friend WithEvents btnUP2 As System.Windows.Forms.Button
+    Friend WithEvents btnDown3 As System.Windows.Forms.Button
+    Friend WithEvents btnUP3 As System.Windows.Forms.Button
+    Friend WithEvents RTxtBoxR1 As System.Windows.Forms.RichTextBox
+    Friend WithEvents RTxtPhotoTitleR1 As System.Windows.Forms.RichTextBox
+    Friend WithEvents RTxtBoxR2 As System.Windows.Forms.RichTextBox
+    Friend WithEvents RTxtBoxR3 As System.Windows.Forms.RichTextBox
+    Friend WithEvents RTxtPhotoTitleR2 As System.Windows.Forms.RichTextBox
+    Friend WithEvents RTxtPhotoTitleR3 As System.Windows.Forms.RichTextBox
+    Friend WithEvents RTxtTemp As System.Windows.Forms.RichTextBox
+    Friend WithEvents RTxtWord As System.Windows.Forms.RichTextBox
+    Friend WithEvents RTxtPhotoTitle As System.Windows.Forms.RichTextBox
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmbFont As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents cmbSize As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents cmbStyle As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ColorBox As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents MenuText As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 単語１ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 単語２ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuText1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuText2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuMame As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuLine As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuTan1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuTan2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuTan3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuTan4 As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,69 @@
+Partial Class FrmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
+
+    Friend WithEvents btn_Folder As System.Windows.Forms.Button
+    Friend WithEvents btnFolderDel As System.Windows.Forms.Button
+    Friend WithEvents lblF_Name As System.Windows.Forms.Label
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents RdoImageL2 As System.Windows.Forms.RadioButton
+    Friend WithEvents RdoImageM2 As System.Windows.Forms.RadioButton
+    Friend WithEvents RdoImageS2 As System.Windows.Forms.RadioButton
+    Friend WithEvents RdoImageN2 As System.Windows.Forms.RadioButton
+    Friend WithEvents ImgView2 As System.Windows.Forms.ImageList
+    Friend WithEvents btnFolderD As System.Windows.Forms.Button
+    Friend WithEvents btnFolderU As System.Windows.Forms.Button
+    Friend WithEvents btnFileDel As System.Windows.Forms.Button
+    Friend WithEvents btnPhotoEdit As System.Windows.Forms.Button
+
+    Friend WithEvents tabKoukan20_5 As System.Windows.Forms.TabControl
+    Friend WithEvents tpK1 As System.Windows.Forms.TabPage
+    Friend WithEvents tpK2 As System.Windows.Forms.TabPage
+    Friend WithEvents tpK3 As System.Windows.Forms.TabPage
+    Friend WithEvents tabDoboku20_5 As System.Windows.Forms.TabControl
+    Friend WithEvents tpG1 As System.Windows.Forms.TabPage
+    Friend WithEvents tpG2 As System.Windows.Forms.TabPage
+    Friend WithEvents tpG3 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage7 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage8 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage9 As System.Windows.Forms.TabPage
+    Friend WithEvents gbKoukan As System.Windows.Forms.GroupBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents lblKoukantxt As System.Windows.Forms.Label
+    Friend WithEvents txtKoujiName As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtKoujiNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtHaNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtKouTNo As System.Windows.Forms.TextBox
+    Friend WithEvents L_K3 As System.Windows.Forms.Label
+    Friend WithEvents L_K1 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents lstKousyu As System.Windows.Forms.ListView
+    Friend WithEvents chKousyu As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chKata As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents lstAdr As System.Windows.Forms.ListView
+    Friend WithEvents chCode As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chAddress As System.Windows.Forms.ColumnHeader
+    Friend WithEvents L_K2 As System.Windows.Forms.Label
+    Friend WithEvents L_K4 As System.Windows.Forms.Label
+    Friend WithEvents txtKounai As System.Windows.Forms.TextBox
+    Friend WithEvents dtpEdDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbSoku As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbSuiNo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents cmbKendo As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbSuiDel As System.Windows.Forms.Button
+    Friend WithEvents cmbSuiADD As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,54 @@
+Partial Class FrmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents txtRosen As System.Windows.Forms.TextBox
+    Friend WithEvents lstWayC As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lstKasen As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lstSoku As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents btnSokuDel As System.Windows.Forms.Button
+    Friend WithEvents btnSokuADD As System.Windows.Forms.Button
+    Friend WithEvents btnWayCDel As System.Windows.Forms.Button
+    Friend WithEvents btnWayCADD As System.Windows.Forms.Button
+    Friend WithEvents btnKasenDel As System.Windows.Forms.Button
+    Friend WithEvents btnKasenADD As System.Windows.Forms.Button
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents lstKyori As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader6 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents btnNon As System.Windows.Forms.Button
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents Label60 As System.Windows.Forms.Label
+    Friend WithEvents Label61 As System.Windows.Forms.Label
+    Friend WithEvents txtS_Sec As System.Windows.Forms.TextBox
+    Friend WithEvents txtS_Min As System.Windows.Forms.TextBox
+    Friend WithEvents txtS_Do As System.Windows.Forms.TextBox
+    Friend WithEvents Label62 As System.Windows.Forms.Label
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents txtN_Sec As System.Windows.Forms.TextBox
+    Friend WithEvents txtN_Min As System.Windows.Forms.TextBox
+    Friend WithEvents txtN_Do As System.Windows.Forms.TextBox
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents txtE_Sec As System.Windows.Forms.TextBox
+    Friend WithEvents txtE_Min As System.Windows.Forms.TextBox
+    Friend WithEvents txtE_Do As System.Windows.Forms.TextBox
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents txtW_Sec As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_Min As System.Windows.Forms.TextBox
+    Friend WithEvents txtW_do As System.Windows.Forms.TextBox
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents btnKyoriDel As System.Windows.Forms.Button
+End Class

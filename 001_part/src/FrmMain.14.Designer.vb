@@ -1,0 +1,54 @@
+Partial Class FrmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnKyoriADD As System.Windows.Forms.Button
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label64 As System.Windows.Forms.Label
+    Friend WithEvents txtHDai As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents L_K7 As System.Windows.Forms.Label
+    Friend WithEvents txtShisetsu As System.Windows.Forms.TextBox
+    Friend WithEvents G_K1 As System.Windows.Forms.GroupBox
+    Friend WithEvents L_K5 As System.Windows.Forms.Label
+    Friend WithEvents txtUkeC As System.Windows.Forms.TextBox
+    Friend WithEvents L_K6 As System.Windows.Forms.Label
+    Friend WithEvents txtUkeName As System.Windows.Forms.TextBox
+    Friend WithEvents Label67 As System.Windows.Forms.Label
+    Friend WithEvents txtHNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label66 As System.Windows.Forms.Label
+    Friend WithEvents txtHSho As System.Windows.Forms.TextBox
+    Friend WithEvents Label65 As System.Windows.Forms.Label
+    Friend WithEvents txtHChu As System.Windows.Forms.TextBox
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    Friend WithEvents txtYobi As System.Windows.Forms.TextBox
+    Friend WithEvents cmbGyosyu As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbBunya As System.Windows.Forms.ComboBox
+    Friend WithEvents btnADDDel As System.Windows.Forms.Button
+    Friend WithEvents btnAdrADD As System.Windows.Forms.Button
+    Friend WithEvents btnKouDel As System.Windows.Forms.Button
+    Friend WithEvents btnKouADD As System.Windows.Forms.Button
+    Friend WithEvents cmbVerNo As System.Windows.Forms.ComboBox
+    Friend WithEvents btnShien As System.Windows.Forms.Button
+    Friend WithEvents ColumnHeader7 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader8 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader10 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader9 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents cmbVerNo1 As System.Windows.Forms.ComboBox
+    Friend WithEvents btnADDDel1 As System.Windows.Forms.Button
+    Friend WithEvents btnAdrADD1 As System.Windows.Forms.Button
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents Label72 As System.Windows.Forms.Label
+    Friend WithEvents dtpEdDate1 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpStDate1 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label73 As System.Windows.Forms.Label
+    Friend WithEvents Label74 As System.Windows.Forms.Label
+    Friend WithEvents Label75 As System.Windows.Forms.Label
+    Friend WithEvents lstAdr1 As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader11 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader12 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents txtKouGNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label76 As System.Windows.Forms.Label
+    Friend WithEvents Label77 As System.Windows.Forms.Label
+    Friend WithEvents txtGName As System.Windows.Forms.TextBox
+    Friend WithEvents Label78 As System.Windows.Forms.Label
+End Class

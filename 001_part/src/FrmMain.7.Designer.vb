@@ -1,0 +1,54 @@
+Partial Class FrmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents ファイルFToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ツールTToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ヘルプHToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TolNewFile As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TolOpen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TolSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TolCoverP As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TolMainP As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TolPrint As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TolSetup As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TolAutoNo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BtnToppage As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BtnBack10 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BtnBackPage As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BtnNextpage As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BtnNext10 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BtnLastpage As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TolScreen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PctPhoto1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Bar As System.Windows.Forms.StatusStrip
+    Friend WithEvents PctPhoto2 As System.Windows.Forms.PictureBox
+    Friend WithEvents PctPhoto3 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents BtnView1 As System.Windows.Forms.Button
+    Friend WithEvents BtnDel1 As System.Windows.Forms.Button
+    Friend WithEvents BtnTurn1 As System.Windows.Forms.Button
+    Friend WithEvents BtnText1 As System.Windows.Forms.Button
+    Friend WithEvents TabCon As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents Panel As System.Windows.Forms.Panel
+    Friend WithEvents Mnu_NewFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Mnu_Open As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BtnText2 As System.Windows.Forms.Button
+    Friend WithEvents BtnTurn2 As System.Windows.Forms.Button
+    Friend WithEvents BtnDel2 As System.Windows.Forms.Button
+    Friend WithEvents BtnView2 As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents BtnText3 As System.Windows.Forms.Button
+    Friend WithEvents BtnTurn3 As System.Windows.Forms.Button
+    Friend WithEvents BtnDel3 As System.Windows.Forms.Button
+End Class
