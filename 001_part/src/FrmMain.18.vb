@@ -13,30 +13,6 @@ Imports System.Math
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents TxtKou As System.Windows.Forms.TextBox
-    Friend WithEvents TxtNoYear As System.Windows.Forms.TextBox
-    Friend WithEvents TxtPlace As System.Windows.Forms.TextBox
-    Friend WithEvents TxtTitle As System.Windows.Forms.TextBox
-    Friend WithEvents TxtCoName As System.Windows.Forms.TextBox
-    Friend WithEvents TxtDate2 As System.Windows.Forms.TextBox
-    Friend WithEvents TxtMonth2 As System.Windows.Forms.TextBox
-    Friend WithEvents TxtYear2 As System.Windows.Forms.TextBox
-    Friend WithEvents TxtDate1 As System.Windows.Forms.TextBox
-    Friend WithEvents TxtMonth1 As System.Windows.Forms.TextBox
-    Friend WithEvents TxtYear1 As System.Windows.Forms.TextBox
-    Friend WithEvents TxtAddress As System.Windows.Forms.TextBox
-    Friend WithEvents txtNendo As System.Windows.Forms.TextBox
-    Friend WithEvents txtKouNo As System.Windows.Forms.TextBox
-    Friend WithEvents txtTitle2 As System.Windows.Forms.TextBox
-    Friend WithEvents txtNengo As System.Windows.Forms.TextBox
-    Friend WithEvents txtSekou As System.Windows.Forms.TextBox
-    Friend WithEvents txtShun As System.Windows.Forms.TextBox
-    Friend WithEvents txtChaku As System.Windows.Forms.TextBox
-    Friend WithEvents txtKouki As System.Windows.Forms.TextBox
-    Friend WithEvents txtKouAdd As System.Windows.Forms.TextBox
-    Friend WithEvents txtKouKasyo As System.Windows.Forms.TextBox
-    Friend WithEvents txtKouName As System.Windows.Forms.TextBox
-    Friend WithEvents LblText As System.Windows.Forms.Label
 
 #Region " 表紙印刷 "
 #If NT >= 1 Then

@@ -186,9 +186,9 @@ Partial Public Class FrmMain
             FileOpen(SFree, Path.GetDirectoryName(PreviewPath) & "\photodata\" & Path.GetFileNameWithoutExtension(PreviewPath) & ".dta", OpenMode.Output)
             ' Characters 2 to 8 of the file name must be digits. For "P0000012.JPG" this writes 12
             ' here and "写真0012.JPG" as the third line.
-            PrintLine(SFree, Integer.Parse(Mid(Left(Path.GetFileName(PreviewPath), 8), 2)))
+            PrintLine(SFree, Integer.Parse(Mid(Strings.Left(Path.GetFileName(PreviewPath), 8), 2)))
             PrintLine(SFree, Path.GetFileName(PreviewPath))
-            PrintLine(SFree, "写真" & Integer.Parse(Mid(Left(Path.GetFileName(PreviewPath), 8), 2)).ToString("0000") & ".JPG")
+            PrintLine(SFree, "写真" & Integer.Parse(Mid(Strings.Left(Path.GetFileName(PreviewPath), 8), 2)).ToString("0000") & ".JPG")
             PrintLine(SFree, TmpBunrui)
             PrintLine(SFree, TmpKubun)
             PrintLine(SFree, TmpKousyu)

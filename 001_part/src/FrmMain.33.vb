@@ -58,17 +58,17 @@ Partial Public Class FrmMain
             Case "デジタル18.1"
                 ' Only the last character of DN_G picks the field. Any ending other than 電 or 機
                 ' falls to 土木, while 22.9 and 20.5 always use 土木.
-                If Right(DN_G, 1) = "電" Then
+                If Strings.Right(DN_G, 1) = "電" Then
                     VER = "電通200601-01"
-                ElseIf Right(DN_G, 1) = "機" Then
+                ElseIf Strings.Right(DN_G, 1) = "機" Then
                     VER = "機械200601-01"
                 Else
                     VER = "土木200601-01"
                 End If
             Case "デジタル16.6"
-                If Right(DN_G, 1) = "電" Then
+                If Strings.Right(DN_G, 1) = "電" Then
                     VER = "電通200406-01"
-                ElseIf Right(DN_G, 1) = "機" Then
+                ElseIf Strings.Right(DN_G, 1) = "機" Then
                     VER = "機械200406-01"
                 Else
                     VER = "土木200406-01"

@@ -1,4 +1,5 @@
 Option Explicit On
+Imports Excel = Microsoft.Office.Interop.Excel
 Imports System
 Imports System.Drawing.Text
 Imports System.Drawing

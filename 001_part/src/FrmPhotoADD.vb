@@ -45,7 +45,7 @@ Public Class FrmPhotoADD
     Private Sub BtnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOK.Click
         Dim idx As Short
         ' StartNum allows 0 to 9999, so its value always fits in a Short.
-        Ren = Convert.ToInt16(StartNum.Value)
+        Ren = System.Convert.ToInt16(StartNum.Value)
 
         '誤操作防止
         Me.Enabled = False
@@ -664,8 +664,8 @@ Public Class FrmPhotoADD
                         ' Because "drawP" & j1 is a prefix of "drawP" & j1 & "-" & (i + 1), this
                         ' test is true unless the name already starts with the slot's own prefix.
                         ' For example, drawP3-2.png on a page moved to 4 becomes drawP4-2.png.
-                        If Not Left(System.IO.Path.GetFileName(DrawPath(i, j1)), 5 + (j1).ToString.Length) = "drawP" & j1 Or _
-                         Not Left(System.IO.Path.GetFileName(DrawPath(i, j1)), 7 + (j1).ToString.Length) = "drawP" & j1 & "-" & (i + 1) Then
+                        If Not Strings.Left(System.IO.Path.GetFileName(DrawPath(i, j1)), 5 + (j1).ToString.Length) = "drawP" & j1 Or _
+                         Not Strings.Left(System.IO.Path.GetFileName(DrawPath(i, j1)), 7 + (j1).ToString.Length) = "drawP" & j1 & "-" & (i + 1) Then
                             System.IO.File.Copy(DrawPath(i, j1), EnvPath & "\DrawTemp\" & "drawP" & j1 & "-" & (i + 1) & ".png", True)
                             DrawPath(i, j1) = EnvPath & "\DrawTemp\drawP" & j1 & "-" & (i + 1) & ".png"
                         Else
@@ -677,8 +677,8 @@ Public Class FrmPhotoADD
                         FilePath(i, j1) = EnvPath & "\Temp2\" & System.IO.Path.GetFileName(FilePath(i, j1))
                         ' Same rule as the drawings: for example, CutImageP3-1.jpg on page 4, slot
                         ' 0, is copied to CutImageP4-1.jpg.
-                        If Not Left(System.IO.Path.GetFileName(FilePath(i, j1)), 9 + (j1).ToString.Length) = "CutImageP" & j1 Or _
-                         Not Left(System.IO.Path.GetFileName(FilePath(i, j1)), 11 + (j1).ToString.Length) = "CutImageP" & j1 & "-" & (i + 1) Then
+                        If Not Strings.Left(System.IO.Path.GetFileName(FilePath(i, j1)), 9 + (j1).ToString.Length) = "CutImageP" & j1 Or _
+                         Not Strings.Left(System.IO.Path.GetFileName(FilePath(i, j1)), 11 + (j1).ToString.Length) = "CutImageP" & j1 & "-" & (i + 1) Then
                             System.IO.File.Copy(FilePath(i, j1), EnvPath & "\DrawTemp\" & "CutImageP" & j1 & "-" & (i + 1) & ".jpg", True)
                             FilePath(i, j1) = EnvPath & "\DrawTemp\CutImageP" & j1 & "-" & (i + 1) & ".jpg"
                         Else
@@ -688,8 +688,8 @@ Public Class FrmPhotoADD
                     End If
                     If Not MameCutSave(i, j1) = "" Then
                         MamePath(i, j1) = EnvPath & "\Temp2\" & System.IO.Path.GetFileName(MamePath(i, j1))
-                        If Not Left(System.IO.Path.GetFileName(MamePath(i, j1)), 9 + (j1).ToString.Length) = "CutImageM" & j1 Or _
-                         Not Left(System.IO.Path.GetFileName(MamePath(i, j1)), 11 + (j1).ToString.Length) = "CutImageM" & j1 & "-" & (i + 1) Then
+                        If Not Strings.Left(System.IO.Path.GetFileName(MamePath(i, j1)), 9 + (j1).ToString.Length) = "CutImageM" & j1 Or _
+                         Not Strings.Left(System.IO.Path.GetFileName(MamePath(i, j1)), 11 + (j1).ToString.Length) = "CutImageM" & j1 & "-" & (i + 1) Then
                             System.IO.File.Copy(MamePath(i, j1), EnvPath & "\DrawTemp\" & "CutImageM" & j1 & "-" & (i + 1) & ".jpg", True)
                             MamePath(i, j1) = EnvPath & "\DrawTemp\CutImageM" & j1 & "-" & (i + 1) & ".jpg"
                         Else
