@@ -64,7 +64,7 @@ Partial Public Class FrmMain
             frmAbout.ShowDialog()
         Else
             'サブフォーム表示
-            Dim frmAbout As New FrmAbout2
+            Dim frmAbout As New FrmAbout
 
             frmAbout.ShowDialog()
         End If
