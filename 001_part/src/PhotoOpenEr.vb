@@ -34,6 +34,7 @@ Public Class PhotoOpenEr
         Me.Cursor = Cursors.WaitCursor
         Try
             FindFilepath = Directory.GetFiles(FolderBrowserDialog1.SelectedPath, lblName.Text, SearchOption.AllDirectories)
+            Array.Sort(FindFilepath)
         Catch ex As Exception
             FindFilepath = New String() {}
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)
