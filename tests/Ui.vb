@@ -1,0 +1,65 @@
+''' <summary>
+''' Runs the programs as a user would, under the X display the tests run in: starts them with a
+''' private home folder, and answers their message boxes and dialogs with xdotool.
+''' </summary>
+Public Module Ui
+
+    Public ReadOnly BuildDir As String = Path.GetDirectoryName(GetType(Ui).Assembly.Location)
+    Public Const MainTitle As String = "サクサク！工事写真メーカー７"
+    Public ReadOnly MainExe As String = Path.Combine(BuildDir, MainTitle & ".exe")
+    Public ReadOnly SetExe As String = Path.Combine(BuildDir, MainTitle & "関連付け.exe")
+
+    ''' <summary>A new, empty home folder: settings, Mono's registry and the trial count start anew.</summary>
+    Public Function NewHome() As String
+        Dim h As String = Path.Combine(Path.GetTempPath(), "wpt-" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(h)
+        Return h
+    End Function
+
+    Public Function Start(ByVal exe As String, ByVal home As String, ParamArray args() As String) As Process
+        Dim psi As New ProcessStartInfo("mono", """" & exe & """ " & String.Join(" ", args.Select(Function(a) """" & a & """")))
+        psi.UseShellExecute = False
+        psi.EnvironmentVariables("HOME") = home
+        psi.EnvironmentVariables("XDG_CONFIG_HOME") = Path.Combine(home, ".config")
+        psi.EnvironmentVariables("MONO_IOMAP") = "all"
+        ' Mono keeps HKEY_CLASSES_ROOT in a machine-wide folder unless this names another.
+        psi.EnvironmentVariables("MONO_REGISTRY_PATH") = Path.Combine(home, "registry")
+        psi.EnvironmentVariables("windir") = BuildDir
+        Return Process.Start(psi)
+    End Function
+
+    Public Function Xdo(ByVal args As String) As String
+        Dim psi As New ProcessStartInfo("xdotool", args)
+        psi.UseShellExecute = False
+        psi.RedirectStandardOutput = True
+        psi.StandardOutputEncoding = Text.Encoding.UTF8
+        Using p As Process = Process.Start(psi)
+            Dim o As String = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Return o.Trim()
+        End Using
+    End Function
+
+    ''' <summary>Waits for a visible window whose whole title is the given text; its id, or "".</summary>
+    Public Function WaitWindow(ByVal title As String, Optional ByVal seconds As Integer = 30) As String
+        Dim until As Date = Now.AddSeconds(seconds)
+        Do While Now < until
+            ' xdotool's own name match misses Japanese titles, so the names are compared here.
+            For Each id As String In Xdo("search --onlyvisible --name .").Split(ControlChars.Lf)
+                If id <> "" AndAlso Xdo("getwindowname " & id) = title Then Return id
+            Next
+            Threading.Thread.Sleep(300)
+        Loop
+        Return ""
+    End Function
+
+    ''' <summary>Waits for the window and presses keys in it (a message box's default button is Return).</summary>
+    Public Function Answer(ByVal title As String, Optional ByVal keys As String = "Return", Optional ByVal seconds As Integer = 30) As Boolean
+        Dim id As String = WaitWindow(title, seconds)
+        If id = "" Then Return False
+        Threading.Thread.Sleep(500)
+        Xdo("windowactivate --sync " & id)
+        Xdo("key --window " & id & " " & keys)
+        Return True
+    End Function
+End Module
