@@ -46,10 +46,10 @@ Public Class JZip
                 entryName = System.IO.Path.GetFileName(src)
             Else
                 ' Cutting the srcPath prefix off a full path leaves a relative name that may start
-                ' with "\", which is removed next.
+                ' with the path separator, which is removed next.
                 entryName = src.Remove(0, srcPath.Length)
             End If
-            If "\".Equals(entryName.Substring(0, 1)) = True Then
+            If System.IO.Path.DirectorySeparatorChar.Equals(entryName.Chars(0)) = True Then
                 entryName = entryName.Substring(1)
             End If
 
@@ -114,9 +114,9 @@ Public Class JZip
         End If
 
         Dim basePath As String = System.IO.Path.GetFullPath(dstPath)
-        ' The trailing "\" stops a sibling such as "out2" from passing the prefix test for "out".
-        If basePath.EndsWith("\") = False Then
-            basePath += "\"
+        ' The trailing separator stops a sibling such as "out2" from passing the prefix test for "out".
+        If basePath.EndsWith(System.IO.Path.DirectorySeparatorChar) = False Then
+            basePath += System.IO.Path.DirectorySeparatorChar
         End If
 
         Dim fileIn As New java.io.FileInputStream(zipFile)
@@ -135,7 +135,7 @@ Public Class JZip
             ' Entries that resolve outside dstPath are skipped; an entry equal to dstPath itself
             ' is allowed.
             If fullOut.StartsWith(basePath, StringComparison.OrdinalIgnoreCase) = False AndAlso _
-               String.Equals(fullOut & "\", basePath, StringComparison.OrdinalIgnoreCase) = False Then
+               String.Equals(fullOut & System.IO.Path.DirectorySeparatorChar, basePath, StringComparison.OrdinalIgnoreCase) = False Then
                 Continue Do
             End If
 
