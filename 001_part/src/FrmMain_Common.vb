@@ -261,9 +261,7 @@ Partial Public Class FrmMain
             End If
         Next frm
 
-        ' The comparison includes the leading full-width space, so DN must match this literal
-        ' exactly.
-        If DN = "　【電子納品モード】" And TabMain.SelectedIndex <> 0 Then
+        If DN = " 【電子納品モード】" And TabMain.SelectedIndex <> 0 Then
             TabMain.SelectedIndex = 0
         End If
 
@@ -336,7 +334,7 @@ Partial Public Class FrmMain
             End If
         Next frm
 
-        If DN = "　【電子納品モード】" And TabMain.SelectedIndex <> 0 Then
+        If DN = " 【電子納品モード】" And TabMain.SelectedIndex <> 0 Then
             TabMain.SelectedIndex = 0
         End If
 
