@@ -78,7 +78,7 @@ Partial Public Class FrmMain
         ' 78 / 3 = 26, drawn at x = 64, 90, 116 and 142. Empty text gives a negative step, so
         ' nothing is drawn. Because i is Short, a fractional step is rounded.
         For i = (64 + Offset) To (144 + Offset) Step (78 / (Len(Buffer) - 1))
-            e.Graphics.DrawString(strText(n), New Font(FName, 24), Brushes.Black, i, 60)
+            PrtStr(e.Graphics, strText(n), New Font(FName, 24), Brushes.Black, i, 60)
             n = n + 1
         Next i
 
@@ -93,7 +93,7 @@ Partial Public Class FrmMain
         If Len(Buffer) = 1 Then Buffer = Buffer & " "
         ' The same even spread over a narrower band, using 18 mm instead of 78.
         For i = (35 + Offset) To (54 + Offset) Step (18 / (Len(Buffer) - 1))
-            e.Graphics.DrawString(strText(n), New Font(FName, 14), Brushes.Black, i, 96)
+            PrtStr(e.Graphics, strText(n), New Font(FName, 14), Brushes.Black, i, 96)
             n = n + 1
         Next i
 
@@ -107,7 +107,7 @@ Partial Public Class FrmMain
         Buffer = txtKouName.Text
         If Len(Buffer) = 1 Then Buffer = Buffer & " "
         For i = (35 + Offset) To (54 + Offset) Step (18 / (Len(Buffer) - 1))
-            e.Graphics.DrawString(strText(n), New Font(FName, 14), Brushes.Black, i, 118)
+            PrtStr(e.Graphics, strText(n), New Font(FName, 14), Brushes.Black, i, 118)
             n = n + 1
         Next i
 
@@ -121,7 +121,7 @@ Partial Public Class FrmMain
         Buffer = txtKouKasyo.Text
         If Len(Buffer) = 1 Then Buffer = Buffer & " "
         For i = (35 + Offset) To (54 + Offset) Step (18 / (Len(Buffer) - 1))
-            e.Graphics.DrawString(strText(n), New Font(FName, 14), Brushes.Black, i, 140)
+            PrtStr(e.Graphics, strText(n), New Font(FName, 14), Brushes.Black, i, 140)
             n = n + 1
         Next i
 
@@ -135,7 +135,7 @@ Partial Public Class FrmMain
         Buffer = txtKouAdd.Text
         If Len(Buffer) = 1 Then Buffer = Buffer & " "
         For i = (35 + Offset) To (54 + Offset) Step (18 / (Len(Buffer) - 1))
-            e.Graphics.DrawString(strText(n), New Font(FName, 14), Brushes.Black, i, 162)
+            PrtStr(e.Graphics, strText(n), New Font(FName, 14), Brushes.Black, i, 162)
             n = n + 1
         Next i
 
@@ -149,7 +149,7 @@ Partial Public Class FrmMain
         Buffer = txtKouki.Text
         If Len(Buffer) = 1 Then Buffer = Buffer & " "
         For i = (35 + Offset) To (54 + Offset) Step (18 / (Len(Buffer) - 1))
-            e.Graphics.DrawString(strText(n), New Font(FName, 14), Brushes.Black, i, 184)
+            PrtStr(e.Graphics, strText(n), New Font(FName, 14), Brushes.Black, i, 184)
             n = n + 1
         Next i
 
@@ -164,7 +164,7 @@ Partial Public Class FrmMain
         If Len(Buffer) = 1 Then Buffer = Buffer & " "
         ' This band starts 2 mm further left and uses 19 mm.
         For i = (33 + Offset) To (54 + Offset) Step (19 / (Len(Buffer) - 1))
-            e.Graphics.DrawString(strText(n), New Font(FName, 14), Brushes.Black, i, 237)
+            PrtStr(e.Graphics, strText(n), New Font(FName, 14), Brushes.Black, i, 237)
             n = n + 1
         Next i
 
@@ -179,7 +179,7 @@ Partial Public Class FrmMain
         If Len(Buffer) = 1 Then Buffer = Buffer & " "
         ' The start and finish date labels use a 16 mm spread at 12 pt.
         For i = (70 + Offset) To (89 + Offset) Step (16 / (Len(Buffer) - 1))
-            e.Graphics.DrawString(strText(n), New Font(FName, 12), Brushes.Black, i, 185)
+            PrtStr(e.Graphics, strText(n), New Font(FName, 12), Brushes.Black, i, 185)
             n = n + 1
         Next i
 
@@ -193,24 +193,24 @@ Partial Public Class FrmMain
         Buffer = txtShun.Text
         If Len(Buffer) = 1 Then Buffer = Buffer & " "
         For i = (70 + Offset) To (89 + Offset) Step (16 / (Len(Buffer) - 1))
-            e.Graphics.DrawString(strText(n), New Font(FName, 12), Brushes.Black, i, 203)
+            PrtStr(e.Graphics, strText(n), New Font(FName, 12), Brushes.Black, i, 203)
             n = n + 1
         Next i
 
         ' The era text goes before the year digits. The 年, 月 and 日 labels stay fixed, and the
         ' numbers are right-aligned against them further down.
-        e.Graphics.DrawString(txtNengo.Text, New Font(FName, 12), Brushes.Black, 105 + Offset, 185)
-        e.Graphics.DrawString("年", New Font(FName, 12), Brushes.Black, 131 + Offset, 185)
-        e.Graphics.DrawString("月", New Font(FName, 12), Brushes.Black, 153 + Offset, 185)
-        e.Graphics.DrawString("日", New Font(FName, 12), Brushes.Black, 174 + Offset, 185)
+        PrtStr(e.Graphics, txtNengo.Text, New Font(FName, 12), Brushes.Black, 105 + Offset, 185)
+        PrtStr(e.Graphics, "年", New Font(FName, 12), Brushes.Black, 131 + Offset, 185)
+        PrtStr(e.Graphics, "月", New Font(FName, 12), Brushes.Black, 153 + Offset, 185)
+        PrtStr(e.Graphics, "日", New Font(FName, 12), Brushes.Black, 174 + Offset, 185)
 
-        e.Graphics.DrawString(txtNengo.Text, New Font(FName, 12), Brushes.Black, 105 + Offset, 203)
-        e.Graphics.DrawString("年", New Font(FName, 12), Brushes.Black, 131 + Offset, 203)
-        e.Graphics.DrawString("月", New Font(FName, 12), Brushes.Black, 153 + Offset, 203)
-        e.Graphics.DrawString("日", New Font(FName, 12), Brushes.Black, 174 + Offset, 203)
+        PrtStr(e.Graphics, txtNengo.Text, New Font(FName, 12), Brushes.Black, 105 + Offset, 203)
+        PrtStr(e.Graphics, "年", New Font(FName, 12), Brushes.Black, 131 + Offset, 203)
+        PrtStr(e.Graphics, "月", New Font(FName, 12), Brushes.Black, 153 + Offset, 203)
+        PrtStr(e.Graphics, "日", New Font(FName, 12), Brushes.Black, 174 + Offset, 203)
 
-        e.Graphics.DrawString(txtNengo.Text, New Font(FName, 12), Brushes.Black, 69 + Offset, 96)
-        e.Graphics.DrawString(txtNendo.Text, New Font(FName, 12), Brushes.Black, 96 + Offset, 96)
+        PrtStr(e.Graphics, txtNengo.Text, New Font(FName, 12), Brushes.Black, 69 + Offset, 96)
+        PrtStr(e.Graphics, txtNendo.Text, New Font(FName, 12), Brushes.Black, 96 + Offset, 96)
 
         ' Free-text fields and date digits use D_CoverText, while the spaced-out fields above use
         ' D_CoverF.
@@ -233,7 +233,7 @@ Partial Public Class FrmMain
                 n = 1
             End If
         End If
-        e.Graphics.DrawString(TxtCoName.Text, New Font(FName, i), Brushes.Black, 63 + Offset, 236 + n)
+        PrtStr(e.Graphics, TxtCoName.Text, New Font(FName, i), Brushes.Black, 63 + Offset, 236 + n)
         LblText.Text = TxtTitle.Text
         n = 0
         If LblText.Width < 330 Then
@@ -244,7 +244,7 @@ Partial Public Class FrmMain
                 n = 1
             End If
         End If
-        e.Graphics.DrawString(TxtTitle.Text, New Font(FName, i), Brushes.Black, 63 + Offset, 117 + n)
+        PrtStr(e.Graphics, TxtTitle.Text, New Font(FName, i), Brushes.Black, 63 + Offset, 117 + n)
         LblText.Text = TxtPlace.Text
         n = 0
         If LblText.Width < 330 Then
@@ -255,7 +255,7 @@ Partial Public Class FrmMain
                 n = 1
             End If
         End If
-        e.Graphics.DrawString(TxtPlace.Text, New Font(FName, i), Brushes.Black, 63 + Offset, 139 + n)
+        PrtStr(e.Graphics, TxtPlace.Text, New Font(FName, i), Brushes.Black, 63 + Offset, 139 + n)
         LblText.Text = TxtAddress.Text
         n = 0
         If LblText.Width < 330 Then
@@ -266,7 +266,7 @@ Partial Public Class FrmMain
                 n = 1
             End If
         End If
-        e.Graphics.DrawString(TxtAddress.Text, New Font(FName, i), Brushes.Black, 63 + Offset, 161 + n)
+        PrtStr(e.Graphics, TxtAddress.Text, New Font(FName, i), Brushes.Black, 63 + Offset, 161 + n)
         LblText.Text = TxtKou.Text
         n = 0
         ' The job-number field is narrower, so it uses thresholds of 200 and 260 and shrinks 1 pt
@@ -279,7 +279,7 @@ Partial Public Class FrmMain
                 n = 1
             End If
         End If
-        e.Graphics.DrawString(TxtKou.Text, New Font(FName, i), Brushes.Black, 108 + Offset, 95 + n)
+        PrtStr(e.Graphics, TxtKou.Text, New Font(FName, i), Brushes.Black, 108 + Offset, 95 + n)
 
         LblText.Text = ""
         LblText.Font = New Font("ＭＳ ゴシック", 12)
@@ -290,49 +290,49 @@ Partial Public Class FrmMain
         For i = 0 To Len(TxtYear1.Text)
             n = n - 2.5
         Next
-        e.Graphics.DrawString(TxtYear1.Text, New Font(FName, 16), Brushes.Black, n, 184)
+        PrtStr(e.Graphics, TxtYear1.Text, New Font(FName, 16), Brushes.Black, n, 184)
 
         n = 127 + Offset
         For i = 0 To Len(TxtYear2.Text)
             n = n - 2.5
         Next
-        e.Graphics.DrawString(TxtYear2.Text, New Font(FName, 16), Brushes.Black, n, 202)
+        PrtStr(e.Graphics, TxtYear2.Text, New Font(FName, 16), Brushes.Black, n, 202)
 
         n = 148 + Offset
         For i = 0 To Len(TxtMonth1.Text)
             n = n - 2.5
         Next
-        e.Graphics.DrawString(TxtMonth1.Text, New Font(FName, 16), Brushes.Black, n, 184)
+        PrtStr(e.Graphics, TxtMonth1.Text, New Font(FName, 16), Brushes.Black, n, 184)
 
         n = 148 + Offset
         For i = 0 To Len(TxtMonth2.Text)
             n = n - 2.5
         Next
-        e.Graphics.DrawString(TxtMonth2.Text, New Font(FName, 16), Brushes.Black, n, 202)
+        PrtStr(e.Graphics, TxtMonth2.Text, New Font(FName, 16), Brushes.Black, n, 202)
 
         n = 170 + Offset
         For i = 0 To Len(TxtDate1.Text)
             n = n - 2.5
         Next
-        e.Graphics.DrawString(TxtDate1.Text, New Font(FName, 16), Brushes.Black, n, 184)
+        PrtStr(e.Graphics, TxtDate1.Text, New Font(FName, 16), Brushes.Black, n, 184)
 
         n = 170 + Offset
         For i = 0 To Len(TxtDate2.Text)
             n = n - 2.5
         Next
-        e.Graphics.DrawString(TxtDate2.Text, New Font(FName, 16), Brushes.Black, n, 202)
+        PrtStr(e.Graphics, TxtDate2.Text, New Font(FName, 16), Brushes.Black, n, 202)
 
         n = 92 + Offset
         For i = 0 To Len(TxtNoYear.Text)
             n = n - 2.5
         Next
-        e.Graphics.DrawString(TxtNoYear.Text, New Font(FName, 16), Brushes.Black, n, 95)
+        PrtStr(e.Graphics, TxtNoYear.Text, New Font(FName, 16), Brushes.Black, n, 95)
 
         ' 補助版印刷か
         If D_HojoLine = 2 Then
             ' Guide marks are drawn only when D_HojoLine is 2: an arrow at the left edge and two
             ' small corner ticks at y = 65 and y = 224.
-            e.Graphics.DrawString("◀", New Font("ＭＳ ゴシック", 9), Brushes.Black, 0 + Offset, 142)
+            PrtStr(e.Graphics, "◀", New Font("ＭＳ ゴシック", 9), Brushes.Black, 0 + Offset, 142)
             maru.Width = 0.05
             e.Graphics.DrawLine(maru, 6 + Offset, 65, 7 + Offset, 65)
             e.Graphics.DrawLine(maru, 7 + Offset, 65, 7 + Offset, 64)
@@ -343,7 +343,7 @@ Partial Public Class FrmMain
         If DEMO Then
             ' The trial notice uses the executing assembly's name, so the text follows whatever
             ' the build is called.
-            e.Graphics.DrawString(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name & " 体験版", New Font("ＭＳ ゴシック", 12), Brushes.Gray, 15 + Offset, 277)
+            PrtStr(e.Graphics, System.Reflection.Assembly.GetExecutingAssembly.GetName.Name & " 体験版", New Font("ＭＳ ゴシック", 12), Brushes.Gray, 15 + Offset, 277)
         End If
 
 

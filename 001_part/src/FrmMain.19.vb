@@ -61,7 +61,7 @@ Partial Public Class FrmMain
                     If D_PagePrint Then
                         ' The label counts from D_CountStart at PrtPage 1. With D_CountStart 5,
                         ' page 1 prints "P.5" and page 3 prints "P.7".
-                        e.Graphics.DrawString(("P." & (D_CountStart + PrtPage - 1)), New Font(strStamp, 7), Brushes.Black, YPos - 7, XPos + 1)
+                        PrtStr(e.Graphics, ("P." & (D_CountStart + PrtPage - 1)), New Font(strStamp, 7), Brushes.Black, YPos - 7, XPos + 1)
                     End If
                     '目次
                     PhotoCount = 0
@@ -127,19 +127,19 @@ Partial Public Class FrmMain
                         ElseIf D_Blank Then
                             ' The blank-slot text is drawn only when the slot has no photo path
                             ' and D_Blank is set.
-                            e.Graphics.DrawString(D_Yohaku, New Font(strStamp, 8), Brushes.DimGray, YPos + 23, FramePos + 18)
+                            PrtStr(e.Graphics, D_Yohaku, New Font(strStamp, 8), Brushes.DimGray, YPos + 23, FramePos + 18)
                         End If
                         'テキスト
                         RTxtWord.Rtf = TextTmp(8, PhotoCount, PrtPage)
                         ' The caption is drawn whether or not a photo is set. It starts 1 mm below
                         ' the frame's lower edge and above the rule at +42.
-                        e.Graphics.DrawString(RTxtWord.Text, New Font(strStamp, 8), Brushes.Black, CType(YPos, Single), CType(FramePos + 39, Single))
+                        PrtStr(e.Graphics, RTxtWord.Text, New Font(strStamp, 8), Brushes.Black, CType(YPos, Single), CType(FramePos + 39, Single))
                         PhotoCount = PhotoCount + 1
                     Next FramePos
 
                 Case 1
                     e.Graphics.DrawLine(Pen, YPos - 7, XPos, YPos + 7, XPos)
-                    If D_PagePrint Then e.Graphics.DrawString(("P." & (D_CountStart + PrtPage - 1)), New Font(strStamp, 7), Brushes.Black, YPos - 7, XPos + 1)
+                    If D_PagePrint Then PrtStr(e.Graphics, ("P." & (D_CountStart + PrtPage - 1)), New Font(strStamp, 7), Brushes.Black, YPos - 7, XPos + 1)
                     '目次
                     PhotoCount = 0
                     ' Two portrait frames 78 mm apart. The second ends at XPos + 130.
@@ -193,19 +193,19 @@ Partial Public Class FrmMain
                             End If
                             PhotoBitmap.Dispose()
                         ElseIf D_Blank Then
-                            e.Graphics.DrawString(D_Yohaku, New Font(strStamp, 8), Brushes.DimGray, CType(YPos + 25, Single), CType(FramePos + 23, Single))
+                            PrtStr(e.Graphics, D_Yohaku, New Font(strStamp, 8), Brushes.DimGray, CType(YPos + 25, Single), CType(FramePos + 23, Single))
                         End If
                         'テキスト
                         RTxtWord.Rtf = TextTmp(8, PhotoCount, PrtPage)
                         ' As in the landscape frame, the caption starts 1 mm below the frame (+52)
                         ' and above the rule at +56.
-                        e.Graphics.DrawString(RTxtWord.Text, New Font(strStamp, 8), Brushes.Black, CType(YPos, Single), CType(FramePos + 53, Single))
+                        PrtStr(e.Graphics, RTxtWord.Text, New Font(strStamp, 8), Brushes.Black, CType(YPos, Single), CType(FramePos + 53, Single))
                         PhotoCount = PhotoCount + 1
                     Next FramePos
 
                 Case 2
                     e.Graphics.DrawLine(Pen, YPos - 7, XPos, YPos + 7, XPos)
-                    If D_PagePrint Then e.Graphics.DrawString(("P." & (D_CountStart + PrtPage - 1)), New Font(strStamp, 7), Brushes.Black, YPos - 7, XPos + 1)
+                    If D_PagePrint Then PrtStr(e.Graphics, ("P." & (D_CountStart + PrtPage - 1)), New Font(strStamp, 7), Brushes.Black, YPos - 7, XPos + 1)
                     PhotoCount = 0
                     ' Layout 2 puts a landscape frame first, then a portrait frame 78 mm lower
                     ' that ends at XPos + 130.
@@ -252,11 +252,11 @@ Partial Public Class FrmMain
                         End If
                         PhotoBitmap.Dispose()
                     ElseIf D_Blank Then
-                        e.Graphics.DrawString(D_Yohaku, New Font(strStamp, 8), Brushes.DimGray, YPos + 23, FramePos + 18)
+                        PrtStr(e.Graphics, D_Yohaku, New Font(strStamp, 8), Brushes.DimGray, YPos + 23, FramePos + 18)
                     End If
                     'テキスト
                     RTxtWord.Rtf = TextTmp(8, PhotoCount, PrtPage)
-                    e.Graphics.DrawString(RTxtWord.Text, New Font(strStamp, 8), Brushes.Black, CType(YPos, Single), CType(FramePos + 39, Single))
+                    PrtStr(e.Graphics, RTxtWord.Text, New Font(strStamp, 8), Brushes.Black, CType(YPos, Single), CType(FramePos + 39, Single))
 
                     ' Layouts 2 and 3 use only photo slots 0 and 1, so PhotoCount is set rather
                     ' than counted by a loop.
@@ -305,15 +305,15 @@ Partial Public Class FrmMain
                         End If
                         PhotoBitmap.Dispose()
                     ElseIf D_Blank Then
-                        e.Graphics.DrawString(D_Yohaku, New Font(strStamp, 8), Brushes.DimGray, CType(YPos + 25, Single), CType(FramePos + 23, Single))
+                        PrtStr(e.Graphics, D_Yohaku, New Font(strStamp, 8), Brushes.DimGray, CType(YPos + 25, Single), CType(FramePos + 23, Single))
                     End If
                     'テキスト
                     RTxtWord.Rtf = TextTmp(8, PhotoCount, PrtPage)
-                    e.Graphics.DrawString(RTxtWord.Text, New Font(strStamp, 8), Brushes.Black, CType(YPos, Single), CType(FramePos + 53, Single))
+                    PrtStr(e.Graphics, RTxtWord.Text, New Font(strStamp, 8), Brushes.Black, CType(YPos, Single), CType(FramePos + 53, Single))
 
                 Case 3
                     e.Graphics.DrawLine(Pen, YPos - 7, XPos, YPos + 7, XPos)
-                    If D_PagePrint Then e.Graphics.DrawString(("P." & (D_CountStart + PrtPage - 1)), New Font(strStamp, 7), Brushes.Black, YPos - 7, XPos + 1)
+                    If D_PagePrint Then PrtStr(e.Graphics, ("P." & (D_CountStart + PrtPage - 1)), New Font(strStamp, 7), Brushes.Black, YPos - 7, XPos + 1)
                     PhotoCount = 0
                     ' Layout 3 puts a portrait frame first, then a landscape frame 92 mm lower
                     ' that ends at XPos + 130.
@@ -360,11 +360,11 @@ Partial Public Class FrmMain
                         End If
                         PhotoBitmap.Dispose()
                     ElseIf D_Blank Then
-                        e.Graphics.DrawString(D_Yohaku, New Font(strStamp, 8), Brushes.DimGray, CType(YPos + 25, Single), CType(FramePos + 23, Single))
+                        PrtStr(e.Graphics, D_Yohaku, New Font(strStamp, 8), Brushes.DimGray, CType(YPos + 25, Single), CType(FramePos + 23, Single))
                     End If
                     'テキスト
                     RTxtWord.Rtf = TextTmp(8, PhotoCount, PrtPage)
-                    e.Graphics.DrawString(RTxtWord.Text, New Font(strStamp, 8), Brushes.Black, CType(YPos, Single), CType(FramePos + 53, Single))
+                    PrtStr(e.Graphics, RTxtWord.Text, New Font(strStamp, 8), Brushes.Black, CType(YPos, Single), CType(FramePos + 53, Single))
 
                     PhotoCount = 1
                     FramePos = FramePos + 92
@@ -410,11 +410,11 @@ Partial Public Class FrmMain
                         End If
                         PhotoBitmap.Dispose()
                     ElseIf D_Blank Then
-                        e.Graphics.DrawString(D_Yohaku, New Font(strStamp, 8), Brushes.DimGray, CType(YPos + 23, Single), CType(FramePos + 18, Single))
+                        PrtStr(e.Graphics, D_Yohaku, New Font(strStamp, 8), Brushes.DimGray, CType(YPos + 23, Single), CType(FramePos + 18, Single))
                     End If
                     'テキスト
                     RTxtWord.Rtf = TextTmp(8, PhotoCount, PrtPage)
-                    e.Graphics.DrawString(RTxtWord.Text, New Font(strStamp, 8), Brushes.Black, CType(YPos, Single), CType(FramePos + 39, Single))
+                    PrtStr(e.Graphics, RTxtWord.Text, New Font(strStamp, 8), Brushes.Black, CType(YPos, Single), CType(FramePos + 39, Single))
 
             End Select
 

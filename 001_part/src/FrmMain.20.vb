@@ -133,7 +133,7 @@ Partial Public Class FrmMain
                             LblText.Font = RTxtWord.SelectionFont
 
                             '*** 追加 縮小 ***
-                            e.Graphics.DrawString(LblText.Text, New System.Drawing.Font(LblText.Font.Name, LblText.Font.Size - 1, LblText.Font.Style), _
+                            PrtStr(e.Graphics, LblText.Text, New System.Drawing.Font(LblText.Font.Name, LblText.Font.Size - 1, LblText.Font.Style), _
                                  New SolidBrush(RTxtWord.SelectionColor), TmpPW + ryoumenPoint - tmpPoint, PrtPoint - LblText.Height * 0.254)
                             ' Each character advances by its share of 59 mm, so any title is
                             ' stretched or squeezed to span x 139–198 exactly. Example: with a
@@ -232,7 +232,7 @@ Partial Public Class FrmMain
                                 LblText.Font = RTxtWord.SelectionFont
 
                                 '*** 追加 縮小 ***
-                                e.Graphics.DrawString(LblText.Text, New System.Drawing.Font(LblText.Font.Name, LblText.Font.Size - 1, LblText.Font.Style), _
+                                PrtStr(e.Graphics, LblText.Text, New System.Drawing.Font(LblText.Font.Name, LblText.Font.Size - 1, LblText.Font.Style), _
                                      New SolidBrush(RTxtWord.SelectionColor), TmpPW + ryoumenPoint - tmpPoint, ta - LblText.Height * 0.254)
                                 TmpPW = TmpPW + LblText.Width * (59 / TmpW)
                             Next
@@ -335,7 +335,7 @@ Partial Public Class FrmMain
                             ' With no photo path and D_Blank set, D_Yohaku is printed in grey near
                             ' the middle of the empty frame, in the font named by tmpT.
                             If D_Blank = True Then
-                                e.Graphics.DrawString(D_Yohaku, New System.Drawing.Font(tmpT, 12), Brushes.DimGray, 68 + ryoumenPoint + tmpPoint, (i * 91) + 46)
+                                PrtStr(e.Graphics, D_Yohaku, New System.Drawing.Font(tmpT, 12), Brushes.DimGray, 68 + ryoumenPoint + tmpPoint, (i * 91) + 46)
                             End If
                         End If
                         '写真日付
@@ -344,11 +344,11 @@ Partial Public Class FrmMain
                             tmpDate_X = 109 '文字X軸開始位置
                             tmpDate_Y = 85 '文字Y軸開始位置
                             '写真日付フチ*** 追加 ***
-                            e.Graphics.DrawString(PhotoDate(i, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X - 0.1 + ryoumenPoint + tmpPoint, (i * 91) + tmpDate_Y - 0.1)
-                            e.Graphics.DrawString(PhotoDate(i, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X + 0.1 + ryoumenPoint + tmpPoint, (i * 91) + tmpDate_Y - 0.1)
-                            e.Graphics.DrawString(PhotoDate(i, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X - 0.1 + ryoumenPoint + tmpPoint, (i * 91) + tmpDate_Y + 0.1)
-                            e.Graphics.DrawString(PhotoDate(i, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X + 0.1 + ryoumenPoint + tmpPoint, (i * 91) + tmpDate_Y + 0.1)
-                            e.Graphics.DrawString(PhotoDate(i, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.White, tmpDate_X + ryoumenPoint + tmpPoint, (i * 91) + tmpDate_Y)
+                            PrtStr(e.Graphics, PhotoDate(i, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X - 0.1 + ryoumenPoint + tmpPoint, (i * 91) + tmpDate_Y - 0.1)
+                            PrtStr(e.Graphics, PhotoDate(i, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X + 0.1 + ryoumenPoint + tmpPoint, (i * 91) + tmpDate_Y - 0.1)
+                            PrtStr(e.Graphics, PhotoDate(i, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X - 0.1 + ryoumenPoint + tmpPoint, (i * 91) + tmpDate_Y + 0.1)
+                            PrtStr(e.Graphics, PhotoDate(i, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X + 0.1 + ryoumenPoint + tmpPoint, (i * 91) + tmpDate_Y + 0.1)
+                            PrtStr(e.Graphics, PhotoDate(i, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.White, tmpDate_X + ryoumenPoint + tmpPoint, (i * 91) + tmpDate_Y)
                         End If
                     Next
 
@@ -493,7 +493,7 @@ Partial Public Class FrmMain
 
                         Else
                             If D_Blank = True Then
-                                e.Graphics.DrawString(D_Yohaku, New System.Drawing.Font(tmpT, 12), Brushes.DimGray, 68 + ryoumenPoint + tmpPoint, (i * 128) + 73)
+                                PrtStr(e.Graphics, D_Yohaku, New System.Drawing.Font(tmpT, 12), Brushes.DimGray, 68 + ryoumenPoint + tmpPoint, (i * 128) + 73)
                             End If
                         End If
 
@@ -505,11 +505,11 @@ Partial Public Class FrmMain
                             tmpDate_X = 92  '文字X軸開始位置
                             tmpDate_Y = 130 '文字Y軸開始位置
                             '写真日付フチ*** 追加 ***
-                            e.Graphics.DrawString(PhotoDate(i, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X - 0.1 + ryoumenPoint + tmpPoint, (i * 128) + tmpDate_Y - 0.1)
-                            e.Graphics.DrawString(PhotoDate(i, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X + 0.1 + ryoumenPoint + tmpPoint, (i * 128) + tmpDate_Y - 0.1)
-                            e.Graphics.DrawString(PhotoDate(i, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X - 0.1 + ryoumenPoint + tmpPoint, (i * 128) + tmpDate_Y + 0.1)
-                            e.Graphics.DrawString(PhotoDate(i, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X + 0.1 + ryoumenPoint + tmpPoint, (i * 128) + tmpDate_Y + 0.1)
-                            e.Graphics.DrawString(PhotoDate(i, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.White, tmpDate_X + ryoumenPoint + tmpPoint, (i * 128) + tmpDate_Y)
+                            PrtStr(e.Graphics, PhotoDate(i, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X - 0.1 + ryoumenPoint + tmpPoint, (i * 128) + tmpDate_Y - 0.1)
+                            PrtStr(e.Graphics, PhotoDate(i, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X + 0.1 + ryoumenPoint + tmpPoint, (i * 128) + tmpDate_Y - 0.1)
+                            PrtStr(e.Graphics, PhotoDate(i, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X - 0.1 + ryoumenPoint + tmpPoint, (i * 128) + tmpDate_Y + 0.1)
+                            PrtStr(e.Graphics, PhotoDate(i, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X + 0.1 + ryoumenPoint + tmpPoint, (i * 128) + tmpDate_Y + 0.1)
+                            PrtStr(e.Graphics, PhotoDate(i, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.White, tmpDate_X + ryoumenPoint + tmpPoint, (i * 128) + tmpDate_Y)
                         End If
                     Next i
 
@@ -586,7 +586,7 @@ Partial Public Class FrmMain
                             LblText.Font = RTxtWord.SelectionFont
 
                             '*** 追加 縮小 ***
-                            e.Graphics.DrawString(LblText.Text, New System.Drawing.Font(LblText.Font.Name, LblText.Font.Size - 1, LblText.Font.Style), _
+                            PrtStr(e.Graphics, LblText.Text, New System.Drawing.Font(LblText.Font.Name, LblText.Font.Size - 1, LblText.Font.Style), _
                                  New SolidBrush(RTxtWord.SelectionColor), TmpPW + ryoumenPoint - tmpPoint, PrtPoint - LblText.Height * 0.254)
                             TmpPW = TmpPW + LblText.Width * (59 / TmpW)
                         Next
@@ -661,7 +661,7 @@ Partial Public Class FrmMain
                                 LblText.Font = RTxtWord.SelectionFont
 
                                 '*** 追加 縮小 ***
-                                e.Graphics.DrawString(LblText.Text, New System.Drawing.Font(LblText.Font.Name, LblText.Font.Size - 1, LblText.Font.Style), _
+                                PrtStr(e.Graphics, LblText.Text, New System.Drawing.Font(LblText.Font.Name, LblText.Font.Size - 1, LblText.Font.Style), _
                                      New SolidBrush(RTxtWord.SelectionColor), TmpPW + ryoumenPoint - tmpPoint, ta - LblText.Height * 0.254)
                                 TmpPW = TmpPW + LblText.Width * (59 / TmpW)
                             Next
@@ -744,7 +744,7 @@ Partial Public Class FrmMain
                         bFile.Dispose()
                     Else
                         If D_Blank = True Then
-                            e.Graphics.DrawString(D_Yohaku, New System.Drawing.Font(tmpT, 12), Brushes.DimGray, 68 + ryoumenPoint + tmpPoint, 56)
+                            PrtStr(e.Graphics, D_Yohaku, New System.Drawing.Font(tmpT, 12), Brushes.DimGray, 68 + ryoumenPoint + tmpPoint, 56)
                         End If
                     End If
 
@@ -803,7 +803,7 @@ Partial Public Class FrmMain
 
                     Else
                         If D_Blank = True Then
-                            e.Graphics.DrawString(D_Yohaku, New System.Drawing.Font(tmpT, 12), Brushes.DimGray, 68 + ryoumenPoint + tmpPoint, 201)
+                            PrtStr(e.Graphics, D_Yohaku, New System.Drawing.Font(tmpT, 12), Brushes.DimGray, 68 + ryoumenPoint + tmpPoint, 201)
                         End If
                     End If
 
@@ -825,11 +825,11 @@ Partial Public Class FrmMain
                         tmpDate_X = 109 '文字X軸開始位置
                         tmpDate_Y = 95 '文字Y軸開始位置
                         '写真日付フチ*** 追加 ***
-                        e.Graphics.DrawString(PhotoDate(0, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X - 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y - 0.1)
-                        e.Graphics.DrawString(PhotoDate(0, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X + 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y - 0.1)
-                        e.Graphics.DrawString(PhotoDate(0, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X - 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y + 0.1)
-                        e.Graphics.DrawString(PhotoDate(0, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X + 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y + 0.1)
-                        e.Graphics.DrawString(PhotoDate(0, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.White, tmpDate_X + ryoumenPoint + tmpPoint, tmpDate_Y)
+                        PrtStr(e.Graphics, PhotoDate(0, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X - 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y - 0.1)
+                        PrtStr(e.Graphics, PhotoDate(0, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X + 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y - 0.1)
+                        PrtStr(e.Graphics, PhotoDate(0, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X - 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y + 0.1)
+                        PrtStr(e.Graphics, PhotoDate(0, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X + 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y + 0.1)
+                        PrtStr(e.Graphics, PhotoDate(0, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.White, tmpDate_X + ryoumenPoint + tmpPoint, tmpDate_Y)
                     End If
 
 
@@ -850,11 +850,11 @@ Partial Public Class FrmMain
                         tmpDate_X = 92  '文字X軸開始位置
                         tmpDate_Y = 258 '文字Y軸開始位置
                         '写真日付フチ*** 追加 ***
-                        e.Graphics.DrawString(PhotoDate(1, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X - 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y - 0.1)
-                        e.Graphics.DrawString(PhotoDate(1, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X + 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y - 0.1)
-                        e.Graphics.DrawString(PhotoDate(1, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X - 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y + 0.1)
-                        e.Graphics.DrawString(PhotoDate(1, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X + 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y + 0.1)
-                        e.Graphics.DrawString(PhotoDate(1, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.White, tmpDate_X + ryoumenPoint + tmpPoint, tmpDate_Y)
+                        PrtStr(e.Graphics, PhotoDate(1, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X - 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y - 0.1)
+                        PrtStr(e.Graphics, PhotoDate(1, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X + 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y - 0.1)
+                        PrtStr(e.Graphics, PhotoDate(1, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X - 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y + 0.1)
+                        PrtStr(e.Graphics, PhotoDate(1, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X + 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y + 0.1)
+                        PrtStr(e.Graphics, PhotoDate(1, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.White, tmpDate_X + ryoumenPoint + tmpPoint, tmpDate_Y)
                     End If
 
                     On Error GoTo errhundle
@@ -970,7 +970,7 @@ Partial Public Class FrmMain
                             LblText.Font = RTxtWord.SelectionFont
 
                             '*** 追加 縮小 ***
-                            e.Graphics.DrawString(LblText.Text, New System.Drawing.Font(LblText.Font.Name, LblText.Font.Size - 1, LblText.Font.Style), _
+                            PrtStr(e.Graphics, LblText.Text, New System.Drawing.Font(LblText.Font.Name, LblText.Font.Size - 1, LblText.Font.Style), _
                                  New SolidBrush(RTxtWord.SelectionColor), TmpPW + ryoumenPoint - tmpPoint, PrtPoint - LblText.Height * 0.254)
                             TmpPW = TmpPW + LblText.Width * (59 / TmpW)
                         Next
@@ -1045,7 +1045,7 @@ Partial Public Class FrmMain
                                 LblText.Font = RTxtWord.SelectionFont
 
                                 '*** 追加 縮小 ***
-                                e.Graphics.DrawString(LblText.Text, New System.Drawing.Font(LblText.Font.Name, LblText.Font.Size - 1, LblText.Font.Style), _
+                                PrtStr(e.Graphics, LblText.Text, New System.Drawing.Font(LblText.Font.Name, LblText.Font.Size - 1, LblText.Font.Style), _
                                      New SolidBrush(RTxtWord.SelectionColor), TmpPW + ryoumenPoint - tmpPoint, ta - LblText.Height * 0.254)
                                 TmpPW = TmpPW + LblText.Width * (59 / TmpW)
                             Next
@@ -1131,7 +1131,7 @@ Partial Public Class FrmMain
                         bFile.Dispose()
                     Else
                         If D_Blank = True Then
-                            e.Graphics.DrawString(D_Yohaku, New System.Drawing.Font(tmpT, 12), Brushes.DimGray, 68 + ryoumenPoint + tmpPoint, 73)
+                            PrtStr(e.Graphics, D_Yohaku, New System.Drawing.Font(tmpT, 12), Brushes.DimGray, 68 + ryoumenPoint + tmpPoint, 73)
                         End If
                     End If
 
@@ -1188,7 +1188,7 @@ Partial Public Class FrmMain
                         bFile.Dispose()
                     Else
                         If D_Blank = True Then
-                            e.Graphics.DrawString(D_Yohaku, New System.Drawing.Font(tmpT, 12), Brushes.DimGray, 68 + ryoumenPoint + tmpPoint, 218)
+                            PrtStr(e.Graphics, D_Yohaku, New System.Drawing.Font(tmpT, 12), Brushes.DimGray, 68 + ryoumenPoint + tmpPoint, 218)
                         End If
                     End If
 
@@ -1208,11 +1208,11 @@ Partial Public Class FrmMain
                         tmpDate_X = 92  '文字X軸開始位置
                         tmpDate_Y = 130 '文字Y軸開始位置
                         '写真日付フチ*** 追加 ***
-                        e.Graphics.DrawString(PhotoDate(0, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X - 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y - 0.1)
-                        e.Graphics.DrawString(PhotoDate(0, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X + 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y - 0.1)
-                        e.Graphics.DrawString(PhotoDate(0, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X - 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y + 0.1)
-                        e.Graphics.DrawString(PhotoDate(0, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X + 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y + 0.1)
-                        e.Graphics.DrawString(PhotoDate(0, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.White, tmpDate_X + ryoumenPoint + tmpPoint, tmpDate_Y)
+                        PrtStr(e.Graphics, PhotoDate(0, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X - 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y - 0.1)
+                        PrtStr(e.Graphics, PhotoDate(0, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X + 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y - 0.1)
+                        PrtStr(e.Graphics, PhotoDate(0, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X - 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y + 0.1)
+                        PrtStr(e.Graphics, PhotoDate(0, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X + 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y + 0.1)
+                        PrtStr(e.Graphics, PhotoDate(0, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.White, tmpDate_X + ryoumenPoint + tmpPoint, tmpDate_Y)
                     End If
 
                     '写真位置2段目
@@ -1230,11 +1230,11 @@ Partial Public Class FrmMain
                         tmpDate_X = 109 '文字X軸開始位置
                         tmpDate_Y = 257 '文字Y軸開始位置
                         '写真日付フチ*** 追加 ***
-                        e.Graphics.DrawString(PhotoDate(1, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X - 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y - 0.1)
-                        e.Graphics.DrawString(PhotoDate(1, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X + 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y - 0.1)
-                        e.Graphics.DrawString(PhotoDate(1, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X - 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y + 0.1)
-                        e.Graphics.DrawString(PhotoDate(1, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X + 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y + 0.1)
-                        e.Graphics.DrawString(PhotoDate(1, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.White, tmpDate_X + ryoumenPoint + tmpPoint, tmpDate_Y)
+                        PrtStr(e.Graphics, PhotoDate(1, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X - 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y - 0.1)
+                        PrtStr(e.Graphics, PhotoDate(1, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X + 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y - 0.1)
+                        PrtStr(e.Graphics, PhotoDate(1, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X - 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y + 0.1)
+                        PrtStr(e.Graphics, PhotoDate(1, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Black, tmpDate_X + 0.1 + ryoumenPoint + tmpPoint, tmpDate_Y + 0.1)
+                        PrtStr(e.Graphics, PhotoDate(1, PrtPage), New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.White, tmpDate_X + ryoumenPoint + tmpPoint, tmpDate_Y)
                     End If
 
                     On Error GoTo errhundle
@@ -1358,7 +1358,7 @@ Partial Public Class FrmMain
                             LblText.Font = RTxtWord.SelectionFont
 
                             '*** 追加 縮小 ***
-                            e.Graphics.DrawString(LblText.Text, New System.Drawing.Font(LblText.Font.Name, LblText.Font.Size - 1, LblText.Font.Style), _
+                            PrtStr(e.Graphics, LblText.Text, New System.Drawing.Font(LblText.Font.Name, LblText.Font.Size - 1, LblText.Font.Style), _
                                  New SolidBrush(RTxtWord.SelectionColor), TmpPW + ryoumenPoint - tmpPoint, PrtPoint - LblText.Height * 0.254)
                             TmpPW = TmpPW + LblText.Width * (59 / TmpW)
                         Next
@@ -1434,7 +1434,7 @@ Partial Public Class FrmMain
                                 LblText.Font = RTxtWord.SelectionFont
 
                                 '*** 追加 縮小 ***
-                                e.Graphics.DrawString(LblText.Text, New System.Drawing.Font(LblText.Font.Name, LblText.Font.Size - 1, LblText.Font.Style), _
+                                PrtStr(e.Graphics, LblText.Text, New System.Drawing.Font(LblText.Font.Name, LblText.Font.Size - 1, LblText.Font.Style), _
                                      New SolidBrush(RTxtWord.SelectionColor), TmpPW + ryoumenPoint - tmpPoint, ta - LblText.Height * 0.254)
                                 TmpPW = TmpPW + LblText.Width * (59 / TmpW)
                             Next
@@ -1456,7 +1456,7 @@ Partial Public Class FrmMain
             ' The trial notice uses the running assembly's name and sits at y 277, shifted with
             ' the half of the sheet being drawn.
             If DEMO = True Then
-                e.Graphics.DrawString(System.Reflection.Assembly.GetExecutingAssembly.GetName.Name & " 体験版", New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Gray, 15 + ryoumenPoint, 277)
+                PrtStr(e.Graphics, System.Reflection.Assembly.GetExecutingAssembly.GetName.Name & " 体験版", New System.Drawing.Font("ＭＳ ゴシック", 12), Brushes.Gray, 15 + ryoumenPoint, 277)
             End If
 
             'ページ数ー 写真台紙標準座標(右上が基準点)  A3横　3段(無段)
@@ -1477,7 +1477,7 @@ Partial Public Class FrmMain
 
                 ' The printed number is D_CountStart + PrtPage − 1. For example, D_CountStart 5
                 ' and PrtPage 3 print "- 7 -".
-                e.Graphics.DrawString("- " & CStr(D_CountStart + PrtPage - 1) & " -", New System.Drawing.Font(tmpT, 10), Brushes.Black, 185 + pagecount, 277)
+                PrtStr(e.Graphics, "- " & CStr(D_CountStart + PrtPage - 1) & " -", New System.Drawing.Font(tmpT, 10), Brushes.Black, 185 + pagecount, 277)
 
             End If
 

@@ -444,5 +444,19 @@ Partial Public Class FrmMain
 
     End Sub
 
+    ''' <summary>
+    ''' DrawString for the print pages, which draw in millimetres. Under Mono, libgdiplus ignores
+    ''' PageUnit for the text position and takes x, y as device units: points when printing (where
+    ''' it reports 300 dpi), pixels at DpiX in the preview. Elsewhere the call is passed on as is.
+    ''' </summary>
+    Private Sub PrtStr(ByVal g As Graphics, ByVal s As String, ByVal f As System.Drawing.Font, ByVal b As Brush, ByVal x As Single, ByVal y As Single)
+        If Type.GetType("Mono.Runtime") IsNot Nothing And g.PageUnit = GraphicsUnit.Millimeter Then
+            Dim k As Single = If(g.DpiX = 300, 72, g.DpiX) / 25.4
+            x = x * k
+            y = y * k
+        End If
+        g.DrawString(s, f, b, x, y)
+    End Sub
+
 #End Region
 End Class
