@@ -345,6 +345,42 @@ Public Class FrmPhotoEdit
         End If
     End Sub
 
+    Private Sub Zoom()
+        ViewStep(Panel1, ImgPhoto, Nothing, ViewZ, 1, Pnt3, btnZoom, btnSmall, btnFit)
+    End Sub
+
+    Private Sub Small()
+        ViewStep(Panel1, ImgPhoto, Nothing, ViewZ, -1, Pnt3, btnZoom, btnSmall, btnFit)
+    End Sub
+
+    Private Sub btnFit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFit.Click
+        ViewStep(Panel1, ImgPhoto, Nothing, ViewZ, 0, Pnt3, btnZoom, btnSmall, btnFit)
+    End Sub
+
+    Private Sub Panel1_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles Panel1.Scroll
+        Pnt3 = Panel1.AutoScrollPosition
+    End Sub
+
+    ''' <summary>
+    ''' A drag scrolls the view: Pnt and Pnt2 are the cursor's screen positions at the start and now,
+    ''' and X1/Y1 their difference, added to the offset Pnt3 that ImgPhoto_MouseUp keeps.
+    ''' </summary>
+    Private Sub ImgPhoto_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ImgPhoto.MouseDown
+        Pnt = Cursor.Position
+        Pnt2 = Pnt
+        bflag = True
+        ImgPhoto.Cursor = Cursors.Hand
+    End Sub
+
+    Private Sub ImgPhoto_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ImgPhoto.MouseMove
+        If bflag Then
+            Pnt2 = Cursor.Position
+            X1 = Pnt2.X - Pnt.X
+            Y1 = Pnt2.Y - Pnt.Y
+            Panel1.AutoScrollPosition = New Point(-(Pnt3.X + X1), -(Pnt3.Y + Y1))
+        End If
+    End Sub
+
     Private Sub ImgPhoto_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ImgPhoto.MouseUp
         If bflag Then
             bflag = False

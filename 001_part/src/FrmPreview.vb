@@ -286,6 +286,179 @@ Public Class FrmPreview
 
     End Sub
 
+    Private Sub Zoom()
+        ViewStep(Panel1, ImgPhoto, ImgDraw, ViewZ, 1, Pnt3, btnZoom, btnSmall, btnFit)
+    End Sub
+
+    Private Sub Small()
+        ViewStep(Panel1, ImgPhoto, ImgDraw, ViewZ, -1, Pnt3, btnZoom, btnSmall, btnFit)
+    End Sub
+
+    Private Sub btnFit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ViewStep(Panel1, ImgPhoto, ImgDraw, ViewZ, 0, Pnt3, btnZoom, btnSmall, btnFit)
+    End Sub
+
+    Private Sub Panel1_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs)
+        Pnt3 = Panel1.AutoScrollPosition
+    End Sub
+
+    ''' <summary>
+    ''' Maps a point on ImgDraw to an overlay pixel. The view shows the 1584x1188 frame at ImgDraw's
+    ''' width, and the overlay sits in that frame at PlusX/PlusY, scaled by DrawFit.
+    ''' </summary>
+    Private Function DrawPoint(ByVal V As Point) As Point
+        Dim F As Single = 1584 / ImgDraw.Width
+        Return New Point((V.X * F - PlusX) * DrawFit, (V.Y * F - PlusY) * DrawFit)
+    End Function
+
+    ''' <summary>
+    ''' Draws the shape of tool ButtonNo from DPnt1 to DPnt2; for the crop tools, the dashed frame.
+    ''' </summary>
+    Private Sub DrawShape(ByVal gr As Graphics)
+        Dim R As Rectangle = Rectangle.FromLTRB(Math.Min(DPnt1.X, DPnt2.X), Math.Min(DPnt1.Y, DPnt2.Y), Math.Max(DPnt1.X, DPnt2.X), Math.Max(DPnt1.Y, DPnt2.Y))
+        If rdbSmON.Checked = True Then gr.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
+        Select Case ButtonNo
+            Case 2
+                gr.DrawLine(MyPen, DPnt1, DPnt2)
+            Case 3
+                gr.DrawRectangle(MyPen, R)
+            Case 4
+                gr.DrawEllipse(MyPen, R)
+            Case 5
+                ' The line stops at the base of a filled head 10 plus 3 pen widths long.
+                Dim A As Double = Math.Atan2(DPnt2.Y - DPnt1.Y, DPnt2.X - DPnt1.X)
+                Dim L As Single = 10 + MyPen.Width * 3
+                gr.DrawLine(MyPen, DPnt1.X, DPnt1.Y, CSng(DPnt2.X - L * 0.8 * Math.Cos(A)), CSng(DPnt2.Y - L * 0.8 * Math.Sin(A)))
+                gr.FillPolygon(MyPen2, New PointF() {DPnt2, New PointF(DPnt2.X - L * Math.Cos(A - 0.45), DPnt2.Y - L * Math.Sin(A - 0.45)), New PointF(DPnt2.X - L * Math.Cos(A + 0.45), DPnt2.Y - L * Math.Sin(A + 0.45))})
+            Case 9
+                gr.FillRectangle(MyPen2, R)
+            Case 10
+                gr.FillEllipse(MyPen2, R)
+            Case 12, 13
+                Dim P As New Pen(Color.Red, 3)
+                P.DashStyle = Drawing2D.DashStyle.Dash
+                gr.DrawRectangle(P, R)
+                P.Dispose()
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' Mouse input of the view; ImgDraw's events come here. DPnt1 and DPnt2 are the ends of a drag
+    ''' in overlay pixels. While a shape or crop frame is dragged, the drawing sits in
+    ''' ImgDraw.BackgroundImage and ImgDraw.Image holds only the preview, as during text input.
+    ''' bmpTemp takes the drawing before each stroke for btnUndo.
+    ''' </summary>
+    Private Sub ImgPhoto_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If ButtonNo = 1 Then
+            ' The hand tool scrolls the view by the cursor's screen movement, as in FrmPhotoEdit.
+            Pnt = Cursor.Position
+            Pnt2 = Pnt
+            bflag = True
+            ImgPhoto.Cursor = Cursors.Hand
+            Exit Sub
+        End If
+
+        DPnt1 = DrawPoint(e.Location)
+        DPnt2 = DPnt1
+
+        Select Case ButtonNo
+            Case 7
+                ' The first click opens DrawPanel; a further click moves the text.
+                If Tflag = False Then
+                    bmpTemp = New Bitmap(bmp)
+                    ImgDraw.BackgroundImage = bmp
+                    ImgDraw.Image = New Bitmap(bmp.Width, bmp.Height)
+                    gbTextDraw.Text = "文字入力："
+                    lblFilePath.Visible = False
+                    DrawPanel.Visible = True
+                    Tflag = True
+                    txtDraw.Focus()
+                End If
+                DrawTextRef()
+            Case 11
+                ' The colour is taken from the drawing where it is painted, otherwise from the
+                ' photo. The eraser's key colour is kept free as in the colour dialog.
+                If New Rectangle(0, 0, bmp.Width, bmp.Height).Contains(DPnt1) Then
+                    Dim C As Color = bmp.GetPixel(DPnt1.X, DPnt1.Y)
+                    If C.A = 0 Then C = bmpMain.GetPixel(DPnt1.X * bmpMain.Width \ bmp.Width, DPnt1.Y * bmpMain.Height \ bmp.Height)
+                    If C.R = 255 And C.G = 255 And C.B = 250 Then C = Color.FromArgb(255, 255, 251)
+                    ColorBox.BackColor = Color.FromArgb(C.R, C.G, C.B)
+                    MyPen.Color = ColorBox.BackColor
+                    MyPen2.Color = ColorBox.BackColor
+                End If
+            Case Else
+                bmpTemp = New Bitmap(bmp)
+                bflag = True
+                If ButtonNo <> 6 And ButtonNo <> 8 Then
+                    ImgDraw.BackgroundImage = bmp
+                    ImgDraw.Image = New Bitmap(bmp.Width, bmp.Height)
+                End If
+        End Select
+    End Sub
+
+    Private Sub ImgPhoto_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If bflag = False Then Exit Sub
+
+        If ButtonNo = 1 Then
+            Pnt2 = Cursor.Position
+            X1 = Pnt2.X - Pnt.X
+            Y1 = Pnt2.Y - Pnt.Y
+            Panel1.AutoScrollPosition = New Point(-(Pnt3.X + X1), -(Pnt3.Y + Y1))
+            Exit Sub
+        End If
+
+        Dim P As Point = DrawPoint(e.Location)
+
+        If ButtonNo = 6 Or ButtonNo = 8 Then
+            ' Freehand and eraser draw straight into the drawing. The eraser paints the key colour
+            ' 255,255,250 without smoothing, and MouseUp makes that colour transparent.
+            Dim Pn As New Pen(If(ButtonNo = 8, Color.FromArgb(255, 255, 250), MyPen.Color), MyPen.Width)
+            Pn.StartCap = Drawing2D.LineCap.Round
+            Pn.EndCap = Drawing2D.LineCap.Round
+            g = Graphics.FromImage(bmp)
+            If ButtonNo = 6 And rdbSmON.Checked = True Then g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
+            g.DrawLine(Pn, DPnt2, P)
+            g.Dispose()
+            Pn.Dispose()
+            DPnt2 = P
+        Else
+            ' The fixed-ratio crop keeps the frame's height at TCut times its width.
+            If ButtonNo = 13 Then P.Y = DPnt1.Y + Math.Sign(P.Y - DPnt1.Y + 0.5) * Math.Abs(P.X - DPnt1.X) * TCut
+            DPnt2 = P
+            g = Graphics.FromImage(ImgDraw.Image)
+            g.Clear(Color.Transparent)
+            DrawShape(g)
+            g.Dispose()
+        End If
+        ImgDraw.Refresh()
+    End Sub
+
+    Private Sub ImgPhoto_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If bflag = False Then Exit Sub
+        bflag = False
+
+        Select Case ButtonNo
+            Case 1
+                ' The offset the drag left, as FrmPhotoEdit's ImgPhoto_MouseUp keeps it.
+                Pnt3 = Panel1.AutoScrollPosition
+                ImgPhoto.Cursor = Cursors.Default
+            Case 6
+            Case 8
+                bmp.MakeTransparent(Color.FromArgb(255, 255, 250))
+            Case 12, 13
+                Triming()
+            Case Else
+                g = Graphics.FromImage(bmp)
+                DrawShape(g)
+                g.Dispose()
+                Dim Old As Image = ImgDraw.Image
+                ImgDraw.Image = bmp
+                ImgDraw.BackgroundImage = Nothing
+                Old.Dispose()
+        End Select
+        ImgDraw.Refresh()
+    End Sub
+
     Private Sub Triming()
 
 
