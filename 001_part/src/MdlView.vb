@@ -19,7 +19,7 @@ Module MdlView
         Dim C As New Point((W - Pnl.AutoScrollPosition.X) * Z \ ViewZ - W, (H - Pnl.AutoScrollPosition.Y) * Z \ ViewZ - H)
 
         Pnl.AutoScrollPosition = New Point(0, 0)
-        Img.Size = New Size(Img.Width \ ViewZ * Z, Img.Height \ ViewZ * Z)
+        Img.Size = New Size(Img.Width * Z \ ViewZ, Img.Height * Z \ ViewZ)
         If Over IsNot Nothing Then Over.Size = Img.Size
         Pnl.AutoScrollPosition = C
         Pnt3 = Pnl.AutoScrollPosition
