@@ -999,13 +999,19 @@ Public Class FrmPreview
                     ' The drawing is saved into bmpTemp before it is wiped, as in btnClear.
                     bmpTemp = New Bitmap(ImgDraw.Image)
 
+                    ' The view-to-overlay mapping is set for the new overlay, as in Mame mode.
                     Dim sw As Single = bmpMain.Height / bmpMain.Width
+                    DrawFit = 1
                     If sw <= 0.75 Then
                         Dim MyHeight As Short = 1584 * sw
                         bmp = New Bitmap(1584, MyHeight)
+                        PlusX = 0
+                        PlusY = (1188 - MyHeight) / 2
                     Else
                         Dim MyWidth As Short = 1188 / sw
                         bmp = New Bitmap(MyWidth, 1188)
+                        PlusX = (1584 - MyWidth) / 2
+                        PlusY = 0
                     End If
 
                     ImgDraw.Image = bmp
