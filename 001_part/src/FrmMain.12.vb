@@ -48,11 +48,17 @@ Partial Public Class FrmMain
             Else
                 PathName = .FileName
             End If
+        End With
+        FileOpenPath()
+    End Sub
 
+    ''' <summary>
+    ''' Opens the album at PathName; after FileOpen_Sub's dialog, the start menu or the command line.
+    ''' </summary>
+    Private Sub FileOpenPath()
             ' The form stays disabled until a later path re-enables it. Every exit after this
             ' point must set Enabled back to True.
             Me.Enabled = False
-        End With
 
         ' Data from a previously opened file is removed. A folder that cannot be deleted is
         ' ignored, and loading continues.

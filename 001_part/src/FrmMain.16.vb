@@ -524,7 +524,13 @@ Partial Public Class FrmMain
         Cxl = False
         Dim FrmObj As New FrmMainMenu()
         FrmObj.ShowDialog()
-        If Cxl = False Then
+        If Cxl = False Then NewFileReady()
+    End Sub
+
+    ''' <summary>
+    ''' Readies a new album in the mode chosen on the menu; after Mnu_NewFile's menu and at start.
+    ''' </summary>
+    Private Sub NewFileReady()
             ' Marks the new album as never saved, so the next FileUpdate asks for a format and
             ' name.
             PathName = "（無題）"
@@ -536,7 +542,6 @@ Partial Public Class FrmMain
                 TabMain.SelectedIndex = 0
                 MainTab1.Text = "写真帳管理"
             End If
-        End If
     End Sub
 
     Private Sub Mnu_Open_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mnu_Open.Click

@@ -196,6 +196,8 @@ Partial Public Class FrmMain
         Dim ffAry As System.Drawing.FontFamily() = insFont.Families
         Dim ff As System.Drawing.FontFamily
         'フォント登録
+        ' The list is filled once; NewFile runs again for each new or opened album.
+        If cmbFont.Items.Count = 0 Then
         For Each ff In ffAry
             ' Only families that support Regular are listed, because creating a regular font from
             ' any other family throws.
@@ -203,6 +205,7 @@ Partial Public Class FrmMain
                 cmbFont.Items.Add(ff.Name)
             End If
         Next
+        End If
 
         'フォントを指定
         RTxtPhotoTitleR1.Font = New Font(D_TitleF, 12)
@@ -379,6 +382,13 @@ Partial Public Class FrmMain
         '表示フォーム表示
         Dim FrmSetup As New FrmSetup
         FrmSetup.ShowDialog()
+        SetupReflesh()
+    End Sub
+
+    ''' <summary>
+    ''' Shows the settings on screen; called after the settings dialog and at start.
+    ''' </summary>
+    Private Sub SetupReflesh()
         ' After the settings dialog, only empty fields take the new defaults, so text the user
         ' typed is kept. The labels are always refreshed.
         If TxtCoName.Text = "" Then
