@@ -20,6 +20,8 @@ Partial Public Class FrmMain
         Next
 
         SetupReflesh()
+        ' The designer's and SetupReflesh's text changes mark the album changed; nothing is yet.
+        ChangeTag = ""
         NewFile()
 
         If My.Application.CommandLineArgs.Count > 0 Then
