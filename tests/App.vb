@@ -10,6 +10,8 @@ Imports Main = サクサク_工事写真メーカー７
 Public Module App
 
     Public Frm As Main.FrmMain
+    ''' <summary>The texts of the message boxes the start showed.</summary>
+    Public ReadOnly Notices As New List(Of String)
 
     ''' <summary>Starts the program once for the test run and picks 工事写真 mode in its menu.</summary>
     Public Sub Start()
@@ -19,35 +21,57 @@ Public Module App
         t.IsBackground = True
         t.Start()
         ' The trial notice asks whether to enter a key now: a new user answers No.
-        Press(Find(Function(f) f.GetType().Name = "MessageBoxForm"), "No")
+        Notices.Add(Answer("No"))
+        ' A new user has no setup.ini: it is written and the file types are registered by the
+        ' second program, which says so in a message box of its own.
+        Notices.Add(Answer("OK"))
+        Assert.True(AnswerWindow(MainTitle), "no message from the registration program")
         Dim menu As Form = Find(Function(f) TypeOf f Is Main.FrmMainMenu)
         Ui(Sub() CType(menu, Main.FrmMainMenu).rbNormal.Checked = True)
         Press(menu, "実行")
-        Frm = CType(Find(Function(f) TypeOf f Is Main.FrmMain AndAlso f.Visible), Main.FrmMain)
+        Gone(menu)
+        Frm = CType(Find(Function(f) TypeOf f Is Main.FrmMain), Main.FrmMain)
+        ' A call on the window's thread runs once its Load has ended.
+        Ui(Sub() Frm.Refresh())
     End Sub
 
     ''' <summary>Waits for an open form that matches.</summary>
     Public Function Find(ByVal match As Func(Of Form, Boolean), Optional ByVal seconds As Integer = 30) As Form
         Dim until As Date = Now.AddSeconds(seconds)
         Do While Now < until
-            Try
-                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                    If match(f) Then Return f
-                Next
-            Catch ex As InvalidOperationException
-            End Try
+            For Each f As Form In OpenForms()
+                If match(f) Then Return f
+            Next
             Threading.Thread.Sleep(200)
         Loop
-        Throw New TimeoutException("no such form")
+        Throw New TimeoutException("no such form among: " & String.Join(", ", OpenForms().Select(Function(f) f.GetType().Name & " " & f.Text)))
     End Function
 
-    ''' <summary>The open message box's text, then presses its button.</summary>
+    Private Function OpenForms() As Form()
+        Try
+            Return Application.OpenForms.Cast(Of Form)().ToArray()
+        Catch ex As InvalidOperationException
+            Return New Form() {}
+        End Try
+    End Function
+
+    ''' <summary>The text of the open message box that has this button; presses it and waits until the box is gone.</summary>
     Public Function Answer(ByVal button As String) As String
-        Dim box As Form = Find(Function(f) f.GetType().Name = "MessageBoxForm")
-        Dim text As String = Ui(Function() String.Join(" ", Controls(box).Select(Function(c) c.Text)))
+        Dim box As Form = Find(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso Ui(Function() Controls(f).Any(Function(c) c.Text.Replace("&", "").StartsWith(button))))
+        Dim text As String = CStr(box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box))
         Press(box, button)
+        Gone(box)
         Return text
     End Function
+
+    ''' <summary>Waits until the form is closed.</summary>
+    Public Sub Gone(ByVal f As Form, Optional ByVal seconds As Integer = 30)
+        Dim until As Date = Now.AddSeconds(seconds)
+        Do While OpenForms().Contains(f)
+            If Now > until Then Throw New TimeoutException(f.Text & " is still open")
+            Threading.Thread.Sleep(200)
+        Loop
+    End Sub
 
     ''' <summary>Every control on the form, nested ones included.</summary>
     Public Function Controls(ByVal parent As Control) As IEnumerable(Of Control)
@@ -59,18 +83,18 @@ Public Module App
         Return all
     End Function
 
-    ''' <summary>Clicks the button whose text (without its access key) is given, as a user would.</summary>
+    ''' <summary>Clicks the button whose text (without its access key) starts so, as a user would.</summary>
     Public Sub Press(ByVal f As Form, ByVal text As String)
-        Dim b As ButtonBase = Ui(Function() Controls(f).OfType(Of ButtonBase)().First(Function(c) c.Text.Replace("&", "").StartsWith(text)))
-        f.BeginInvoke(New Action(AddressOf b.PerformClick))
+        Dim b As Object = Ui(Function() Controls(f).OfType(Of ButtonBase)().First(Function(c) c.Text.Replace("&", "").StartsWith(text)))
+        f.BeginInvoke(New Action(Sub() b.PerformClick()))
     End Sub
 
     Public Function Ui(Of T)(ByVal fn As Func(Of T)) As T
-        Return CType(Frm0().Invoke(fn), T)
+        Return CType(UiForm().Invoke(fn), T)
     End Function
 
     Public Sub Ui(ByVal a As Action)
-        Frm0().Invoke(a)
+        UiForm().Invoke(a)
     End Sub
 
     ''' <summary>Starts a step that opens a dialog, without waiting for it.</summary>
@@ -90,8 +114,9 @@ Public Module App
         Post(Sub() m.Invoke(Frm, args))
     End Sub
 
-    Private Function Frm0() As Form
+    ''' <summary>All the program's forms live on its one thread; any open one takes calls for it.</summary>
+    Private Function UiForm() As Form
         If Frm IsNot Nothing Then Return Frm
-        Return Application.OpenForms.Cast(Of Form)().First()
+        Return OpenForms().First(Function(f) f.IsHandleCreated)
     End Function
 End Module

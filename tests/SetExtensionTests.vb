@@ -10,8 +10,8 @@ Public Class SetExtensionTests
     <Fact>
     Public Sub RegistersBothTypesWithTheMainProgramAndItsIcon()
         Dim home As String = NewHome()
-        Using p As Process = Start(SetExe, home)
-            Assert.True(Answer(MainTitle), "no success message")
+        Using p As Process = Launch(SetExe, home)
+            Assert.True(AnswerWindow(MainTitle), "no success message")
             Assert.True(p.WaitForExit(30000))
         End Using
         Assert.Contains("wpf_file", RegValue(home, ".wpf"))
@@ -29,8 +29,8 @@ Public Class SetExtensionTests
         Dim home As String = NewHome()
         ' A file where the registry folder should be makes every key write fail.
         File.WriteAllText(Path.Combine(home, "registry"), "")
-        Using p As Process = Start(SetExe, home)
-            Assert.True(Answer(MainTitle & "関連付け"), "no permission message")
+        Using p As Process = Launch(SetExe, home)
+            Assert.True(AnswerWindow(MainTitle & "関連付け"), "no permission message")
             Assert.True(p.WaitForExit(30000))
         End Using
         Assert.Null(RegValue(home, ".wpf"))

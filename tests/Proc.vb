@@ -2,9 +2,9 @@
 ''' Runs the programs as a user would, under the X display the tests run in: starts them with a
 ''' private home folder, and answers their message boxes and dialogs with xdotool.
 ''' </summary>
-Public Module Ui
+Public Module Proc
 
-    Public ReadOnly BuildDir As String = Path.GetDirectoryName(GetType(Ui).Assembly.Location)
+    Public ReadOnly BuildDir As String = Path.GetDirectoryName(GetType(Proc).Assembly.Location)
     Public Const MainTitle As String = "サクサク！工事写真メーカー７"
     Public ReadOnly MainExe As String = Path.Combine(BuildDir, MainTitle & ".exe")
     Public ReadOnly SetExe As String = Path.Combine(BuildDir, MainTitle & "関連付け.exe")
@@ -16,7 +16,7 @@ Public Module Ui
         Return h
     End Function
 
-    Public Function Start(ByVal exe As String, ByVal home As String, ParamArray args() As String) As Process
+    Public Function Launch(ByVal exe As String, ByVal home As String, ParamArray args() As String) As Process
         Dim psi As New ProcessStartInfo("mono", """" & exe & """ " & String.Join(" ", args.Select(Function(a) """" & a & """")))
         psi.UseShellExecute = False
         psi.EnvironmentVariables("HOME") = home
@@ -54,7 +54,7 @@ Public Module Ui
     End Function
 
     ''' <summary>Waits for the window and presses keys in it (a message box's default button is Return).</summary>
-    Public Function Answer(ByVal title As String, Optional ByVal keys As String = "Return", Optional ByVal seconds As Integer = 30) As Boolean
+    Public Function AnswerWindow(ByVal title As String, Optional ByVal keys As String = "Return", Optional ByVal seconds As Integer = 30) As Boolean
         Dim id As String = WaitWindow(title, seconds)
         If id = "" Then Return False
         Threading.Thread.Sleep(500)
