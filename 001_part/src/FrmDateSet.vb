@@ -17,7 +17,7 @@ Public Class FrmDateSet
 
     Private Sub btnExif_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExif.Click
 
-        Dim bmp As New System.Drawing.Bitmap(FilePath(Btn_No, Page))  '画像ファイル入力
+        Dim bmp As New System.Drawing.Bitmap(IoPath(FilePath(Btn_No, Page)))  '画像ファイル入力
 
         Dim Exif_Date As Date
         Dim Exif_Flag As Short = 0

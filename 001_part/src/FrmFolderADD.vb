@@ -1889,7 +1889,7 @@ Public Class FrmFolderADD
             PrintLine(NewNo, "")
 
             '撮影日を取得する
-            Bmp = New System.Drawing.Bitmap(PreviewPath)
+            Bmp = New System.Drawing.Bitmap(IoPath(PreviewPath))
             ShotDate = New DateTime(2001, 1, 1)
             For Each Prop As PropertyItem In Bmp.PropertyItems
                 If Prop.Id = 36867 And Prop.Type = 2 Then

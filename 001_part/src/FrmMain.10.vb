@@ -82,16 +82,16 @@ Partial Public Class FrmMain
 				
 				For FileNo = 0 To 2
                     If FilePath(FileNo, PageNo) <> "" Then
-						tmpImg(FileNo) = New System.Drawing.Bitmap(FilePath(FileNo, PageNo))
-						tmpImg(FileNo).Save(EnvPath & "\TempOPT\imageP" & CStr(PageNo) & "-" & CStr(FileNo + 1) & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+						tmpImg(FileNo) = New System.Drawing.Bitmap(IoPath(FilePath(FileNo, PageNo)))
+						tmpImg(FileNo).Save(IoPath(EnvPath & "\TempOPT\imageP" & CStr(PageNo) & "-" & CStr(FileNo + 1) & ".jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
 						
 						' A Bitmap loaded from a file keeps that file locked until it is disposed,
 						' so each one is disposed right after saving.
 						tmpImg(FileNo).Dispose()
 					End If
                     If MamePath(FileNo, PageNo) <> "" Then
-                        tmpImg(FileNo) = New System.Drawing.Bitmap(MamePath(FileNo, PageNo))
-                        tmpImg(FileNo).Save(EnvPath & "\TempOPT\imageM" & CStr(PageNo) & "-" & CStr(FileNo + 1) & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                        tmpImg(FileNo) = New System.Drawing.Bitmap(IoPath(MamePath(FileNo, PageNo)))
+                        tmpImg(FileNo).Save(IoPath(EnvPath & "\TempOPT\imageM" & CStr(PageNo) & "-" & CStr(FileNo + 1) & ".jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
 
                         tmpImg(FileNo).Dispose()
 					End If

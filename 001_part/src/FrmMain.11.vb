@@ -77,26 +77,26 @@ Partial Public Class FrmMain
                 If DN = " 【工事写真モード】" Then
 
                     If FilePath(i, j) <> "" Then
-                        tmpImage = New System.Drawing.Bitmap(FilePath(i, j))
+                        tmpImage = New System.Drawing.Bitmap(IoPath(FilePath(i, j)))
                         ' The width is fixed at 1200 pixels and the height keeps the aspect ratio,
                         ' so 4000×3000 becomes 1200×900.
                         jpgImage = New System.Drawing.Bitmap(tmpImage, 1200, CInt(1200 / (tmpImage.Width / tmpImage.Height)))
                         ' Disposing the loaded bitmap releases its lock on the source file.
                         tmpImage.Dispose()
                         tmpImg(i) = jpgImage
-                        jpgImage.Save(EnvPath & "\Temp\imageP" & j & "-" & CStr(i + 1) & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                        jpgImage.Save(IoPath(EnvPath & "\Temp\imageP" & j & "-" & CStr(i + 1) & ".jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
                         Call tmpImg(i).Dispose()
                         FilePath(i, j) = EnvPath & "\Temp\imageP" & j & "-" & CStr(i + 1) & ".jpg"
                     End If
                 End If
                 If MamePath(i, j) <> "" Then
-                    tmpImage = New System.Drawing.Bitmap(MamePath(i, j))
+                    tmpImage = New System.Drawing.Bitmap(IoPath(MamePath(i, j)))
                     ' Small figures are made 960 pixels wide, so 1600×1200 becomes 960×720. Unlike
                     ' photos, they are resized in every mode.
                     jpgImage = New System.Drawing.Bitmap(tmpImage, 960, CInt(960 / (tmpImage.Width / tmpImage.Height)))
                     tmpImage.Dispose()
                     tmpImg(i) = jpgImage
-                    jpgImage.Save(EnvPath & "\Temp\imageM" & j & "-" & CStr(i + 1) & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                    jpgImage.Save(IoPath(EnvPath & "\Temp\imageM" & j & "-" & CStr(i + 1) & ".jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
                     Call tmpImg(i).Dispose()
                     MamePath(i, j) = EnvPath & "\Temp\imageM" & j & "-" & CStr(i + 1) & ".jpg"
                 End If

@@ -431,7 +431,7 @@ Partial Public Class FrmMain
                             g.DrawImage(SImg, 0, 0, Dkeep, GraphicsUnit.Pixel)
 
                             ' The cropped overlay overwrites the drawing file in place as PNG.
-                            bmpTemp.Save(DrawPath(Btn_No, Page), System.Drawing.Imaging.ImageFormat.Png)
+                            bmpTemp.Save(IoPath(DrawPath(Btn_No, Page)), System.Drawing.Imaging.ImageFormat.Png)
 
                         End If
                     End If

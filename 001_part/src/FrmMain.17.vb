@@ -703,7 +703,7 @@ Partial Public Class FrmMain
                                     ' getInstance must run before the next Save overwrites it,
                                     ' which is why the Save/getInstance/add steps always stay
                                     ' together.
-                                    tmpImg(PhotoNo).Save(EnvPath & "\temp.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                                    tmpImg(PhotoNo).Save(IoPath(EnvPath & "\temp.jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
                                     PdfPhoto = com.lowagie.text.Image.getInstance(EnvPath & "\temp.jpg")
                                     PdfPhoto.scaleAbsolute(PrtObjY, PrtObjX)
                                     ' This centres the image in the 333×250 frame drawn at x
@@ -745,7 +745,7 @@ Partial Public Class FrmMain
                                         Else
                                             PrtObjY = 245 * LayPicR : PrtObjX = 245
                                         End If
-                                        SyaP.Save(EnvPath & "\temp.jpg", System.Drawing.Imaging.ImageFormat.Png)
+                                        SyaP.Save(IoPath(EnvPath & "\temp.jpg"), System.Drawing.Imaging.ImageFormat.Png)
                                         PdfPhoto = com.lowagie.text.Image.getInstance(EnvPath & "\temp.jpg")
                                         PdfPhoto.scaleAbsolute(PrtObjY, PrtObjX)
                                         PdfPhoto.setAbsolutePosition(205.5 - (PrtObjY / 2) + Xx, RowY + 125 - (PrtObjX / 2))
@@ -777,7 +777,7 @@ Partial Public Class FrmMain
                                     If D_PhotoLine <> 0 Then PdfLine.rectangle(416 + Xx, RowY, 124, 94)
                                 End If
                                 If MamePath(PhotoNo, PrtPage) <> "" And Mamezu(PhotoNo, PrtPage) = 1 Then
-                                    LT5 = New Bitmap(MamePath(PhotoNo, PrtPage))
+                                    LT5 = New Bitmap(IoPath(MamePath(PhotoNo, PrtPage)))
                                     ' The reference drawing is resampled to half of PrintImgQ,
                                     ' since its box is much smaller than a photo frame.
                                     tmpImg(PhotoNo) = New Bitmap(LT5, (PrintImgQ / 2), PrintImgQ / 2 / (LT5.Width / LT5.Height))
@@ -798,7 +798,7 @@ Partial Public Class FrmMain
                                         PrtObjY = 121 : PrtObjX = 121 / LayPicR
                                     Else : PrtObjY = 90 * LayPicR : PrtObjX = 90
                                     End If
-                                    tmpImg(PhotoNo).Save(EnvPath & "\temp.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                                    tmpImg(PhotoNo).Save(IoPath(EnvPath & "\temp.jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
                                     PdfPhoto = com.lowagie.text.Image.getInstance(EnvPath & "\temp.jpg")
                                     PdfPhoto.scaleAbsolute(PrtObjY, PrtObjX)
                                     PdfPhoto.setAbsolutePosition(478 - (PrtObjY / 2) + Xx, RowY + 47 - (PrtObjX / 2))
@@ -848,7 +848,7 @@ Partial Public Class FrmMain
                                         PrtObjY = 329 * LayPicR : PrtObjX = 329
                                     End If
 
-                                    tmpImg(PhotoNo).Save(EnvPath & "\temp.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                                    tmpImg(PhotoNo).Save(IoPath(EnvPath & "\temp.jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
                                     PdfPhoto = com.lowagie.text.Image.getInstance(EnvPath & "\temp.jpg")
                                     PdfPhoto.scaleAbsolute(PrtObjY, PrtObjX)
                                     ' 207 is the frame's centre x (82 + 125), and RowY + 167
@@ -883,7 +883,7 @@ Partial Public Class FrmMain
                                         Else
                                             PrtObjY = 329 * LayPicR : PrtObjX = 329
                                         End If
-                                        SekoP.Save(EnvPath & "\temp.jpg", System.Drawing.Imaging.ImageFormat.Png)
+                                        SekoP.Save(IoPath(EnvPath & "\temp.jpg"), System.Drawing.Imaging.ImageFormat.Png)
                                         PdfPhoto = com.lowagie.text.Image.getInstance(EnvPath & "\temp.jpg")
                                         PdfPhoto.scaleAbsolute(PrtObjY, PrtObjX)
                                         PdfPhoto.setAbsolutePosition(207 - (PrtObjY / 2) + Xx, RowY + 167 - (PrtObjX / 2))
@@ -921,7 +921,7 @@ Partial Public Class FrmMain
                                 End If
 
                                 If MamePath(PhotoNo, PrtPage) <> "" And Mamezu(PhotoNo, PrtPage) = 1 Then
-                                    LT4 = New Bitmap(MamePath(PhotoNo, PrtPage))
+                                    LT4 = New Bitmap(IoPath(MamePath(PhotoNo, PrtPage)))
                                     tmpImg(PhotoNo) = New Bitmap(LT4, PrintImgQ / 2, PrintImgQ / 2 / (LT4.Width / LT4.Height))
                                     LT4.Dispose()
                                     Select Case MameTurn(PhotoNo, PrtPage)
@@ -935,7 +935,7 @@ Partial Public Class FrmMain
                                         PrtObjY = 121 : PrtObjX = 121 / LayPicR
                                     Else : PrtObjY = 90 * LayPicR : PrtObjX = 90
                                     End If
-                                    tmpImg(PhotoNo).Save(EnvPath & "\temp.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                                    tmpImg(PhotoNo).Save(IoPath(EnvPath & "\temp.jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
                                     PdfPhoto = com.lowagie.text.Image.getInstance(EnvPath & "\temp.jpg")
                                     PdfPhoto.scaleAbsolute(PrtObjY, PrtObjX)
                                     PdfPhoto.setAbsolutePosition(478 - (PrtObjY / 2) + Xx, RowY + 100 - (PrtObjX / 2))
@@ -1064,7 +1064,7 @@ Partial Public Class FrmMain
                                 Else
                                     PrtObjY = 245 * LayPicR : PrtObjX = 245
                                 End If
-                                tmpImg(0).Save(EnvPath & "\temp.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                                tmpImg(0).Save(IoPath(EnvPath & "\temp.jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
                                 PdfPhoto = com.lowagie.text.Image.getInstance(EnvPath & "\temp.jpg")
                                 PdfPhoto.scaleAbsolute(PrtObjY, PrtObjX)
                                 PdfPhoto.setAbsolutePosition(205.5 - (PrtObjY / 2) + Xx, 672 - (PrtObjX / 2))
@@ -1080,7 +1080,7 @@ Partial Public Class FrmMain
                                     Else
                                         PrtObjY = 245 * LayPicR : PrtObjX = 245
                                     End If
-                                    PicP.Save(EnvPath & "\temp.jpg", System.Drawing.Imaging.ImageFormat.Png)
+                                    PicP.Save(IoPath(EnvPath & "\temp.jpg"), System.Drawing.Imaging.ImageFormat.Png)
                                     PdfPhoto = com.lowagie.text.Image.getInstance(EnvPath & "\temp.jpg")
                                     PdfPhoto.scaleAbsolute(PrtObjY, PrtObjX)
                                     PdfPhoto.setAbsolutePosition(205.5 - (PrtObjY / 2) + Xx, 672 - (PrtObjX / 2))
@@ -1113,7 +1113,7 @@ Partial Public Class FrmMain
                                 Else
                                     PrtObjY = 329 * LayPicR : PrtObjX = 329
                                 End If
-                                tmpImg(1).Save(EnvPath & "\temp.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                                tmpImg(1).Save(IoPath(EnvPath & "\temp.jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
                                 PdfPhoto = com.lowagie.text.Image.getInstance(EnvPath & "\temp.jpg")
                                 PdfPhoto.scaleAbsolute(PrtObjY, PrtObjX)
                                 PdfPhoto.setAbsolutePosition(207 - (PrtObjY / 2) + Xx, 252 - (PrtObjX / 2))
@@ -1129,7 +1129,7 @@ Partial Public Class FrmMain
                                     Else
                                         PrtObjY = 329 * LayPicR : PrtObjX = 329
                                     End If
-                                    KaisyaP.Save(EnvPath & "\temp.jpg", System.Drawing.Imaging.ImageFormat.Png)
+                                    KaisyaP.Save(IoPath(EnvPath & "\temp.jpg"), System.Drawing.Imaging.ImageFormat.Png)
                                     PdfPhoto = com.lowagie.text.Image.getInstance(EnvPath & "\temp.jpg")
                                     PdfPhoto.scaleAbsolute(PrtObjY, PrtObjX)
                                     PdfPhoto.setAbsolutePosition(207 - (PrtObjY / 2) + Xx, 252 - (PrtObjX / 2))
@@ -1218,7 +1218,7 @@ Partial Public Class FrmMain
                                 Xx = 0
                                 If PT_Change(PhotoNo, PrtPage) Then Xx = -354
                                 If MamePath(PhotoNo, PrtPage) <> "" And Mamezu(PhotoNo, PrtPage) = 1 Then
-                                    ManeP = New Bitmap(MamePath(PhotoNo, PrtPage))
+                                    ManeP = New Bitmap(IoPath(MamePath(PhotoNo, PrtPage)))
                                     tmpImg(PhotoNo) = New Bitmap(ManeP, PrintImgQ / 2, PrintImgQ / 2 / (ManeP.Width / ManeP.Height))
                                     ManeP.Dispose()
                                     Select Case MameTurn(PhotoNo, PrtPage)
@@ -1233,7 +1233,7 @@ Partial Public Class FrmMain
                                     Else
                                         PrtObjY = 90 * LayPicR : PrtObjX = 90
                                     End If
-                                    tmpImg(PhotoNo).Save(EnvPath & "\temp.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                                    tmpImg(PhotoNo).Save(IoPath(EnvPath & "\temp.jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
                                     PdfPhoto = com.lowagie.text.Image.getInstance(EnvPath & "\temp.jpg")
                                     PdfPhoto.scaleAbsolute(PrtObjY, PrtObjX)
                                     PdfPhoto.setAbsolutePosition(478 - (PrtObjY / 2) + Xx, RowY + 47 - (PrtObjX / 2))
@@ -1414,7 +1414,7 @@ Partial Public Class FrmMain
                                 Else
                                     PrtObjY = 245 * LayPicR : PrtObjX = 245
                                 End If
-                                tmpImg(1).Save(EnvPath & "\temp.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                                tmpImg(1).Save(IoPath(EnvPath & "\temp.jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
                                 PdfPhoto = com.lowagie.text.Image.getInstance(EnvPath & "\temp.jpg")
                                 PdfPhoto.scaleAbsolute(PrtObjY, PrtObjX)
                                 PdfPhoto.setAbsolutePosition(205.5 - (PrtObjY / 2) + Xx, 203 - (PrtObjX / 2))
@@ -1429,7 +1429,7 @@ Partial Public Class FrmMain
                                     Else
                                         PrtObjY = 245 * LayPicR : PrtObjX = 245
                                     End If
-                                    P9.Save(EnvPath & "\temp.jpg", System.Drawing.Imaging.ImageFormat.Png)
+                                    P9.Save(IoPath(EnvPath & "\temp.jpg"), System.Drawing.Imaging.ImageFormat.Png)
                                     PdfPhoto = com.lowagie.text.Image.getInstance(EnvPath & "\temp.jpg")
                                     PdfPhoto.scaleAbsolute(PrtObjY, PrtObjX)
                                     PdfPhoto.setAbsolutePosition(205.5 - (PrtObjY / 2) + Xx, 203 - (PrtObjX / 2))
@@ -1463,7 +1463,7 @@ Partial Public Class FrmMain
                                 Else
                                     PrtObjY = 329 * LayPicR : PrtObjX = 329
                                 End If
-                                tmpImg(0).Save(EnvPath & "\temp.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                                tmpImg(0).Save(IoPath(EnvPath & "\temp.jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
                                 PdfPhoto = com.lowagie.text.Image.getInstance(EnvPath & "\temp.jpg")
                                 PdfPhoto.scaleAbsolute(PrtObjY, PrtObjX)
                                 PdfPhoto.setAbsolutePosition(207 - (PrtObjY / 2) + Xx, 616 - (PrtObjX / 2))
@@ -1479,7 +1479,7 @@ Partial Public Class FrmMain
                                     Else
                                         PrtObjY = 329 * LayPicR : PrtObjX = 329
                                     End If
-                                    P8.Save(EnvPath & "\temp.jpg", System.Drawing.Imaging.ImageFormat.Png)
+                                    P8.Save(IoPath(EnvPath & "\temp.jpg"), System.Drawing.Imaging.ImageFormat.Png)
                                     PdfPhoto = com.lowagie.text.Image.getInstance(EnvPath & "\temp.jpg")
                                     PdfPhoto.scaleAbsolute(PrtObjY, PrtObjX)
                                     PdfPhoto.setAbsolutePosition(207 - (PrtObjY / 2) + Xx, 616 - (PrtObjX / 2))
@@ -1564,7 +1564,7 @@ Partial Public Class FrmMain
                                 Xx = 0
                                 If PT_Change(PhotoNo, PrtPage) Then Xx = -354
                                 If MamePath(PhotoNo, PrtPage) <> "" And Mamezu(PhotoNo, PrtPage) = 1 Then
-                                    Ma = New Bitmap(MamePath(PhotoNo, PrtPage))
+                                    Ma = New Bitmap(IoPath(MamePath(PhotoNo, PrtPage)))
                                     tmpImg(PhotoNo) = New Bitmap(Ma, PrintImgQ / 2, PrintImgQ / 2 / (Ma.Width / Ma.Height))
                                     Ma.Dispose()
                                     Select Case MameTurn(PhotoNo, PrtPage)
@@ -1579,7 +1579,7 @@ Partial Public Class FrmMain
                                     Else
                                         PrtObjY = 90 * LayPicR : PrtObjX = 90
                                     End If
-                                    tmpImg(PhotoNo).Save(EnvPath & "\temp.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                                    tmpImg(PhotoNo).Save(IoPath(EnvPath & "\temp.jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
                                     PdfPhoto = com.lowagie.text.Image.getInstance(EnvPath & "\temp.jpg")
                                     PdfPhoto.scaleAbsolute(PrtObjY, PrtObjX)
                                     PdfPhoto.setAbsolutePosition(478 - (PrtObjY / 2) + Xx, RowY + 47 - (PrtObjX / 2))

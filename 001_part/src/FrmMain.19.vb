@@ -74,7 +74,7 @@ Partial Public Class FrmMain
                         '写真＆描画
                         On Error GoTo Err_Renamed
                         If FilePath(PhotoCount, PrtPage) <> "" Then
-                            PhotoBitmap = New Bitmap(FilePath(PhotoCount, PrtPage))
+                            PhotoBitmap = New Bitmap(IoPath(FilePath(PhotoCount, PrtPage)))
                             ' Scales the photo to 200 * PrintImgQ pixels wide, keeping its aspect.
                             ' For example, PrintImgQ 2 and a 3000 by 2000 photo give 400 by about
                             ' 267.
@@ -112,7 +112,7 @@ Partial Public Class FrmMain
                             ' turned by PhotoTurn; it is fitted from its own aspect ratio with the
                             ' same box rules and drawn over the photo.
                             If DrawPath(PhotoCount, PrtPage) <> "" Then
-                                PhotoBitmap = New Bitmap(DrawPath(PhotoCount, PrtPage))
+                                PhotoBitmap = New Bitmap(IoPath(DrawPath(PhotoCount, PrtPage)))
                                 Ratio = (PhotoBitmap.Width / PhotoBitmap.Height)
                                 If Ratio >= 1.33 Then
                                     DrawWidth = 50
@@ -150,7 +150,7 @@ Partial Public Class FrmMain
                         '写真＆描画
                         On Error GoTo Err_Renamed
                         If FilePath(PhotoCount, PrtPage) <> "" Then
-                            PhotoBitmap = New Bitmap(FilePath(PhotoCount, PrtPage))
+                            PhotoBitmap = New Bitmap(IoPath(FilePath(PhotoCount, PrtPage)))
                             tmpImg(PhotoCount) = New Bitmap(PhotoBitmap, 200 * PrintImgQ, 200 * PrintImgQ / (PhotoBitmap.Width / PhotoBitmap.Height))
                             Select Case PhotoTurn(PhotoCount, PrtPage)
                                 Case 0
@@ -180,7 +180,7 @@ Partial Public Class FrmMain
                             e.Graphics.DrawImage(New Bitmap(tmpImg(PhotoCount)), CType(YPos + 8 + (18 - DrawWidth / 2), Single), CType(FramePos + 1 + (25 - DrawHeight / 2), Single), DrawWidth, DrawHeight)
 
                             If DrawPath(PhotoCount, PrtPage) <> "" Then
-                                PhotoBitmap = New Bitmap(DrawPath(PhotoCount, PrtPage))
+                                PhotoBitmap = New Bitmap(IoPath(DrawPath(PhotoCount, PrtPage)))
                                 Ratio = (PhotoBitmap.Width / PhotoBitmap.Height)
                                 If Ratio >= 0.75 Then
                                     DrawWidth = 36
@@ -216,7 +216,7 @@ Partial Public Class FrmMain
                     '写真＆描画
                     On Error GoTo Err_Renamed
                     If FilePath(PhotoCount, PrtPage) <> "" Then
-                        PhotoBitmap = New Bitmap(FilePath(PhotoCount, PrtPage))
+                        PhotoBitmap = New Bitmap(IoPath(FilePath(PhotoCount, PrtPage)))
                         tmpImg(PhotoCount) = New Bitmap(PhotoBitmap, 200 * PrintImgQ, 200 * PrintImgQ / (PhotoBitmap.Width / PhotoBitmap.Height))
                         Select Case PhotoTurn(PhotoCount, PrtPage)
                             Case 0
@@ -239,7 +239,7 @@ Partial Public Class FrmMain
                         e.Graphics.DrawImage(New Bitmap(tmpImg(PhotoCount)), CType(YPos + 1 + (25 - DrawWidth / 2), Single), CType(FramePos + 1 + (18 - DrawHeight / 2), Single), DrawWidth, DrawHeight)
 
                         If DrawPath(PhotoCount, PrtPage) <> "" Then
-                            PhotoBitmap = New Bitmap(DrawPath(PhotoCount, PrtPage))
+                            PhotoBitmap = New Bitmap(IoPath(DrawPath(PhotoCount, PrtPage)))
                             Ratio = (PhotoBitmap.Width / PhotoBitmap.Height)
                             If Ratio >= 1.33 Then
                                 DrawWidth = 50
@@ -269,7 +269,7 @@ Partial Public Class FrmMain
                     '写真＆描画
                     On Error GoTo Err_Renamed
                     If FilePath(PhotoCount, PrtPage) <> "" Then
-                        PhotoBitmap = New Bitmap(FilePath(PhotoCount, PrtPage))
+                        PhotoBitmap = New Bitmap(IoPath(FilePath(PhotoCount, PrtPage)))
                         tmpImg(PhotoCount) = New Bitmap(PhotoBitmap, 200 * PrintImgQ, 200 * PrintImgQ / (PhotoBitmap.Width / PhotoBitmap.Height))
                         Select Case PhotoTurn(PhotoCount, PrtPage)
                             Case 0
@@ -292,7 +292,7 @@ Partial Public Class FrmMain
                         e.Graphics.DrawImage(New Bitmap(tmpImg(PhotoCount)), CType(YPos + 8 + (18 - DrawWidth / 2), Single), CType(FramePos + 1 + (25 - DrawHeight / 2), Single), DrawWidth, DrawHeight)
 
                         If DrawPath(PhotoCount, PrtPage) <> "" Then
-                            PhotoBitmap = New Bitmap(DrawPath(PhotoCount, PrtPage))
+                            PhotoBitmap = New Bitmap(IoPath(DrawPath(PhotoCount, PrtPage)))
                             Ratio = (PhotoBitmap.Width / PhotoBitmap.Height)
                             If Ratio >= 0.75 Then
                                 DrawWidth = 36
@@ -324,7 +324,7 @@ Partial Public Class FrmMain
                     '写真＆描画
                     On Error GoTo Err_Renamed
                     If FilePath(PhotoCount, PrtPage) <> "" Then
-                        PhotoBitmap = New Bitmap(FilePath(PhotoCount, PrtPage))
+                        PhotoBitmap = New Bitmap(IoPath(FilePath(PhotoCount, PrtPage)))
                         tmpImg(PhotoCount) = New Bitmap(PhotoBitmap, 200 * PrintImgQ, 200 * PrintImgQ / (PhotoBitmap.Width / PhotoBitmap.Height))
                         Select Case PhotoTurn(PhotoCount, PrtPage)
                             Case 0
@@ -347,7 +347,7 @@ Partial Public Class FrmMain
                         e.Graphics.DrawImage(New Bitmap(tmpImg(PhotoCount)), CType(YPos + 8 + (18 - DrawWidth / 2), Single), CType(FramePos + 1 + (25 - DrawHeight / 2), Single), DrawWidth, DrawHeight)
 
                         If DrawPath(PhotoCount, PrtPage) <> "" Then
-                            PhotoBitmap = New Bitmap(DrawPath(PhotoCount, PrtPage))
+                            PhotoBitmap = New Bitmap(IoPath(DrawPath(PhotoCount, PrtPage)))
                             Ratio = (PhotoBitmap.Width / PhotoBitmap.Height)
                             If Ratio >= 0.75 Then
                                 DrawWidth = 36
@@ -374,7 +374,7 @@ Partial Public Class FrmMain
                     '写真＆描画
                     On Error GoTo Err_Renamed
                     If FilePath(PhotoCount, PrtPage) <> "" Then
-                        PhotoBitmap = New Bitmap(FilePath(PhotoCount, PrtPage))
+                        PhotoBitmap = New Bitmap(IoPath(FilePath(PhotoCount, PrtPage)))
                         tmpImg(PhotoCount) = New Bitmap(PhotoBitmap, 200 * PrintImgQ, 200 * PrintImgQ / (PhotoBitmap.Width / PhotoBitmap.Height))
                         Select Case PhotoTurn(PhotoCount, PrtPage)
                             Case 0
@@ -397,7 +397,7 @@ Partial Public Class FrmMain
                         e.Graphics.DrawImage(New Bitmap(tmpImg(PhotoCount)), CType(YPos + 1 + (25 - DrawWidth / 2), Single), CType(FramePos + 1 + (18 - DrawHeight / 2), Single), DrawWidth, DrawHeight)
 
                         If DrawPath(PhotoCount, PrtPage) <> "" Then
-                            PhotoBitmap = New Bitmap(DrawPath(PhotoCount, PrtPage))
+                            PhotoBitmap = New Bitmap(IoPath(DrawPath(PhotoCount, PrtPage)))
                             Ratio = (PhotoBitmap.Width / PhotoBitmap.Height)
                             If Ratio >= 1.33 Then
                                 DrawWidth = 50

@@ -282,7 +282,7 @@ Partial Public Class FrmMain
 
                         If FilePath(i, PrtPage) <> "" Then
                             Dim bFile As Bitmap
-                            bFile = New Bitmap(FilePath(i, PrtPage))
+                            bFile = New Bitmap(IoPath(FilePath(i, PrtPage)))
                             ' The photo is resampled to 400 × PrintImgQ pixels wide with its
                             ' aspect ratio kept. For example, a 4000 × 3000 source with PrintImgQ
                             ' 2 becomes 800 × 600. The source bitmap is released straight after.
@@ -319,7 +319,7 @@ Partial Public Class FrmMain
 
                             'お絵かき合成部分　*** 追加 ***
                             If DrawPath(i, PrtPage) <> "" Then
-                                bFile = New Bitmap(DrawPath(i, PrtPage))
+                                bFile = New Bitmap(IoPath(DrawPath(i, PrtPage)))
                                 TmpPH = bFile.Width / bFile.Height
                                 If TmpPH >= 1.33 Then
                                     p_x1 = 120
@@ -374,7 +374,7 @@ Partial Public Class FrmMain
                         '番号
                         If MamePath(i, PrtPage) <> "" And Mamezu(i, PrtPage) = 1 Then
                             Dim bFile As Bitmap
-                            bFile = New Bitmap(MamePath(i, PrtPage))
+                            bFile = New Bitmap(IoPath(MamePath(i, PrtPage)))
                             ' Reference images are resampled to 320 × PrintImgQ pixels wide,
                             ' smaller than photos, and reuse tmpImg for the same slot.
                             tmpImg(i) = New Bitmap(bFile, 320 * PrintImgQ, 320 * PrintImgQ / (bFile.Width / bFile.Height))
@@ -444,7 +444,7 @@ Partial Public Class FrmMain
 
                         If FilePath(i, PrtPage) <> "" Then
                             Dim bFile As Bitmap
-                            bFile = New Bitmap(FilePath(i, PrtPage))
+                            bFile = New Bitmap(IoPath(FilePath(i, PrtPage)))
                             tmpImg(i) = New Bitmap(bFile, 400 * PrintImgQ, 400 * PrintImgQ / (bFile.Width / bFile.Height))
 
                             '写真回転
@@ -477,7 +477,7 @@ Partial Public Class FrmMain
 
                             'お絵かき合成部分　*** 追加 ***
                             If DrawPath(i, PrtPage) <> "" Then
-                                bFile = New Bitmap(DrawPath(i, PrtPage))
+                                bFile = New Bitmap(IoPath(DrawPath(i, PrtPage)))
                                 TmpPH = bFile.Width / bFile.Height
                                 If TmpPH >= 0.75 Then
                                     p_x1 = 86
@@ -529,7 +529,7 @@ Partial Public Class FrmMain
                         '番号
                         If MamePath(i, PrtPage) <> "" And Mamezu(i, PrtPage) = 1 Then
                             Dim bFile As Bitmap
-                            bFile = New Bitmap(MamePath(i, PrtPage))
+                            bFile = New Bitmap(IoPath(MamePath(i, PrtPage)))
                             tmpImg(i) = New Bitmap(bFile, 320 * PrintImgQ, 320 * PrintImgQ / (bFile.Width / bFile.Height))
                             bFile.Dispose()
 
@@ -701,7 +701,7 @@ Partial Public Class FrmMain
                         End If
 
                         Dim bFile As Bitmap
-                        bFile = New Bitmap(FilePath(0, PrtPage))
+                        bFile = New Bitmap(IoPath(FilePath(0, PrtPage)))
                         tmpImg(0) = New Bitmap(bFile, 400 * PrintImgQ, 400 * PrintImgQ / (bFile.Width / bFile.Height))
 
                         '写真回転
@@ -729,7 +729,7 @@ Partial Public Class FrmMain
 
                         'お絵かき合成部分　*** 追加 ***
                         If DrawPath(0, PrtPage) <> "" Then
-                            bFile = New Bitmap(DrawPath(0, PrtPage))
+                            bFile = New Bitmap(IoPath(DrawPath(0, PrtPage)))
                             TmpPH = bFile.Width / bFile.Height
                             If TmpPH >= 1.33 Then
                                 p_x1 = 120
@@ -757,7 +757,7 @@ Partial Public Class FrmMain
                         End If
 
                         Dim bFile As Bitmap
-                        bFile = New Bitmap(FilePath(1, PrtPage))
+                        bFile = New Bitmap(IoPath(FilePath(1, PrtPage)))
                         tmpImg(1) = New Bitmap(bFile, 400 * PrintImgQ, 400 * PrintImgQ / (bFile.Width / bFile.Height))
                         bFile.Dispose()
 
@@ -787,7 +787,7 @@ Partial Public Class FrmMain
 
                         'お絵かき合成部分　*** 追加 ***
                         If DrawPath(1, PrtPage) <> "" Then
-                            bFile = New Bitmap(DrawPath(1, PrtPage))
+                            bFile = New Bitmap(IoPath(DrawPath(1, PrtPage)))
                             TmpPH = bFile.Width / bFile.Height
                             If TmpPH >= 0.75 Then
                                 p_x1 = 86
@@ -873,7 +873,7 @@ Partial Public Class FrmMain
 
                     If MamePath(0, PrtPage) <> "" And Mamezu(0, PrtPage) = 1 Then
                         Dim bFile As Bitmap
-                        bFile = New Bitmap(MamePath(0, PrtPage))
+                        bFile = New Bitmap(IoPath(MamePath(0, PrtPage)))
                         tmpImg(0) = New Bitmap(bFile, 320 * PrintImgQ, 320 * PrintImgQ / (bFile.Width / bFile.Height))
                         bFile.Dispose()
                         '写真回転
@@ -914,7 +914,7 @@ Partial Public Class FrmMain
                     '番号枠
                     If MamePath(1, PrtPage) <> "" And Mamezu(1, PrtPage) = 1 Then
                         Dim bFile As Bitmap
-                        bFile = New Bitmap(MamePath(1, PrtPage))
+                        bFile = New Bitmap(IoPath(MamePath(1, PrtPage)))
                         tmpImg(1) = New Bitmap(bFile, 320 * PrintImgQ, 320 * PrintImgQ / (bFile.Width / bFile.Height))
                         bFile.Dispose()
                         '写真回転
@@ -1088,7 +1088,7 @@ Partial Public Class FrmMain
                         End If
 
                         Dim bFile As Bitmap
-                        bFile = New Bitmap(FilePath(0, PrtPage))
+                        bFile = New Bitmap(IoPath(FilePath(0, PrtPage)))
                         tmpImg(0) = New Bitmap(bFile, 400 * PrintImgQ, 400 * PrintImgQ / (bFile.Width / bFile.Height))
                         '写真回転
                         Select Case PhotoTurn(0, PrtPage)
@@ -1115,7 +1115,7 @@ Partial Public Class FrmMain
 
                         'お絵かき合成部分　*** 追加 ***
                         If DrawPath(0, PrtPage) <> "" Then
-                            bFile = New Bitmap(DrawPath(0, PrtPage))
+                            bFile = New Bitmap(IoPath(DrawPath(0, PrtPage)))
                             TmpPH = bFile.Width / bFile.Height
                             If TmpPH >= 0.75 Then
                                 p_x1 = 86
@@ -1143,7 +1143,7 @@ Partial Public Class FrmMain
                         End If
 
                         Dim bFile As Bitmap
-                        bFile = New Bitmap(FilePath(1, PrtPage))
+                        bFile = New Bitmap(IoPath(FilePath(1, PrtPage)))
                         tmpImg(1) = New Bitmap(bFile, 400 * PrintImgQ, 400 * PrintImgQ / (bFile.Width / bFile.Height))
 
                         '写真回転
@@ -1172,7 +1172,7 @@ Partial Public Class FrmMain
 
                         'お絵かき合成部分　*** 追加 ***
                         If DrawPath(1, PrtPage) <> "" Then
-                            bFile = New Bitmap(DrawPath(1, PrtPage))
+                            bFile = New Bitmap(IoPath(DrawPath(1, PrtPage)))
                             TmpPH = bFile.Width / bFile.Height
                             If TmpPH >= 1.33 Then
                                 p_x1 = 120
@@ -1255,7 +1255,7 @@ Partial Public Class FrmMain
                     End If
                     If MamePath(0, PrtPage) <> "" And Mamezu(0, PrtPage) = 1 Then
                         Dim bFile As Bitmap
-                        bFile = New Bitmap(MamePath(0, PrtPage))
+                        bFile = New Bitmap(IoPath(MamePath(0, PrtPage)))
                         tmpImg(0) = New Bitmap(bFile, 320 * PrintImgQ, 320 * PrintImgQ / (bFile.Width / bFile.Height))
                         bFile.Dispose()
 
@@ -1299,7 +1299,7 @@ Partial Public Class FrmMain
 
                     If MamePath(1, PrtPage) <> "" And Mamezu(1, PrtPage) = 1 Then
                         Dim bFile As Bitmap
-                        bFile = New Bitmap(MamePath(1, PrtPage))
+                        bFile = New Bitmap(IoPath(MamePath(1, PrtPage)))
                         tmpImg(1) = New Bitmap(bFile, 320 * PrintImgQ, 320 * PrintImgQ / (bFile.Width / bFile.Height))
                         bFile.Dispose()
 

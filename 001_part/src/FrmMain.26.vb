@@ -201,7 +201,7 @@ Partial Public Class FrmMain
             PrintLine(SFree, "")
             PrintLine(SFree, "")
 
-            Dim src As Bitmap = New Bitmap(PreviewPath)
+            Dim src As Bitmap = New Bitmap(IoPath(PreviewPath))
             ' This date is written when the photo has no usable DateTimeOriginal.
             Dim dtOriginal As DateTime = New DateTime(2001, 1, 1)
             For Each p As PropertyItem In src.PropertyItems

@@ -78,7 +78,7 @@ Partial Public Class FrmMain
             End If
             FilePath(Btn_No, Page) = fInfo1.FullName
             PhotoDate(Btn_No, Page) = ""    '取込写真データの撮影日時をクリア
-            myBitmap = New Bitmap(FilePath(Btn_No, Page))
+            myBitmap = New Bitmap(IoPath(FilePath(Btn_No, Page)))
 
             ' If no shooting-date tag is found, PhotoDate keeps the empty string set above. If
             ' several are found, the last one wins.

@@ -272,7 +272,7 @@ Partial Public Class FrmMain
                 ' skipped and never added.
                 ext = Microsoft.VisualBasic.Right(files(i), 4).ToLower
                 If ext = ".jpg" Or ext = "jpeg" Or ext = ".bmp" Or ext = ".gif" Or ext = ".tif" Or ext = "tiff" Or ext = ".png" Then
-                    objPicture = New System.Drawing.Bitmap(files(i))
+                    objPicture = New System.Drawing.Bitmap(IoPath(files(i)))
                     Dim PI As PropertyItem
                     Dim flag As Short = 0
                     ' Files without a capture date show "99" followed by the file name in the date
@@ -353,7 +353,7 @@ Partial Public Class FrmMain
             ' the folder the list was filled from.
             path = Me.TxtFilePath.Text & "\" & LstFile.SelectedItems.Item(x).Text
             ' No extension check is made here. Every selected item is opened as a Bitmap.
-            objPicture = New System.Drawing.Bitmap(path)
+            objPicture = New System.Drawing.Bitmap(IoPath(path))
 
             Dim PI As PropertyItem
             Dim flag As Short = 0
@@ -450,7 +450,7 @@ Partial Public Class FrmMain
 
                 ext = Microsoft.VisualBasic.Right(files(i), 4).ToLower
                 If ext = ".jpg" Or ext = "jpeg" Or ext = ".bmp" Or ext = ".gif" Or ext = ".tif" Or ext = "tiff" Or ext = ".png" Then
-                    objPicture = New System.Drawing.Bitmap(files(i))
+                    objPicture = New System.Drawing.Bitmap(IoPath(files(i)))
                     Dim PI As PropertyItem
                     Dim flag As Short = 0
                     Dim xPath As String = "99" & System.IO.Path.GetFileName(files(i))
@@ -546,7 +546,7 @@ Partial Public Class FrmMain
 
                 ext = Microsoft.VisualBasic.Right(files(i), 4).ToLower
                 If ext = ".jpg" Or ext = "jpeg" Or ext = ".bmp" Or ext = ".gif" Or ext = ".tif" Or ext = "tiff" Or ext = ".png" Then
-                    objPicture = New System.Drawing.Bitmap(files(i))
+                    objPicture = New System.Drawing.Bitmap(IoPath(files(i)))
                     Dim PI As PropertyItem
                     Dim flag As Short = 0
                     Dim xPath As String = "99" & System.IO.Path.GetFileName(files(i))

@@ -33,7 +33,7 @@ Partial Public Class FrmMain
             ' The date is cleared first so that a photo without a readable date never keeps the
             ' date of the photo it replaced.
             PhotoDate(Btn_No, Page) = ""
-            Dim photoBM As New Bitmap(FilePath(Btn_No, Page))
+            Dim photoBM As New Bitmap(IoPath(FilePath(Btn_No, Page)))
             Dim pi As System.Drawing.Imaging.PropertyItem
             For Each pi In photoBM.PropertyItems
                 ' Only an ASCII property with this id is used. If several match, the last one
@@ -119,7 +119,7 @@ Partial Public Class FrmMain
             ' The drawn copy on disk is rotated by one quarter turn on each call, so the file
             ' itself follows PhotoTurn.
             TmpImg.RotateFlip(RotateFlipType.Rotate90FlipNone)
-            TmpImg.Save(DrawPath(Btn_No, Page), System.Drawing.Imaging.ImageFormat.Png)
+            TmpImg.Save(IoPath(DrawPath(Btn_No, Page)), System.Drawing.Imaging.ImageFormat.Png)
 
         End If
 
@@ -734,7 +734,7 @@ Partial Public Class FrmMain
 
             Else
 
-                Dim sfile2 As New Bitmap(MamePath(Btn_No, Page))
+                Dim sfile2 As New Bitmap(IoPath(MamePath(Btn_No, Page)))
                 Dim pcX As Single = sfile2.Width / sfile2.Height
 
                 If pcX >= 1.33 Then

@@ -181,7 +181,7 @@ Public Class FrmPhotoADD
         FilePath(Btn_No, Page) = FrmMain.DragList.Items(idx).Text
         PhotoDate(Btn_No, Page) = ""
 
-        Dim bmp As New Bitmap(FilePath(Btn_No, Page))
+        Dim bmp As New Bitmap(IoPath(FilePath(Btn_No, Page)))
         Dim myProperty As System.Drawing.Imaging.PropertyItem
 
         For Each myProperty In bmp.PropertyItems

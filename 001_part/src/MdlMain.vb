@@ -675,4 +675,13 @@ Module MdlMain
 
     End Sub
 
+    ''' <summary>
+    ''' Path for System.Drawing (Bitmap, Image.FromFile, Image.Save), which hands the string to the native
+    ''' library unmapped: under Mono the "\" the code joins paths with is no separator. On Windows p is
+    ''' returned unchanged.
+    ''' </summary>
+    Public Function IoPath(ByVal p As String) As String
+        Return p.Replace("\"c, System.IO.Path.DirectorySeparatorChar)
+    End Function
+
 End Module

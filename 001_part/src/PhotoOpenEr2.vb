@@ -17,7 +17,7 @@ Public Class PhotoOpenEr2
         Count = Count - 1
         lblCount.Text = Count & " / " & FindFilepath.Length
 
-        PctPhoto1.Image = Image.FromFile(FindFilepath(Count - 1))
+        PctPhoto1.Image = Image.FromFile(IoPath(FindFilepath(Count - 1)))
 
         lblPath.Text = Path.GetDirectoryName(FindFilepath(Count - 1))
 
@@ -34,7 +34,7 @@ Public Class PhotoOpenEr2
         lblMsg.Text = "検索の結果、同名のファイルが " & FindFilepath.Length & " あります。"
         lblCount.Text = Count & " / " & FindFilepath.Length
 
-        PctPhoto1.Image = Image.FromFile(FindFilepath(Count - 1))
+        PctPhoto1.Image = Image.FromFile(IoPath(FindFilepath(Count - 1)))
 
         lblPath.Text = Path.GetDirectoryName(FindFilepath(Count - 1))
 
@@ -59,7 +59,7 @@ Public Class PhotoOpenEr2
         Count = Count + 1
         lblCount.Text = Count & " / " & FindFilepath.Length
 
-        PctPhoto1.Image = Image.FromFile(FindFilepath(Count - 1))
+        PctPhoto1.Image = Image.FromFile(IoPath(FindFilepath(Count - 1)))
 
         lblPath.Text = Path.GetDirectoryName(FindFilepath(Count - 1))
 
