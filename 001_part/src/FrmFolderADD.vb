@@ -789,13 +789,14 @@ Public Class FrmFolderADD
 
         fStr2 = String.Empty
         '重複フォルダチェック
+        ' Under Mono, GetDirectories and DirectoryInfo give paths with "/" separators.
         For Each dstr2 As String In System.IO.Directory.GetDirectories(tv_Folder.SelectedNode.Name, "*")
 
             For b2 = 1 To CShort(dstr2.Length)
                 Br2 = Microsoft.VisualBasic.Right(dstr2, b2)
                 Br2 = Microsoft.VisualBasic.Left(Br2, 1)
                 Select Case Br2
-                    Case "\"
+                    Case "\", "/"
                         '番号を除いたフォルダ名を取り出す
                         Br2 = Microsoft.VisualBasic.Right(dstr2, b2 - 4)
                         Exit For
@@ -912,7 +913,7 @@ Public Class FrmFolderADD
         ' rNo keeps the folder's current three-digit prefix, so the renamed folder keeps its
         ' position among its siblings. Example: ...\001舗装 gives 001.
         For l = 1 To CShort(Me.tv_Folder.SelectedNode.Name.Length)
-            If Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Right(Me.tv_Folder.SelectedNode.Name, l), 1) = "\" Then
+            If Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Right(Me.tv_Folder.SelectedNode.Name, l), 1) = "\" Or Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Right(Me.tv_Folder.SelectedNode.Name, l), 1) = "/" Then
                 rNo = Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Right(Me.tv_Folder.SelectedNode.Name, l - 1), 3)
                 Exit For
             End If
@@ -956,7 +957,7 @@ Public Class FrmFolderADD
                 Br2 = Microsoft.VisualBasic.Right(dstr2, b2)
                 Br2 = Microsoft.VisualBasic.Left(Br2, 1)
                 Select Case Br2
-                    Case "\"
+                    Case "\", "/"
                         '番号を除いたフォルダ名を取り出す
                         Br2 = Microsoft.VisualBasic.Right(dstr2, b2 - 4)
                         Exit For
@@ -973,7 +974,7 @@ Public Class FrmFolderADD
         ' stale. For that reason the tree is rebuilt from disk rather than patched.
         System.IO.Directory.Move(Me.tv_Folder.SelectedNode.Name, newNode2.Name)
 
-        NewFolder = newNode2.Name
+        NewFolder = IoPath(newNode2.Name)
 
         Photodata = True
 
@@ -1049,7 +1050,7 @@ Public Class FrmFolderADD
                             FNo = Microsoft.VisualBasic.Right(Me.tv_Folder.SelectedNode.Parent.Nodes(f + 1).Name, d)
                             'FNoの文字数分（1文字ずつ）左から１文字（０か\）かを特定
                             FNo = Microsoft.VisualBasic.Left(FNo, 1)
-                            If FNo = "\" Then
+                            If FNo = "\" Or FNo = "/" Then
                                 '"\"だったら、"\"の後ろの文字数分を新たな設定文字列として代入
                                 FNo = Microsoft.VisualBasic.Right(Me.tv_Folder.SelectedNode.Parent.Nodes(f + 1).Name, d - 4)
                                 Exit For
@@ -1118,7 +1119,7 @@ Public Class FrmFolderADD
                 rNo = Microsoft.VisualBasic.Right(Me.tv_Folder.SelectedNode.Name, j)
                 '階層数を検索するために一文字拾い出す
                 rNo = Microsoft.VisualBasic.Left(rNo, 1)
-                If rNo = "\" Then
+                If rNo = "\" Or rNo = "/" Then
                     'フォルダNO以降の文字列を取り出す
                     rNo = Microsoft.VisualBasic.Right(Me.tv_Folder.SelectedNode.Name, j - 4)
                     Exit For
@@ -1138,7 +1139,7 @@ Public Class FrmFolderADD
                 rNo = Microsoft.VisualBasic.Right(Me.tv_Folder.SelectedNode.Parent.Nodes(SelectNum + 1).Name, k)
                 '階層数を検索するために一文字拾い出す
                 rNo = Microsoft.VisualBasic.Left(rNo, 1)
-                If rNo = "\" Then
+                If rNo = "\" Or rNo = "/" Then
                     'フォルダNO以降の文字列を取り出す
                     rNo = Microsoft.VisualBasic.Right(Me.tv_Folder.SelectedNode.Parent.Nodes(SelectNum + 1).Name, k - 4)
                     Exit For
@@ -1154,7 +1155,7 @@ Public Class FrmFolderADD
 
             '再読み込みしてもちょうど移動した位置が選択されているように再読込前にノードの名前を記録する
             Dim CName As String
-            CName = Me.tv_Folder.SelectedNode.Name
+            CName = IoPath(Me.tv_Folder.SelectedNode.Name)
 
             Photodata = False
             tv_folderLoad()
@@ -1210,7 +1211,7 @@ Public Class FrmFolderADD
                 rNo = Microsoft.VisualBasic.Right(Me.tv_Folder.SelectedNode.Name, j)
                 '階層数を検索するために一文字拾い出す
                 rNo = Microsoft.VisualBasic.Left(rNo, 1)
-                If rNo = "\" Then
+                If rNo = "\" Or rNo = "/" Then
                     'フォルダNO以降の文字列を取り出す
                     rNo = Microsoft.VisualBasic.Right(Me.tv_Folder.SelectedNode.Name, j - 4)
                     Exit For
@@ -1229,7 +1230,7 @@ Public Class FrmFolderADD
                 rNo = Microsoft.VisualBasic.Right(Me.tv_Folder.SelectedNode.Parent.Nodes(SelectNum - 1).Name, k)
                 '階層数を検索するために一文字拾い出す
                 rNo = Microsoft.VisualBasic.Left(rNo, 1)
-                If rNo = "\" Then
+                If rNo = "\" Or rNo = "/" Then
                     'フォルダNO以降の文字列を取り出す
                     rNo = Microsoft.VisualBasic.Right(Me.tv_Folder.SelectedNode.Parent.Nodes(SelectNum - 1).Name, k - 4)
                     Exit For
@@ -1242,7 +1243,7 @@ Public Class FrmFolderADD
             Me.tv_Folder.SelectedNode.Parent.Nodes(SelectNum).Name = FName2
 
             Dim CName As String
-            CName = Me.tv_Folder.SelectedNode.Name
+            CName = IoPath(Me.tv_Folder.SelectedNode.Name)
 
             Photodata = False
             tv_folderLoad()
@@ -1741,7 +1742,7 @@ Public Class FrmFolderADD
             ' the segment just passed is stored without its prefix, deepest first, until XML_Data
             ' or 未分類 is reached. 未分類 is checked before stripping because it has no prefix.
             For g = 1 To CShort(PhotoReN.Length)
-                If Microsoft.VisualBasic.Right(DirStr, 1) = "\" Then
+                If Microsoft.VisualBasic.Right(DirStr, 1) = "\" Or Microsoft.VisualBasic.Right(DirStr, 1) = "/" Then
                     If Microsoft.VisualBasic.Right(DirRest, nLen - 1) = "XML_Data" Then
                         Exit For
                     End If

@@ -35,11 +35,11 @@ Partial Public Class FrmMain
             TmpPath = Path.GetDirectoryName(PreviewPath)
             TmpPath2 = TmpPath
 
-            ' The walk ends at XML_Data or 未分類. The loop bound only stops it once every character
-            ' has been consumed.
+            ' Under Mono the path comes with "/" separators. The walk ends at XML_Data or 未分類. The
+            ' loop bound only stops it once every character has been consumed.
             For i = 1 To PreviewPath.Length
 
-                If Microsoft.VisualBasic.Right(TmpPath, 1) = "\" Then
+                If Microsoft.VisualBasic.Right(TmpPath, 1) = "\" Or Microsoft.VisualBasic.Right(TmpPath, 1) = "/" Then
                     If Microsoft.VisualBasic.Right(TmpPath2, StrCount - 1) = "XML_Data" Then
                         Exit For
                     ElseIf Microsoft.VisualBasic.Right(TmpPath2, StrCount - 1) = "未分類" Then
@@ -565,7 +565,7 @@ Partial Public Class FrmMain
             For spCounter = 1 To tv_Folder.SelectedNode.Name.Length
                 spStr = Microsoft.VisualBasic.Right(tv_Folder.SelectedNode.Name, spCounter)
                 spStr = Microsoft.VisualBasic.Left(spStr, 1)
-                If spStr = "\" Then
+                If spStr = "\" Or spStr = "/" Then
                     ' spCounter is the distance to the last "\", so this drops the backslash and
                     ' the three-digit prefix. For "...\003舗装", spCounter is 6 and Right(..., 2)
                     ' gives "舗装".
@@ -593,7 +593,7 @@ Partial Public Class FrmMain
             For spCounter = 1 To tv_Folder.SelectedNode.Parent.Nodes(xInd + 1).Name.Length
                 spStr = Microsoft.VisualBasic.Right(tv_Folder.SelectedNode.Parent.Nodes(xInd + 1).Name, spCounter)
                 spStr = Microsoft.VisualBasic.Left(spStr, 1)
-                If spStr = "\" Then
+                If spStr = "\" Or spStr = "/" Then
                     spStr = Microsoft.VisualBasic.Right(tv_Folder.SelectedNode.Parent.Nodes(xInd + 1).Name, spCounter - 4)
                     Exit For
                 End If
@@ -605,7 +605,7 @@ Partial Public Class FrmMain
 
             System.IO.Directory.Move(tv_Folder.SelectedNode.Parent.Nodes(xInd).Name, superP)
             tv_Folder.SelectedNode.Parent.Nodes(xInd).Name = superP
-            subP = tv_Folder.SelectedNode.Name
+            subP = IoPath(tv_Folder.SelectedNode.Name)
 
             tv_folderLoad()
 

@@ -55,12 +55,12 @@ Partial Public Class FrmMain
 
         'フォルダの移動
         SelectName = ""
-        ' Scans from the right for the last "\" and keeps the folder name without its three-digit
+        ' Scans from the right for the last "\" or "/" (Mono) and keeps the folder name without its three-digit
         ' prefix. Example: "...\003工種A" finds "\" at k = 7, and Right(name, 3) gives "工種A".
         For k = 1 To tv_Folder.SelectedNode.Name.Length
             SelectName = Strings.Right(tv_Folder.SelectedNode.Name, k)
             SelectName = Strings.Left(SelectName, 1)
-            If SelectName = "\" Then
+            If SelectName = "\" Or SelectName = "/" Then
                 SelectName = Strings.Right(tv_Folder.SelectedNode.Name, k - 4)
                 Exit For
             End If
@@ -80,7 +80,7 @@ Partial Public Class FrmMain
         For k = 1 To tv_Folder.SelectedNode.Parent.Nodes(Num - 1).Name.Length
             SelectName = Strings.Right(tv_Folder.SelectedNode.Parent.Nodes(Num - 1).Name, k)
             SelectName = Strings.Left(SelectName, 1)
-            If SelectName = "\" Then
+            If SelectName = "\" Or SelectName = "/" Then
                 SelectName = Strings.Right(tv_Folder.SelectedNode.Parent.Nodes(Num - 1).Name, k - 4)
                 Exit For
             End If
@@ -95,7 +95,7 @@ Partial Public Class FrmMain
         'ファイルリスト更新処理のスキップを解除
         DragFlag = False
 
-        tmpNode = tv_Folder.SelectedNode.Name
+        tmpNode = IoPath(tv_Folder.SelectedNode.Name)
 
         ' tv_folderLoad rebuilds the tree, so node references taken before it are stale. The node
         ' is found again by its full path, which is kept in Name.
