@@ -39,9 +39,9 @@ Partial Public Class FrmMain
                     ' that still exists.
                     For File_NO = tv_Folder.SelectedNode.Index To MINC - 2
 
-                        ' Scans back from the end of the full path to the last "\" or "/" (Mono), then
-                        ' keeps the name after its three-digit prefix. Example: "...\005区分 A"
-                        ' gives i = 10 and Right(name, 6) = "区分 A".
+                        ' Scans back from the end of the full path to the last "\" (or "/" under
+                        ' Mono), then keeps the name after its three-digit prefix. Example:
+                        ' "...\005区分 A" gives i = 10 and Right(name, 6) = "区分 A".
                         For i As Short = 1 To tv_Folder.SelectedNode.Parent.Nodes(File_NO + 1).Name.Length
                             SMNCode = Microsoft.VisualBasic.Right(tv_Folder.SelectedNode.Parent.Nodes(File_NO + 1).Name, i)
                             SMNCode = Microsoft.VisualBasic.Left(SMNCode, 1)

@@ -55,8 +55,9 @@ Partial Public Class FrmMain
 
         'フォルダの移動
         SelectName = ""
-        ' Scans from the right for the last "\" or "/" (Mono) and keeps the folder name without its three-digit
-        ' prefix. Example: "...\003工種A" finds "\" at k = 7, and Right(name, 3) gives "工種A".
+        ' Scans from the right for the last "\" (or "/" under Mono) and keeps the folder name
+        ' without its three-digit prefix. Example: "...\003工種A" finds "\" at k = 7, and
+        ' Right(name, 3) gives "工種A".
         For k = 1 To tv_Folder.SelectedNode.Name.Length
             SelectName = Strings.Right(tv_Folder.SelectedNode.Name, k)
             SelectName = Strings.Left(SelectName, 1)
