@@ -79,7 +79,6 @@ Partial Public Class FrmMain
         Dim R As New RichTextBox
         R.SetBounds(L, T, 263, H)
         R.BorderStyle = BorderStyle.None
-        R.Multiline = False
         R.ReadOnly = True
         R.TabStop = False
         R.BackColor = Color.White
