@@ -261,9 +261,7 @@ Partial Public Class FrmMain
             End If
         Next frm
 
-        ' The comparison includes the leading full-width space, so DN must match this literal
-        ' exactly.
-        If DN = "　【電子納品モード】" And TabMain.SelectedIndex <> 0 Then
+        If DN = " 【電子納品モード】" And TabMain.SelectedIndex <> 0 Then
             TabMain.SelectedIndex = 0
         End If
 
@@ -336,7 +334,7 @@ Partial Public Class FrmMain
             End If
         Next frm
 
-        If DN = "　【電子納品モード】" And TabMain.SelectedIndex <> 0 Then
+        If DN = " 【電子納品モード】" And TabMain.SelectedIndex <> 0 Then
             TabMain.SelectedIndex = 0
         End If
 
@@ -444,6 +442,20 @@ Partial Public Class FrmMain
             Next i
         Next k
 
+    End Sub
+
+    ''' <summary>
+    ''' DrawString for the print pages, which draw in millimetres. Under Mono, libgdiplus ignores
+    ''' PageUnit for the text position and takes x, y as device units: points when printing (where
+    ''' it reports 300 dpi), pixels at DpiX in the preview. Elsewhere the call is passed on as is.
+    ''' </summary>
+    Private Sub PrtStr(ByVal g As Graphics, ByVal s As String, ByVal f As System.Drawing.Font, ByVal b As Brush, ByVal x As Single, ByVal y As Single)
+        If Type.GetType("Mono.Runtime") IsNot Nothing And g.PageUnit = GraphicsUnit.Millimeter Then
+            Dim k As Single = If(g.DpiX = 300, 72, g.DpiX) / 25.4
+            x = x * k
+            y = y * k
+        End If
+        g.DrawString(s, f, b, x, y)
     End Sub
 
 #End Region
