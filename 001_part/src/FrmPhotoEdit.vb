@@ -127,7 +127,7 @@ Public Class FrmPhotoEdit
 
         ' The image is opened a second time only to read its Exif properties, and disposed
         ' straight after.
-        Dim bmp2 As New Bitmap(PreviewPath)
+        Dim bmp2 As New Bitmap(IoPath(PreviewPath))
         Dim p As System.Drawing.Imaging.PropertyItem
         'Exif情報の撮影年月日を抽出（0000000:00:00:00:00が入っていないかを判定）
         Dim strDate As String
@@ -545,7 +545,7 @@ Public Class FrmPhotoEdit
     Private Sub btnExif_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExif.Click
         Dim strDate As String
         'Exif情報から撮影日を抽出
-        Dim bmp2 As New Bitmap(PreviewPath)
+        Dim bmp2 As New Bitmap(IoPath(PreviewPath))
         Dim p As System.Drawing.Imaging.PropertyItem
         'Exif情報の撮影年月日を抽出（0000000:00:00:00:00が入っていないかを判定）
         Dim Flg_emptyDate As Short = 0

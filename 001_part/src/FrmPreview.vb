@@ -595,7 +595,7 @@ Public Class FrmPreview
                     ' example, Page 2 with Btn_No 0 gives CutImageP2-1.jpg.
                     FilePath(Btn_No, Page) = EnvPath & "\DrawTemp\CutImageP" & Page & "-" & Btn_No + 1 & ".jpg"
 
-                    bmp2.Save(FilePath(Btn_No, Page), System.Drawing.Imaging.ImageFormat.Jpeg)
+                    bmp2.Save(IoPath(FilePath(Btn_No, Page)), System.Drawing.Imaging.ImageFormat.Jpeg)
 
                     PreviewPath = FilePath(Btn_No, Page)
 
@@ -609,7 +609,7 @@ Public Class FrmPreview
 
                     MamePath(Btn_No, Page) = EnvPath & "\DrawTemp\CutImageM" & Page & "-" & Btn_No + 1 & ".jpg"
 
-                    bmp2.Save(MamePath(Btn_No, Page), System.Drawing.Imaging.ImageFormat.Jpeg)
+                    bmp2.Save(IoPath(MamePath(Btn_No, Page)), System.Drawing.Imaging.ImageFormat.Jpeg)
 
                     PreviewPath = MamePath(Btn_No, Page)
 
@@ -726,7 +726,7 @@ Public Class FrmPreview
                 End If
                 ' PNG keeps the alpha channel, which the overlay needs so the photo shows through
                 ' unpainted areas.
-                ImgDraw.Image.Save(EnvPath & "\DrawTemp\drawP" & Page & "-" & Btn_No + 1 & ".png", System.Drawing.Imaging.ImageFormat.Png)
+                ImgDraw.Image.Save(IoPath(EnvPath & "\DrawTemp\drawP" & Page & "-" & Btn_No + 1 & ".png"), System.Drawing.Imaging.ImageFormat.Png)
                 DrawPath(Btn_No, Page) = EnvPath & "\DrawTemp\drawP" & Page & "-" & Btn_No + 1 & ".png"
 
                 ImgDraw.Dispose()
