@@ -38,8 +38,8 @@ Partial Class FrmAutoNum
         Me.Label4 = New System.Windows.Forms.Label
         Me.Label5 = New System.Windows.Forms.Label
         Me.lblRei = New System.Windows.Forms.Label
-        Me.RTxtPhotoTitle = New System.Windows.Forms.RichTextBox
-        Me.RTxtTemp = New System.Windows.Forms.RichTextBox
+        Me.RTxtPhotoTitle = New RtfBox
+        Me.RTxtTemp = New RtfBox
         Me.Label9 = New System.Windows.Forms.Label
         Me.GroupBox3 = New System.Windows.Forms.GroupBox
         Me.LastImage = New System.Windows.Forms.ComboBox
@@ -480,8 +480,8 @@ Partial Class FrmAutoNum
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents lblRei As System.Windows.Forms.Label
-    Friend WithEvents RTxtPhotoTitle As System.Windows.Forms.RichTextBox
-    Friend WithEvents RTxtTemp As System.Windows.Forms.RichTextBox
+    Friend WithEvents RTxtPhotoTitle As RtfBox
+    Friend WithEvents RTxtTemp As RtfBox
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
     Friend WithEvents LastImage As System.Windows.Forms.ComboBox

@@ -31,8 +31,8 @@ Partial Class FrmImgDel
         Me.RdbImgClear = New System.Windows.Forms.RadioButton
         Me.RdbDel = New System.Windows.Forms.RadioButton
         Me.RdbClear = New System.Windows.Forms.RadioButton
-        Me.rtbTMP = New System.Windows.Forms.RichTextBox
-        Me.rtbTMP2 = New System.Windows.Forms.RichTextBox
+        Me.rtbTMP = New RtfBox
+        Me.rtbTMP2 = New RtfBox
         Me.GroupBox1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -183,6 +183,6 @@ Partial Class FrmImgDel
     Friend WithEvents RdbImgClear As System.Windows.Forms.RadioButton
     Friend WithEvents RdbDel As System.Windows.Forms.RadioButton
     Friend WithEvents RdbClear As System.Windows.Forms.RadioButton
-    Friend WithEvents rtbTMP As System.Windows.Forms.RichTextBox
-    Friend WithEvents rtbTMP2 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbTMP As RtfBox
+    Friend WithEvents rtbTMP2 As RtfBox
 End Class

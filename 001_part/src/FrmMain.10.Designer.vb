@@ -25,15 +25,15 @@ Partial Class FrmMain
     Friend WithEvents btnUP2 As System.Windows.Forms.Button
     Friend WithEvents btnDown3 As System.Windows.Forms.Button
     Friend WithEvents btnUP3 As System.Windows.Forms.Button
-    Friend WithEvents RTxtBoxR1 As System.Windows.Forms.RichTextBox
-    Friend WithEvents RTxtPhotoTitleR1 As System.Windows.Forms.RichTextBox
-    Friend WithEvents RTxtBoxR2 As System.Windows.Forms.RichTextBox
-    Friend WithEvents RTxtBoxR3 As System.Windows.Forms.RichTextBox
-    Friend WithEvents RTxtPhotoTitleR2 As System.Windows.Forms.RichTextBox
-    Friend WithEvents RTxtPhotoTitleR3 As System.Windows.Forms.RichTextBox
-    Friend WithEvents RTxtTemp As System.Windows.Forms.RichTextBox
-    Friend WithEvents RTxtWord As System.Windows.Forms.RichTextBox
-    Friend WithEvents RTxtPhotoTitle As System.Windows.Forms.RichTextBox
+    Friend WithEvents RTxtBoxR1 As RtfBox
+    Friend WithEvents RTxtPhotoTitleR1 As RtfBox
+    Friend WithEvents RTxtBoxR2 As RtfBox
+    Friend WithEvents RTxtBoxR3 As RtfBox
+    Friend WithEvents RTxtPhotoTitleR2 As RtfBox
+    Friend WithEvents RTxtPhotoTitleR3 As RtfBox
+    Friend WithEvents RTxtTemp As RtfBox
+    Friend WithEvents RTxtWord As RtfBox
+    Friend WithEvents RTxtPhotoTitle As RtfBox
     Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents cmbFont As System.Windows.Forms.ToolStripComboBox
     Friend WithEvents cmbSize As System.Windows.Forms.ToolStripComboBox

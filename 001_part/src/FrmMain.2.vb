@@ -7,9 +7,9 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' A bound of 7 gives eight elements, indices 0 to 7.
     ''' </summary>
-    Private RTxtLabel1(7) As System.Windows.Forms.RichTextBox    '工種ラベル
-    Private RTxtLabel2(7) As System.Windows.Forms.RichTextBox    '工種ラベル
-    Private RTxtLabel3(7) As System.Windows.Forms.RichTextBox    '工種ラベル
+    Private RTxtLabel1(7) As RtfBox    '工種ラベル
+    Private RTxtLabel2(7) As RtfBox    '工種ラベル
+    Private RTxtLabel3(7) As RtfBox    '工種ラベル
     Private Line1(7) As System.Windows.Forms.Label
     Private Line2(7) As System.Windows.Forms.Label
     Private Line3(7) As System.Windows.Forms.Label

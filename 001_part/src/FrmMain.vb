@@ -134,9 +134,9 @@ Partial Public Class FrmMain
     ''' These are declared without WithEvents, so no Handles clause can name them and their events
     ''' work only through AddHandler. A RemoveHandler must pass the same delegate that was added.
     ''' </summary>
-    Private RTxtPhotoTitle1 As RichTextBox        '写真の題目(移動用)
-    Private RTxtPhotoTitle2 As RichTextBox        '写真の題目(移動用)
-    Private RTxtPhotoTitle3 As RichTextBox        '写真の題目(移動用)
+    Private RTxtPhotoTitle1 As RtfBox        '写真の題目(移動用)
+    Private RTxtPhotoTitle2 As RtfBox        '写真の題目(移動用)
+    Private RTxtPhotoTitle3 As RtfBox        '写真の題目(移動用)
     Private DrawData As Boolean             '描画処理中フラグ
     ''' <summary>
     ''' WinSize is (0,0) until assigned, so any size taken from it before then gives an empty area.

@@ -43,7 +43,7 @@ Partial Class FrmPDFready
         Me.RdbImgH = New System.Windows.Forms.RadioButton
         Me.RdbImgM = New System.Windows.Forms.RadioButton
         Me.RdbImgL = New System.Windows.Forms.RadioButton
-        Me.RTxtWord = New System.Windows.Forms.RichTextBox
+        Me.RTxtWord = New RtfBox
         Me.GroupBox5.SuspendLayout()
         Me.GroupBox2.SuspendLayout()
         CType(Me.numLpage, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -329,5 +329,5 @@ Partial Class FrmPDFready
     Friend WithEvents RdbImgH As System.Windows.Forms.RadioButton
     Friend WithEvents RdbImgM As System.Windows.Forms.RadioButton
     Friend WithEvents RdbImgL As System.Windows.Forms.RadioButton
-    Friend WithEvents RTxtWord As System.Windows.Forms.RichTextBox
+    Friend WithEvents RTxtWord As RtfBox
 End Class

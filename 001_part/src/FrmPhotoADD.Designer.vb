@@ -50,13 +50,13 @@ Partial Class FrmPhotoADD
         Me.NoP = New System.Windows.Forms.Panel
         Me.lblRei = New System.Windows.Forms.Label
         Me.Label10 = New System.Windows.Forms.Label
-        Me.RTxtPhotoTitle = New System.Windows.Forms.RichTextBox
-        Me.RichTextBox1 = New System.Windows.Forms.RichTextBox
+        Me.RTxtPhotoTitle = New RtfBox
+        Me.RichTextBox1 = New RtfBox
         Me.cbAutoNo = New System.Windows.Forms.CheckBox
         Me.GroupBox3 = New System.Windows.Forms.GroupBox
         Me.TextP = New System.Windows.Forms.Panel
-        Me.RTxtTemp = New System.Windows.Forms.RichTextBox
-        Me.RTxtWord = New System.Windows.Forms.RichTextBox
+        Me.RTxtTemp = New RtfBox
+        Me.RTxtWord = New RtfBox
         Me.Label5 = New System.Windows.Forms.Label
         Me.GroupBox6 = New System.Windows.Forms.GroupBox
         Me.Button2 = New System.Windows.Forms.Button
@@ -684,15 +684,15 @@ Partial Class FrmPhotoADD
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents cmbSize As System.Windows.Forms.ComboBox
     Friend WithEvents cmbFont As System.Windows.Forms.ComboBox
-    Friend WithEvents RTxtWord As System.Windows.Forms.RichTextBox
+    Friend WithEvents RTxtWord As RtfBox
     Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
     Friend WithEvents Button2 As System.Windows.Forms.Button
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents NoP As System.Windows.Forms.Panel
     Friend WithEvents TextP As System.Windows.Forms.Panel
-    Friend WithEvents RTxtTemp As System.Windows.Forms.RichTextBox
+    Friend WithEvents RTxtTemp As RtfBox
     Friend WithEvents lblRei As System.Windows.Forms.Label
     Friend WithEvents Label10 As System.Windows.Forms.Label
-    Friend WithEvents RTxtPhotoTitle As System.Windows.Forms.RichTextBox
-    Friend WithEvents RichTextBox1 As System.Windows.Forms.RichTextBox
+    Friend WithEvents RTxtPhotoTitle As RtfBox
+    Friend WithEvents RichTextBox1 As RtfBox
 End Class

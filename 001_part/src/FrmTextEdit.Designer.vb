@@ -51,7 +51,7 @@ Partial Class FrmTextEdit
         Me.LblNoImage = New System.Windows.Forms.Label
         Me.BtnNextPage = New System.Windows.Forms.Button
         Me.BtnBackPage = New System.Windows.Forms.Button
-        Me.RTxtWord = New System.Windows.Forms.RichTextBox
+        Me.RTxtWord = New RtfBox
         Me.Label4 = New System.Windows.Forms.Label
         Me.cmbStyle = New System.Windows.Forms.ComboBox
         Me.Label3 = New System.Windows.Forms.Label
@@ -60,8 +60,8 @@ Partial Class FrmTextEdit
         Me.cmbFont = New System.Windows.Forms.ComboBox
         Me.ColorBox = New System.Windows.Forms.PictureBox
         Me.Label1 = New System.Windows.Forms.Label
-        Me.RTxtPhotoTitle = New System.Windows.Forms.RichTextBox
-        Me.RTxtTemp = New System.Windows.Forms.RichTextBox
+        Me.RTxtPhotoTitle = New RtfBox
+        Me.RTxtTemp = New RtfBox
         Me.lblTan1 = New System.Windows.Forms.Label
         Me.lblTan12 = New System.Windows.Forms.Label
         Me.lblTan11 = New System.Windows.Forms.Label
@@ -973,7 +973,7 @@ Partial Class FrmTextEdit
     Friend WithEvents LblNoImage As System.Windows.Forms.Label
     Friend WithEvents BtnNextPage As System.Windows.Forms.Button
     Friend WithEvents BtnBackPage As System.Windows.Forms.Button
-    Friend WithEvents RTxtWord As System.Windows.Forms.RichTextBox
+    Friend WithEvents RTxtWord As RtfBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents cmbStyle As System.Windows.Forms.ComboBox
     Friend WithEvents Label3 As System.Windows.Forms.Label
@@ -982,8 +982,8 @@ Partial Class FrmTextEdit
     Friend WithEvents cmbFont As System.Windows.Forms.ComboBox
     Friend WithEvents ColorBox As System.Windows.Forms.PictureBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents RTxtPhotoTitle As System.Windows.Forms.RichTextBox
-    Friend WithEvents RTxtTemp As System.Windows.Forms.RichTextBox
+    Friend WithEvents RTxtPhotoTitle As RtfBox
+    Friend WithEvents RTxtTemp As RtfBox
     Friend WithEvents lblTan1 As System.Windows.Forms.Label
     Friend WithEvents lblTan6 As System.Windows.Forms.Label
     Friend WithEvents lblTan5 As System.Windows.Forms.Label

@@ -1,0 +1,58 @@
+''' <summary>
+''' A RichTextBox whose Rtf and SelectedRtf read back what they hold. Mono's RichTextBox writes each
+''' character above 127 as \' and its code in hex of any length (写, U+5199, as \'5199), but a reader
+''' takes two hex digits as one byte, so "写真1 掘削" comes back as "Q99w1F1 c98R4A". The getters here
+''' turn each such escape into \uN? (N the code as a signed 16-bit number), which Mono reads back.
+''' The hex run alone is ambiguous ("°C" gives \'B0C, "Φ300" gives \'3A6300), so each escape is paired,
+''' in order, with the next character above 127 of Text or SelectedText. The setters pass through.
+''' Cut and Copy put Mono's RTF on the clipboard, so Paste (and Ctrl+V, Shift+Insert) mends it the same
+''' way with the clipboard's own text before pasting.
+''' </summary>
+Public Class RtfBox
+    Inherits RichTextBox
+
+    Public Shadows Property Rtf() As String
+        Get
+            Return Mend(MyBase.Rtf, Text)
+        End Get
+        Set(ByVal value As String)
+            MyBase.Rtf = value
+        End Set
+    End Property
+
+    Public Shadows Property SelectedRtf() As String
+        Get
+            Return Mend(MyBase.SelectedRtf, SelectedText)
+        End Get
+        Set(ByVal value As String)
+            MyBase.SelectedRtf = value
+        End Set
+    End Property
+
+    Public Shadows Sub Paste()
+        Dim d As IDataObject = Clipboard.GetDataObject()
+        If d.GetDataPresent(DataFormats.Rtf) AndAlso d.GetDataPresent(DataFormats.UnicodeText) Then
+            SelectedRtf = Mend(CStr(d.GetData(DataFormats.Rtf)), CStr(d.GetData(DataFormats.UnicodeText)))
+        Else
+            MyBase.Paste()
+        End If
+    End Sub
+
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+        If keyData <> (Keys.Control Or Keys.V) AndAlso keyData <> (Keys.Shift Or Keys.Insert) Then Return MyBase.ProcessCmdKey(msg, keyData)
+        Paste()
+        Return True
+    End Function
+
+    Private Shared Function Mend(ByVal rtf As String, ByVal text As String) As String
+        Dim wide As IEnumerator(Of Char) = text.Where(Function(c) AscW(c) > 127).GetEnumerator()
+        ' An escaped backslash is matched as well, so that \\' is not taken for an escape.
+        Return System.Text.RegularExpressions.Regex.Replace(rtf, "\\\\|\\'[0-9A-F]+",
+            Function(m)
+                If m.Value = "\\" OrElse Not wide.MoveNext() Then Return m.Value
+                Dim n As Integer = AscW(wide.Current)
+                If Not m.Value.Substring(2).StartsWith(Hex(n)) Then Return m.Value
+                Return "\u" & If(n > 32767, n - 65536, n) & "?" & m.Value.Substring(2 + Hex(n).Length)
+            End Function)
+    End Function
+End Class
