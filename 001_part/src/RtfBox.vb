@@ -31,7 +31,7 @@ Public Class RtfBox
 
     Public Shadows Sub Paste()
         Dim d As IDataObject = Clipboard.GetDataObject()
-        If d.GetDataPresent(DataFormats.Rtf) AndAlso d.GetDataPresent(DataFormats.UnicodeText) Then
+        If d IsNot Nothing AndAlso d.GetDataPresent(DataFormats.Rtf) AndAlso d.GetDataPresent(DataFormats.UnicodeText) Then
             SelectedRtf = Mend(CStr(d.GetData(DataFormats.Rtf)), CStr(d.GetData(DataFormats.UnicodeText)))
         Else
             MyBase.Paste()
