@@ -12,6 +12,8 @@ Public Module App
     Public Frm As Main.FrmMain
     ''' <summary>The texts of the message boxes the start showed.</summary>
     Public ReadOnly Notices As New List(Of String)
+    ''' <summary>The main window's title right after the start.</summary>
+    Public StartTitle As String
 
     ''' <summary>Starts the program once for the test run and picks 工事写真 mode in its menu.</summary>
     Public Sub Start()
@@ -32,7 +34,7 @@ Public Module App
         Gone(menu)
         Frm = CType(Find(Function(f) TypeOf f Is Main.FrmMain), Main.FrmMain)
         ' A call on the window's thread runs once its Load has ended.
-        Ui(Sub() Frm.Refresh())
+        StartTitle = Ui(Function() Frm.Text)
     End Sub
 
     ''' <summary>Waits for an open form that matches.</summary>
@@ -71,6 +73,67 @@ Public Module App
             If Now > until Then Throw New TimeoutException(f.Text & " is still open")
             Threading.Thread.Sleep(200)
         Loop
+    End Sub
+
+    ''' <summary>Types a path into the open file dialog and presses its Open or Save button.</summary>
+    Public Sub FileDialog(ByVal path As String)
+        Dim d As Form = Find(Function(f) f.GetType().Name = "DialogForm")
+        Ui(Sub() Controls(d).OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = path)
+        Dim b As Button = Ui(Function() Controls(d).OfType(Of Button)().First(Function(c) c.Text.Replace("&", "") = "Open" OrElse c.Text.Replace("&", "") = "Save"))
+        d.BeginInvoke(New Action(AddressOf b.PerformClick))
+        Gone(d)
+    End Sub
+
+    ''' <summary>Starts a new album from the menu bar as a user does: no to saving, then the mode menu.</summary>
+    Public Sub NewAlbum(Optional ByVal elec As Boolean = False)
+        Post(Sub() Frm.Mnu_NewFile.PerformClick())
+        Dim menu As Form = Find(Function(f) TypeOf f Is Main.FrmMainMenu OrElse (f.GetType().Name = "MessageBoxForm" AndAlso Ui(Function() Controls(f).Any(Function(c) c.Text = "No"))))
+        If TypeOf menu IsNot Main.FrmMainMenu Then
+            Answer("No")
+            menu = Find(Function(f) TypeOf f Is Main.FrmMainMenu)
+        End If
+        Ui(Sub()
+               If elec Then CType(menu, Main.FrmMainMenu).rbElec.Checked = True Else CType(menu, Main.FrmMainMenu).rbNormal.Checked = True
+           End Sub)
+        Press(menu, "実行")
+        Gone(menu)
+        Ui(Sub() Frm.Refresh())
+    End Sub
+
+    ''' <summary>A new folder of n JPEG photos, each 800x600 in its own colour.</summary>
+    Public Function Photos(ByVal n As Integer) As String
+        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "photos-" & Guid.NewGuid.ToString("N"))
+        IO.Directory.CreateDirectory(dir)
+        For i As Integer = 1 To n
+            Using b As New Drawing.Bitmap(800, 600), g As Drawing.Graphics = Drawing.Graphics.FromImage(b)
+                g.Clear(Drawing.Color.FromArgb(40 * i Mod 256, 200, 255 - 30 * i Mod 256))
+                b.Save(IO.Path.Combine(dir, "p" & i & ".jpg"), Drawing.Imaging.ImageFormat.Jpeg)
+            End Using
+        Next
+        Return dir
+    End Function
+
+    ''' <summary>Lists a folder on the image tab as a user does: 参照... and OK on the folder dialog.</summary>
+    Public Sub BrowseFolder(ByVal dir As String)
+        Ui(Sub()
+               Frm.TabCon.SelectedIndex = 1
+               Frm.TxtFilePath.Text = dir
+           End Sub)
+        Post(Sub() Frm.BtnFolder.PerformClick())
+        Dim d As Form = Find(Function(f) Controls(f).Any(Function(c) c.GetType().Name = "FolderBrowserTreeView"))
+        Press(d, "OK")
+        Gone(d)
+        Ui(Sub() Frm.Refresh())
+    End Sub
+
+    ''' <summary>Puts the listed photo into a slot (0-2) of the current page with its イメージ button.</summary>
+    Public Sub PutPhoto(ByVal item As Integer, ByVal slot As Integer)
+        Ui(Sub()
+               Frm.LstFile.SelectedItems.Clear()
+               Frm.LstFile.Items(item).Selected = True
+               Frm.LstFile.FocusedItem = Frm.LstFile.Items(item)
+               CType(If(slot = 0, Frm.BtnImage1, If(slot = 1, Frm.BtnImage2, Frm.BtnImage3)), Button).PerformClick()
+           End Sub)
     End Sub
 
     ''' <summary>Every control on the form, nested ones included.</summary>

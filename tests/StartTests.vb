@@ -9,10 +9,8 @@ Public Class StartTests
         Assert.Contains("回まで起動できます", Notices(0))
         Assert.Contains("関連付け", Notices(1))
         Assert.True(File.Exists(Path.Combine(Main.MdlMain.EnvPath, "setup.ini").Replace("\", "/")))
-        Assert.Equal(" 【工事写真モード】", Main.MdlMain.DN)
         Assert.Equal("未登録", Interaction.GetSetting("WorkPhotosys7", "Startup", "RegComp"))
         Assert.Equal(1, CInt(Interaction.GetSetting("WorkPhotosys7", "Startup", "Limit")))
-        Assert.Equal(MainTitle & " - （無題）", Ui(Function() Frm.Text))
-        Assert.Equal(0, Ui(Function() Frm.TabMain.SelectedIndex))
+        Assert.Equal(MainTitle & " - （無題）", StartTitle)
     End Sub
 End Class

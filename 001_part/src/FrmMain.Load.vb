@@ -51,7 +51,7 @@ Partial Public Class FrmMain
         Dim TitleClick() As EventHandler = {AddressOf RTxtPhotoTitle1_Click, AddressOf RTxtPhotoTitle2_Click, AddressOf RTxtPhotoTitle3_Click}
         Dim TextClick() As EventHandler = {AddressOf Text1_Click, AddressOf Text2_Click, AddressOf Text3_Click}
         Dim Lines()() As Label = {Line1, Line2, Line3}
-        Dim Labels()() As RichTextBox = {RTxtLabel1, RTxtLabel2, RTxtLabel3}
+        Dim Labels()() As RtfBox = {RTxtLabel1, RTxtLabel2, RTxtLabel3}
         Dim s, i, T As Short
 
         For s = 0 To 2
@@ -75,8 +75,8 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>A read-only line of rich text on white, 263 wide, added behind the controls already on the page.</summary>
-    Private Function TextLabelMake(ByVal L As Short, ByVal T As Short, ByVal H As Short, ByVal Click As EventHandler) As RichTextBox
-        Dim R As New RichTextBox
+    Private Function TextLabelMake(ByVal L As Short, ByVal T As Short, ByVal H As Short, ByVal Click As EventHandler) As RtfBox
+        Dim R As New RtfBox
         R.SetBounds(L, T, 263, H)
         R.BorderStyle = BorderStyle.None
         R.ReadOnly = True

@@ -7,6 +7,10 @@
 ''' in order, with the next character above 127 of Text or SelectedText. The setters pass through.
 ''' Cut and Copy put Mono's RTF on the clipboard, so Paste (and Ctrl+V, Shift+Insert) mends it the same
 ''' way with the clipboard's own text before pasting.
+''' Mono's reader also turns the closing \par of a document into one more line break, so text grows
+''' a line at each round trip; the setters drop that last \par, as Windows does not add the line.
+''' Past the end of the text Mono's SelectionFont is Nothing where Windows gives the box's font, and a
+''' hidden box has no line layout until its window exists, so GetLineFromCharIndex creates it first.
 ''' </summary>
 Public Class RtfBox
     Inherits RichTextBox
@@ -16,7 +20,7 @@ Public Class RtfBox
             Return Mend(MyBase.Rtf, Text)
         End Get
         Set(ByVal value As String)
-            MyBase.Rtf = value
+            MyBase.Rtf = LastPar(value)
         End Set
     End Property
 
@@ -25,9 +29,28 @@ Public Class RtfBox
             Return Mend(MyBase.SelectedRtf, SelectedText)
         End Get
         Set(ByVal value As String)
-            MyBase.SelectedRtf = value
+            MyBase.SelectedRtf = LastPar(value)
         End Set
     End Property
+
+    Public Shadows Property SelectionFont() As Font
+        Get
+            Return If(MyBase.SelectionFont, Font)
+        End Get
+        Set(ByVal value As Font)
+            MyBase.SelectionFont = value
+        End Set
+    End Property
+
+    Public Shadows Function GetLineFromCharIndex(ByVal index As Integer) As Integer
+        If Not IsHandleCreated Then CreateHandle()
+        Return MyBase.GetLineFromCharIndex(index)
+    End Function
+
+    Private Shared Function LastPar(ByVal rtf As String) As String
+        If rtf Is Nothing Then Return rtf
+        Return System.Text.RegularExpressions.Regex.Replace(rtf, "\\par\s*}\s*$", "}")
+    End Function
 
     Public Shadows Sub Paste()
         Dim d As IDataObject = Clipboard.GetDataObject()
