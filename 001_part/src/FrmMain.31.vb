@@ -245,6 +245,9 @@ Partial Public Class FrmMain
         PrintLine(FNm, "</constdata>")
 
         FileClose(FNm)
+        For Each XmlFile As String In Directory.GetFiles(OutDir, "INDEX_*.XML")
+            XmlToShiftJis(XmlFile)
+        Next
 
     End Sub
 

@@ -219,6 +219,9 @@ Partial Public Class FrmMain
 
             ' The file is only complete once it is closed here.
             FileClose(infnum)
+            For Each XmlFile As String In Directory.GetFiles(OutDir, "INDEX_*.XML")
+                XmlToShiftJis(XmlFile)
+            Next
 
         Catch ex As Exception
             VB.MsgBox("DTDファイルが存在しないか壊れているため出力を続行できません。" & vbCr & vbCr & _

@@ -208,6 +208,7 @@ Partial Public Class FrmMain
         PrintLine(freeNum, "</photodata>")
         'XMLファイルクローズ
         FileClose(freeNum)
+        XmlToShiftJis(ErrMess & "\PHOTO\PHOTO.XML")
 
         'DTD_ファイル選択
         Select Case DN_P
@@ -235,6 +236,22 @@ Partial Public Class FrmMain
             Directory.Delete(ErrMess, True)
         End Try
 
+    End Sub
+
+    ''' <summary>
+    ''' The XML files declare shift_jis, but FileOpen writes in the runtime's own encoding: the ANSI
+    ''' code page on Windows, UTF-8 always under Mono. A file that reads as UTF-8 is rewritten in
+    ''' Shift_JIS. Shift_JIS text here is never valid UTF-8 (every file holds 基礎情報), so such a
+    ''' file is left as it is.
+    ''' </summary>
+    Private Sub XmlToShiftJis(ByVal XmlFile As String)
+        Dim Xml As String
+        Try
+            Xml = New UTF8Encoding(False, True).GetString(File.ReadAllBytes(XmlFile))
+        Catch ex As DecoderFallbackException
+            Exit Sub
+        End Try
+        File.WriteAllText(XmlFile, Xml, Encoding.GetEncoding(932))
     End Sub
 
 #End Region
