@@ -285,9 +285,6 @@ Partial Class FrmFolderADD
         Me.tv_Folder.HideSelection = False
         Me.tv_Folder.Location = New System.Drawing.Point(12, 60)
         Me.tv_Folder.Name = "tv_Folder"
-        ' Folders are numbered by their place in the tree; sorting keeps that order where the file
-        ' system does not list folders by name.
-        Me.tv_Folder.Sorted = True
         Me.tv_Folder.Size = New System.Drawing.Size(295, 427)
         Me.tv_Folder.TabIndex = 25
         '

@@ -1437,7 +1437,8 @@ Public Class FrmFolderADD
             '親フォルダが存在するかぎり繰り返し
             '親となるフォルダ下に存在するフォルダの数だけNode1(0)としてノードを作る
 
-            For Each dirInfoN In dirInfo1.GetDirectories()
+            ' Each level is listed by name, so nodes follow the folders' number prefixes.
+            For Each dirInfoN In dirInfo1.GetDirectories().OrderBy(Function(d) d.Name)
 
                 ' Lets pending window messages run between top-level folders during the scan.
                 System.Windows.Forms.Application.DoEvents()
@@ -1469,7 +1470,7 @@ Public Class FrmFolderADD
                     ' Node1(0)の複数フォルダをすべてNode1(1)の枝に設定する
                     dirInfo2 = New System.IO.DirectoryInfo(Node1(0).Name & "\")
 
-                    For Each dirInfo2N As System.IO.DirectoryInfo In dirInfo2.GetDirectories
+                    For Each dirInfo2N As System.IO.DirectoryInfo In dirInfo2.GetDirectories().OrderBy(Function(d) d.Name)
 
                         '子ノードのdataフォルダは除く
                         If dirInfo2N.Name <> "PhotoData" Then
@@ -1487,7 +1488,7 @@ Public Class FrmFolderADD
                             ' Node1(1)の複数フォルダをすべてNode1(2)の枝に設定する
                             dirInfo3 = New System.IO.DirectoryInfo(Node1(1).Name & "\")
 
-                            For Each dirInfo3N As System.IO.DirectoryInfo In dirInfo3.GetDirectories
+                            For Each dirInfo3N As System.IO.DirectoryInfo In dirInfo3.GetDirectories().OrderBy(Function(d) d.Name)
 
                                 'ノードのdataフォルダは除く
                                 If dirInfo3N.Name <> "PhotoData" Then
@@ -1499,7 +1500,7 @@ Public Class FrmFolderADD
                                     ' Node1(2)の複数フォルダをすべてNode1(3)の枝に設定する
                                     dirInfo4 = New System.IO.DirectoryInfo(Node1(2).Name & "\")
 
-                                    For Each dirInfo4N As System.IO.DirectoryInfo In dirInfo4.GetDirectories
+                                    For Each dirInfo4N As System.IO.DirectoryInfo In dirInfo4.GetDirectories().OrderBy(Function(d) d.Name)
 
                                         'ノードのdataフォルダは除く
                                         If dirInfo4N.Name <> "PhotoData" Then
@@ -1511,7 +1512,7 @@ Public Class FrmFolderADD
                                             ' Node1(3)の複数フォルダをすべてNode1(4)の枝に設定する
                                             dirInfo41 = New System.IO.DirectoryInfo(Node1(3).Name & "\")
 
-                                            For Each dirInfo41N As System.IO.DirectoryInfo In dirInfo41.GetDirectories
+                                            For Each dirInfo41N As System.IO.DirectoryInfo In dirInfo41.GetDirectories().OrderBy(Function(d) d.Name)
 
                                                 'ノードのdataフォルダは除く
                                                 If dirInfo41N.Name <> "PhotoData" Then
@@ -1523,7 +1524,7 @@ Public Class FrmFolderADD
                                                     ' Node1(4)の複数フォルダをすべてNode1(5)の枝に設定する
                                                     dirInfo5 = New System.IO.DirectoryInfo(Node1(4).Name & "\")
 
-                                                    For Each dirInfo5N As System.IO.DirectoryInfo In dirInfo5.GetDirectories
+                                                    For Each dirInfo5N As System.IO.DirectoryInfo In dirInfo5.GetDirectories().OrderBy(Function(d) d.Name)
 
                                                         'ノードのdataフォルダは除く
                                                         If dirInfo5N.Name <> "PhotoData" Then
@@ -1535,7 +1536,7 @@ Public Class FrmFolderADD
                                                             ' Node1(5)の複数フォルダをすべてNode1(6)の枝に設定する
                                                             dirInfo6 = New System.IO.DirectoryInfo(Node1(5).Name & "\")
 
-                                                            For Each dirInfo6N As System.IO.DirectoryInfo In dirInfo6.GetDirectories
+                                                            For Each dirInfo6N As System.IO.DirectoryInfo In dirInfo6.GetDirectories().OrderBy(Function(d) d.Name)
 
                                                                 'ノードのdataフォルダは除く
                                                                 If dirInfo6N.Name <> "PhotoData" Then
@@ -1547,7 +1548,7 @@ Public Class FrmFolderADD
                                                                     ' Node1(6)の複数フォルダをすべてNode1(7)の枝に設定する
                                                                     dirInfo7 = New System.IO.DirectoryInfo(Node1(6).Name & "\")
 
-                                                                    For Each dirInfo7N As System.IO.DirectoryInfo In dirInfo7.GetDirectories
+                                                                    For Each dirInfo7N As System.IO.DirectoryInfo In dirInfo7.GetDirectories().OrderBy(Function(d) d.Name)
 
                                                                         'ノードのdataフォルダは除く
                                                                         If dirInfo7N.Name <> "PhotoData" Then
@@ -1559,7 +1560,7 @@ Public Class FrmFolderADD
                                                                             ' Node1(7)の複数フォルダをすべてNode1(8)の枝に設定する
                                                                             dirInfo8 = New System.IO.DirectoryInfo(Node1(7).Name & "\")
 
-                                                                            For Each dirInfo8N As System.IO.DirectoryInfo In dirInfo8.GetDirectories
+                                                                            For Each dirInfo8N As System.IO.DirectoryInfo In dirInfo8.GetDirectories().OrderBy(Function(d) d.Name)
 
                                                                                 'ノードのdataフォルダは除く
                                                                                 If dirInfo8N.Name <> "PhotoData" Then
@@ -1571,7 +1572,7 @@ Public Class FrmFolderADD
                                                                                     ' Node1(8)の複数フォルダをすべてNode1(9)の枝に設定する
                                                                                     dirInfo9 = New System.IO.DirectoryInfo(Node1(8).Name & "\")
 
-                                                                                    For Each dirInfo9N As System.IO.DirectoryInfo In dirInfo9.GetDirectories
+                                                                                    For Each dirInfo9N As System.IO.DirectoryInfo In dirInfo9.GetDirectories().OrderBy(Function(d) d.Name)
 
                                                                                         'ノードのdataフォルダは除く
                                                                                         If dirInfo9N.Name <> "PhotoData" Then

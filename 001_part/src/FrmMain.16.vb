@@ -104,7 +104,9 @@ Partial Public Class FrmMain
             ' Walks the top level plus nine nested levels, with each level's label prefix set in
             ' KB. Folders below the ninth nested level (under 予備5 nodes) are not shown. Any
             ' exception ends the whole walk with no message, and the nodes added so far remain.
-            For Each SubInfo In DInfo.GetDirectories
+            ' Each level is listed by name (Mono lists folders in no set order), so nodes follow
+            ' the folders' number prefixes.
+            For Each SubInfo In DInfo.GetDirectories().OrderBy(Function(d) d.Name)
                 ' Lets the form repaint and handle input between top-level folders, so event
                 ' handlers can run while the tree is only partly built.
                 Application.DoEvents()
@@ -121,63 +123,63 @@ Partial Public Class FrmMain
                 ' relies on AddSubNodes2 adding exactly one node per call.
                 SubFolders(0) = ParentNode.Nodes(ParentNode.Nodes.Count - 1)
                 D1Info = New DirectoryInfo(SubFolders(0).Name & "\")
-                For Each D1Info In D1Info.GetDirectories
+                For Each D1Info In D1Info.GetDirectories().OrderBy(Function(d) d.Name)
                     If D1Info.Name = "PhotoData" Then Continue For
                     WorkNode = SubFolders(0)
                     KB = "区分："
                     AddSubNodes2(KB, D1Info, SubFolders(0))
                     SubFolders(1) = SubFolders(0).Nodes(SubFolders(0).Nodes.Count - 1)
                     D2Info = New DirectoryInfo(SubFolders(1).Name & "\")
-                    For Each D2Info In D2Info.GetDirectories
+                    For Each D2Info In D2Info.GetDirectories().OrderBy(Function(d) d.Name)
                         If D2Info.Name = "PhotoData" Then Continue For
                         WorkNode = SubFolders(1)
                         KB = "工種："
                         AddSubNodes2(KB, D2Info, SubFolders(1))
                         SubFolders(2) = SubFolders(1).Nodes(SubFolders(1).Nodes.Count - 1)
                         D3Info = New DirectoryInfo(SubFolders(2).Name & "\")
-                        For Each D3Info In D3Info.GetDirectories
+                        For Each D3Info In D3Info.GetDirectories().OrderBy(Function(d) d.Name)
                             If D3Info.Name = "PhotoData" Then Continue For
                             WorkNode = SubFolders(2)
                             KB = "種別："
                             AddSubNodes2(KB, D3Info, SubFolders(2))
                             SubFolders(3) = SubFolders(2).Nodes(SubFolders(2).Nodes.Count - 1)
                             D4Info = New DirectoryInfo(SubFolders(3).Name & "\")
-                            For Each D4Info In D4Info.GetDirectories
+                            For Each D4Info In D4Info.GetDirectories().OrderBy(Function(d) d.Name)
                                 If D4Info.Name = "PhotoData" Then Continue For
                                 WorkNode = SubFolders(3)
                                 KB = "細別："
                                 AddSubNodes2(KB, D4Info, SubFolders(3))
                                 SubFolders(4) = SubFolders(3).Nodes(SubFolders(3).Nodes.Count - 1)
                                 D5Info = New DirectoryInfo(SubFolders(4).Name & "\")
-                                For Each D5Info In D5Info.GetDirectories
+                                For Each D5Info In D5Info.GetDirectories().OrderBy(Function(d) d.Name)
                                     If D5Info.Name = "PhotoData" Then Continue For
                                     WorkNode = SubFolders(4)
                                     KB = "予備1："
                                     AddSubNodes2(KB, D5Info, SubFolders(4))
                                     SubFolders(5) = SubFolders(4).Nodes(SubFolders(4).Nodes.Count - 1)
                                     D6Info = New DirectoryInfo(SubFolders(5).Name & "\")
-                                    For Each D6Info In D6Info.GetDirectories
+                                    For Each D6Info In D6Info.GetDirectories().OrderBy(Function(d) d.Name)
                                         If D6Info.Name = "PhotoData" Then Continue For
                                         WorkNode = SubFolders(5)
                                         KB = "予備2："
                                         AddSubNodes2(KB, D6Info, SubFolders(5))
                                         SubFolders(6) = SubFolders(5).Nodes(SubFolders(5).Nodes.Count - 1)
                                         D7Info = New DirectoryInfo(SubFolders(6).Name & "\")
-                                        For Each D7Info In D7Info.GetDirectories
+                                        For Each D7Info In D7Info.GetDirectories().OrderBy(Function(d) d.Name)
                                             If D7Info.Name = "PhotoData" Then Continue For
                                             WorkNode = SubFolders(6)
                                             KB = "予備3："
                                             AddSubNodes2(KB, D7Info, SubFolders(6))
                                             SubFolders(7) = SubFolders(6).Nodes(SubFolders(6).Nodes.Count - 1)
                                             D8Info = New DirectoryInfo(SubFolders(7).Name & "\")
-                                            For Each D8Info In D8Info.GetDirectories
+                                            For Each D8Info In D8Info.GetDirectories().OrderBy(Function(d) d.Name)
                                                 If D8Info.Name = "PhotoData" Then Continue For
                                                 WorkNode = SubFolders(7)
                                                 KB = "予備4："
                                                 AddSubNodes2(KB, D8Info, SubFolders(7))
                                                 SubFolders(8) = SubFolders(7).Nodes(SubFolders(7).Nodes.Count - 1)
                                                 D9Info = New DirectoryInfo(SubFolders(8).Name & "\")
-                                                For Each D9Info In D9Info.GetDirectories
+                                                For Each D9Info In D9Info.GetDirectories().OrderBy(Function(d) d.Name)
                                                     If D9Info.Name = "PhotoData" Then Continue For
                                                     WorkNode = SubFolders(8)
                                                     KB = "予備5："
