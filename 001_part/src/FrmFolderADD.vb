@@ -63,7 +63,7 @@ Public Class FrmFolderADD
         End If
 
         For Each node As TreeNode In GetAllNodes(Me.tv_Folder.Nodes)
-            If node.Name = TreeFocus Then
+            If IoPath(node.Name) = IoPath(TreeFocus) Then
 
                 Me.tv_Folder.SelectedNode = node
                 Me.tv_Folder.Focus()

@@ -441,7 +441,7 @@ Partial Public Class FrmMain
 			tv_Folder.Nodes(0).Nodes.Add(fld, "工事")
 
 			'工事写真サブフォルダ作成
-			fld = EnvPath & "\XML_Data\000工事\" & "000着手前及び完成写真 "
+			fld = EnvPath & "\XML_Data\000工事\" & "000着手前及び完成写真"
 			Directory.CreateDirectory(fld)
 			Directory.CreateDirectory(fld & "\" & "PhotoData")
 			' Nodes(0).Nodes(1) is 000工事 only because 未分類 is added to the root first. Changing
