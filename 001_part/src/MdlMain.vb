@@ -163,10 +163,12 @@ Module MdlMain
     Public NewPage As Boolean                           '　7.0.1追加
     Public ChangePage As Boolean                                     '7.0.5追加
     Public ChangeText As Boolean                                     '7.0.5追加
-    Public PhotoNo() As Boolean
-    Public MaxPhotoNo As Short
-    Public SankoNo() As Boolean
-    Public MaxSankoNo As Short
+    ' Photo and reference-drawing numbers start at 1 (P0000001, D0000001); the tables grow as
+    ' numbers are taken, so an album with none yet still finds its first free number.
+    Public PhotoNo(1) As Boolean
+    Public MaxPhotoNo As Short = 1
+    Public SankoNo(1) As Boolean
+    Public MaxSankoNo As Short = 1
     Public CusCap As Short                                  '7.0.6.0追加
     Public TreeFocus As String                              '7.0.6.0追加
     ''' <summary>
