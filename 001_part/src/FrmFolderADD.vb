@@ -1723,7 +1723,7 @@ Public Class FrmFolderADD
     ''' </summary>
     Private Sub PhotoDataRef(ByVal PhotoReN As String)
         '写真データファイルのフォルダ分類情報を書き換える
-        Dim DtaName As String = System.IO.Path.GetDirectoryName(PhotoReN) & "\photodata\" & System.IO.Path.GetFileNameWithoutExtension(PhotoReN) & ".dta"
+        Dim DtaName As String = System.IO.Path.GetDirectoryName(PhotoReN) & "\PhotoData\" & System.IO.Path.GetFileNameWithoutExtension(PhotoReN) & ".dta"
 
         'フォルダ分類が未取得ならパスから取り出す
         If TmpBunrui & TmpKubun & TmpKousyu & TmpSyubetu & TmpSaibetu & TmpYobi = "" Then
@@ -1854,7 +1854,7 @@ Public Class FrmFolderADD
             WriteNo = CShort(FreeFile())
             ' Output mode truncates the file, so it is written whole: header, the six
             ' classification fields, the marker, then the kept tail.
-            FileOpen(WriteNo, System.IO.Path.GetDirectoryName(PhotoReN) & "\photodata\" & System.IO.Path.GetFileNameWithoutExtension(PhotoReN) & ".dta", OpenMode.Output)
+            FileOpen(WriteNo, System.IO.Path.GetDirectoryName(PhotoReN) & "\PhotoData\" & System.IO.Path.GetFileNameWithoutExtension(PhotoReN) & ".dta", OpenMode.Output)
             PrintLine(WriteNo, DtaData(1))
             PrintLine(WriteNo, TmpBunrui)
             PrintLine(WriteNo, TmpKubun)
@@ -1874,7 +1874,7 @@ Public Class FrmFolderADD
             Dim DateStr As String
 
             NewNo = CShort(FreeFile())
-            FileOpen(NewNo, System.IO.Path.GetDirectoryName(PhotoReN) & "\photodata\" & System.IO.Path.GetFileNameWithoutExtension(PhotoReN) & ".dta", OpenMode.Output)
+            FileOpen(NewNo, System.IO.Path.GetDirectoryName(PhotoReN) & "\PhotoData\" & System.IO.Path.GetFileNameWithoutExtension(PhotoReN) & ".dta", OpenMode.Output)
             ' The photo number is the seven characters after the first in the file name. Example:
             ' a name starting X0000123 gives 123 and the display name 写真0123.JPG.
             PrintLine(NewNo, Integer.Parse(Mid(Microsoft.VisualBasic.Left(System.IO.Path.GetFileName(PhotoReN), 8), 2)))

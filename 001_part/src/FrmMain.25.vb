@@ -242,7 +242,7 @@ Partial Public Class FrmMain
                     DtaFile = SMNMove & "\" & lstTmp.Items(FileNo).Text
                     System.IO.File.Move(DtaFile, tv_Folder.SelectedNode.Name & "\" & System.IO.Path.GetFileName(DtaFile))
 
-                    StrTmp = System.IO.Path.GetDirectoryName(DtaFile) & "\photodata\" & Path.GetFileNameWithoutExtension(DtaFile) & ".dta"
+                    StrTmp = System.IO.Path.GetDirectoryName(DtaFile) & "\PhotoData\" & Path.GetFileNameWithoutExtension(DtaFile) & ".dta"
                     StrBuf = ""
                     FileNO2 = FreeFile()
                     ' The .dta has to be read at its old location before it is moved further down.
@@ -310,10 +310,10 @@ Partial Public Class FrmMain
                     ' An empty name means no attached file. A named file must still exist at the
                     ' source, and the destination photodata folder must already exist, or the move
                     ' throws.
-                    If Sinr <> "" Then System.IO.File.Move(System.IO.Path.GetDirectoryName(DtaFile) & "\photodata\" & Sinr, tv_Folder.SelectedNode.Name & "\photodata\" & Sinr)
-                    If Sinch <> "" Then System.IO.File.Move(System.IO.Path.GetDirectoryName(DtaFile) & "\photodata\" & Sinch, tv_Folder.SelectedNode.Name & "\photodata\" & Sinch)
+                    If Sinr <> "" Then System.IO.File.Move(System.IO.Path.GetDirectoryName(DtaFile) & "\PhotoData\" & Sinr, tv_Folder.SelectedNode.Name & "\PhotoData\" & Sinr)
+                    If Sinch <> "" Then System.IO.File.Move(System.IO.Path.GetDirectoryName(DtaFile) & "\PhotoData\" & Sinch, tv_Folder.SelectedNode.Name & "\PhotoData\" & Sinch)
 
-                    If szrk <> "" Then System.IO.File.Move(System.IO.Path.GetDirectoryName(DtaFile) & "\photodata\" & szrk, tv_Folder.SelectedNode.Name & "\photodata\" & szrk)
+                    If szrk <> "" Then System.IO.File.Move(System.IO.Path.GetDirectoryName(DtaFile) & "\PhotoData\" & szrk, tv_Folder.SelectedNode.Name & "\PhotoData\" & szrk)
 
                     FZDPath = System.IO.Path.GetDirectoryName(DtaFile) & "\PhotoData\" & System.IO.Path.GetFileNameWithoutExtension(DtaFile) & ".dta"
                     If System.IO.File.Exists(FZDPath) Then

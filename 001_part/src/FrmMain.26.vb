@@ -23,7 +23,7 @@ Partial Public Class FrmMain
         Dim TmpFree As Short
         Dim TmpFree2 As Short
 
-        Key = Path.GetDirectoryName(PreviewPath) & "\photodata\" & Path.GetFileNameWithoutExtension(PreviewPath) & ".dta"
+        Key = Path.GetDirectoryName(PreviewPath) & "\PhotoData\" & Path.GetFileNameWithoutExtension(PreviewPath) & ".dta"
 
         '属性がすべて初期状態の場合工事写真帳データから属性データを再生する。
         If TmpBunrui & TmpKubun & TmpKousyu & TmpSyubetu & TmpSaibetu & TmpYobi = "" Then
@@ -161,7 +161,7 @@ Partial Public Class FrmMain
             ' The input handle must be closed first, because opening the same path for Output
             ' truncates it.
             TmpFree2 = FreeFile()
-            FileOpen(TmpFree2, Path.GetDirectoryName(PreviewPath) & "\photodata\" & Path.GetFileNameWithoutExtension(PreviewPath) & ".dta", OpenMode.Output)
+            FileOpen(TmpFree2, Path.GetDirectoryName(PreviewPath) & "\PhotoData\" & Path.GetFileNameWithoutExtension(PreviewPath) & ".dta", OpenMode.Output)
 
             PrintLine(TmpFree2, TmpData(1))
 
@@ -183,7 +183,7 @@ Partial Public Class FrmMain
             Dim SFree As Short
 
             SFree = FreeFile()
-            FileOpen(SFree, Path.GetDirectoryName(PreviewPath) & "\photodata\" & Path.GetFileNameWithoutExtension(PreviewPath) & ".dta", OpenMode.Output)
+            FileOpen(SFree, Path.GetDirectoryName(PreviewPath) & "\PhotoData\" & Path.GetFileNameWithoutExtension(PreviewPath) & ".dta", OpenMode.Output)
             ' Characters 2 to 8 of the file name must be digits. For "P0000012.JPG" this writes 12
             ' here and "写真0012.JPG" as the third line.
             PrintLine(SFree, Integer.Parse(Mid(Strings.Left(Path.GetFileName(PreviewPath), 8), 2)))

@@ -167,7 +167,7 @@ Public Class FrmPhotoEdit
         ' Per-photo data lives in a photodata subfolder beside the image, named after the image
         ' without its extension. Without that file the form keeps the path-derived and Exif
         ' values, and a new file is written on closing.
-        Dim dtaPath As String = IO.Path.GetDirectoryName(PreviewPath) & "\photodata\" & IO.Path.GetFileNameWithoutExtension(PreviewPath) & ".dta"
+        Dim dtaPath As String = IO.Path.GetDirectoryName(PreviewPath) & "\PhotoData\" & IO.Path.GetFileNameWithoutExtension(PreviewPath) & ".dta"
         Dim strRet As String
         Dim strDelete As String
         Dim intNo As Short
@@ -278,7 +278,7 @@ Public Class FrmPhotoEdit
             ' Slots are kept packed: a slot's open button is enabled only once the slot before it
             ' holds a drawing.
             If txtSanko1.Text <> "" Then
-                SankoPath(0) = IO.Path.GetDirectoryName(PreviewPath) & "\photodata\" & txtSanko1.Text
+                SankoPath(0) = IO.Path.GetDirectoryName(PreviewPath) & "\PhotoData\" & txtSanko1.Text
                 'グループボックスをEnabled
                 SankoBox1.Enabled = True
                 '削除ボタンをEnable
@@ -287,7 +287,7 @@ Public Class FrmPhotoEdit
                 btnSanko2.Enabled = True
             End If
             If txtSanko2.Text <> "" Then
-                SankoPath(1) = IO.Path.GetDirectoryName(PreviewPath) & "\photodata\" & txtSanko2.Text
+                SankoPath(1) = IO.Path.GetDirectoryName(PreviewPath) & "\PhotoData\" & txtSanko2.Text
                 'グループボックスをEnabled
                 SankoBox2.Enabled = True
                 '削除ボタンをEnable
@@ -296,7 +296,7 @@ Public Class FrmPhotoEdit
                 btnSanko3.Enabled = True
             End If
             If txtSanko3.Text <> "" Then
-                SankoPath(2) = IO.Path.GetDirectoryName(PreviewPath) & "\photodata\" & txtSanko3.Text
+                SankoPath(2) = IO.Path.GetDirectoryName(PreviewPath) & "\PhotoData\" & txtSanko3.Text
                 'グループボックスをEnabled
                 SankoBox3.Enabled = True
                 '削除ボタンをEnable
@@ -627,8 +627,8 @@ Public Class FrmPhotoEdit
             ' The chosen file is copied into photodata as D plus a seven-digit number, replacing
             ' any file of that name; number 3 with ".jpeg" becomes D0000003.JPG. SankoPath then
             ' points at the copy, not at the source file.
-            IO.File.Copy(SankoPath(intSanko), IO.Path.GetDirectoryName(PreviewPath) & "\photodata\D" & NewPictureNo.ToString("0000000") & strEx.ToUpper, True)
-            SankoPath(intSanko) = IO.Path.GetDirectoryName(PreviewPath) & "\photodata\D" & NewPictureNo.ToString("0000000") & strEx.ToUpper
+            IO.File.Copy(SankoPath(intSanko), IO.Path.GetDirectoryName(PreviewPath) & "\PhotoData\D" & NewPictureNo.ToString("0000000") & strEx.ToUpper, True)
+            SankoPath(intSanko) = IO.Path.GetDirectoryName(PreviewPath) & "\PhotoData\D" & NewPictureNo.ToString("0000000") & strEx.ToUpper
 
             '画像の場合、プレビュー表示
             If strEx = ".JPG" Or strEx = ".TIF" Then
@@ -974,7 +974,7 @@ Public Class FrmPhotoEdit
         ' The dta file is rewritten on every close, however the dialog is closed. The order of
         ' lines here must match the reader in the Load handler exactly: fixed lines first, then
         ' multi-line fields each ended by its own marker line.
-        FileOpen(intNo, IO.Path.GetDirectoryName(PreviewPath) & "\photodata\" & IO.Path.GetFileNameWithoutExtension(PreviewPath) & ".dta", OpenMode.Output)
+        FileOpen(intNo, IO.Path.GetDirectoryName(PreviewPath) & "\PhotoData\" & IO.Path.GetFileNameWithoutExtension(PreviewPath) & ".dta", OpenMode.Output)
         '上から順に、シリアル番号、ファイル名、日本語ファイル名、写真-大分類、調査区分、、工種、種別、細別、予備
         'シリアル
         PrintLine(intNo, txtSiri.Text)
