@@ -202,9 +202,9 @@ Public Class FrmDataCheck
     Private Sub PhotoDataK(ByVal FNTmp As String)
         Photo_H += 1
 
-        ' The info file sits in a "photodata" folder beside the photo, with the same base name and
-        ' a .dta extension. Example: ...\a\IMG1.jpg maps to ...\a\photodata\IMG1.dta.
-        Dim PhotoOp As String = IO.Path.GetDirectoryName(FNTmp) & "\photodata\" & IO.Path.GetFileNameWithoutExtension(FNTmp) & ".dta"
+        ' The info file sits in a "PhotoData" folder beside the photo, with the same base name and
+        ' a .dta extension. Example: ...\a\IMG1.jpg maps to ...\a\PhotoData\IMG1.dta.
+        Dim PhotoOp As String = IO.Path.GetDirectoryName(FNTmp) & "\PhotoData\" & IO.Path.GetFileNameWithoutExtension(FNTmp) & ".dta"
         Dim strListItem() As String
 
         ' With no info file, the photo gets a single "enter photo information" row and none of the

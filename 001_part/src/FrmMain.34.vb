@@ -27,8 +27,8 @@ Partial Public Class FrmMain
 
 
             ' Every file in F_Path is treated as a photo and needs a matching .dta in the
-            ' photodata subfolder. A missing one makes FileOpen throw out of this method.
-            PhotoDtaFile = listPhotoFile.DirectoryName & "\photodata\" & System.IO.Path.GetFileNameWithoutExtension(listPhotoFile.Name) & ".dta"
+            ' PhotoData subfolder. A missing one makes FileOpen throw out of this method.
+            PhotoDtaFile = listPhotoFile.DirectoryName & "\PhotoData\" & System.IO.Path.GetFileNameWithoutExtension(listPhotoFile.Name) & ".dta"
 
             CommDtaFile = ""
 
@@ -197,25 +197,25 @@ Partial Public Class FrmMain
             Call System.IO.File.Copy(listPhotoFile.FullName, ErrMess & "\PHOTO\PIC\" & listPhotoFile.Name, True)
 
             If TmpD(15) <> "" Then
-                Call System.IO.File.Copy(listPhotoFile.DirectoryName & "\photodata\" & TmpD(15), ErrMess & "\PHOTO\DRA\" & TmpD(15), True)
+                Call System.IO.File.Copy(listPhotoFile.DirectoryName & "\PhotoData\" & TmpD(15), ErrMess & "\PHOTO\DRA\" & TmpD(15), True)
 
                 ' Row 0 holds the .dta path and rows 1 to 3 the drawing paths. DraData must
                 ' already be dimensioned with a first bound of 3 before this runs.
                 DraData(0, DraC) = PhotoDtaFile
-                DraData(1, DraC) = listPhotoFile.DirectoryName & "\photodata\" & TmpD(15)
+                DraData(1, DraC) = listPhotoFile.DirectoryName & "\PhotoData\" & TmpD(15)
 
                 ' The second and third drawings are copied only when every earlier drawing slot is
                 ' filled. A value in TmpD(19) with TmpD(15) empty is written to the XML but not
                 ' copied.
                 If TmpD(19) <> "" Then
-                    Call System.IO.File.Copy(listPhotoFile.DirectoryName & "\photodata\" & TmpD(19), ErrMess & "\PHOTO\DRA\" & TmpD(19), True)
+                    Call System.IO.File.Copy(listPhotoFile.DirectoryName & "\PhotoData\" & TmpD(19), ErrMess & "\PHOTO\DRA\" & TmpD(19), True)
 
-                    DraData(2, DraC) = listPhotoFile.DirectoryName & "\photodata\" & TmpD(19)
+                    DraData(2, DraC) = listPhotoFile.DirectoryName & "\PhotoData\" & TmpD(19)
 
                     If TmpD(23) <> "" Then
-                        Call System.IO.File.Copy(listPhotoFile.DirectoryName & "\photodata\" & TmpD(23), ErrMess & "\PHOTO\DRA\" & TmpD(23), True)
+                        Call System.IO.File.Copy(listPhotoFile.DirectoryName & "\PhotoData\" & TmpD(23), ErrMess & "\PHOTO\DRA\" & TmpD(23), True)
 
-                        DraData(3, DraC) = listPhotoFile.DirectoryName & "\photodata\" & TmpD(23)
+                        DraData(3, DraC) = listPhotoFile.DirectoryName & "\PhotoData\" & TmpD(23)
 
                     End If
                 End If

@@ -100,8 +100,8 @@ Partial Public Class FrmMain
 
             ReDim TMPStr(14)
             FNum = FreeFile()
-            ' Each photo's text lives in photodata\<same base name>.dta beside the photo.
-            DTAFileName = fInfo1.DirectoryName & "\photodata\" & System.IO.Path.GetFileNameWithoutExtension(fInfo1.Name) & ".dta"
+            ' Each photo's text lives in PhotoData\<same base name>.dta beside the photo.
+            DTAFileName = fInfo1.DirectoryName & "\PhotoData\" & System.IO.Path.GetFileNameWithoutExtension(fInfo1.Name) & ".dta"
             strBox = ""
 
             FileOpen(FNum, DTAFileName, OpenMode.Input)
