@@ -67,11 +67,12 @@ Public Class FrmPhotoEdit
         strPath = IO.Path.GetDirectoryName(PreviewPath)
         strTmp = strPath
 
-        ' Walks the directory path from its right end, one character per pass. It collects folder
-        ' names innermost first into stArray and stops at the XML_Data folder or at 未分類. The
-        ' PreviewPath.Length bound only caps the passes, and at most 11 names fit in stArray.
+        ' Walks the directory path from its right end, one character per pass, taking "\" or
+        ' Mono's "/" as separator. It collects folder names innermost first into stArray and
+        ' stops at the XML_Data folder or at 未分類. The PreviewPath.Length bound only caps the
+        ' passes, and at most 11 names fit in stArray.
         For k = 1 To PreviewPath.Length
-            If Microsoft.VisualBasic.Strings.Right(strPath, 1) = "\" Then
+            If Microsoft.VisualBasic.Strings.Right(strPath, 1) = "\" Or Microsoft.VisualBasic.Strings.Right(strPath, 1) = "/" Then
                 ' j-1 is the length of the folder name just passed over, because j counts the
                 ' characters trimmed from strPath since the last backslash.
                 If Microsoft.VisualBasic.Strings.Right(strTmp, j - 1) = "XML_Data" Then
@@ -209,8 +210,9 @@ Public Class FrmPhotoEdit
             txtKasyo.Text = LineInput(intNo)
             ' The saved date replaces any Exif date set earlier in this handler, so an edited date
             ' survives reopening. It is stored without the picker's leading space, e.g.
-            ' "2015-03-07".
-            dtpDate.Text = LineInput(intNo)
+            ' "2015-03-07"; it is parsed as the Text setter does on Windows (Mono's expects the
+            ' picker's own format).
+            dtpDate.Value = Date.Parse(LineInput(intNo))
             '採用
             Do
                 strDelete = LineInput(intNo)
