@@ -122,6 +122,23 @@ Public Class ElecTests
         Assert.Equal(2, Ui(Function() Frm.LstSMN.Items.Count))
         Assert.EndsWith("(2)", Ui(Function() n.Text))
         Assert.Equal("選択フォルダ：着手前及び完成写真 (2)", Ui(Function() Frm.lblF_Name.Text))
+        ' A photo dragged from the list onto another folder moves there with its data file.
+        Ui(Sub() Frm.LstSMN.Items(1).Selected = True)
+        Dim picked As String = Ui(Function() Frm.LstSMN.Items(1).Text)
+        Post(Sub() GetType(ListView).GetMethod("OnItemDrag", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Frm.LstSMN, New Object() {New ItemDragEventArgs(MouseButtons.Left, Frm.LstSMN.Items(1))}))
+        Threading.Thread.Sleep(1000)
+        Dim other As TreeNode = Node(Frm.tv_Folder, "000工事/003使用材料写真")
+        Drop(Frm.tv_Folder, Ui(Function() New Drawing.Point(other.Bounds.X + 5, other.Bounds.Y + 3)))
+        ' Ends the window system's drag loop, as releasing the mouse does.
+        Xdo("mouseup 1")
+        Xdo("key Escape")
+        Threading.Thread.Sleep(1000)
+        Dim moved As String = XmlData() & "/000工事/003使用材料写真/"
+        Assert.True(File.Exists(moved & picked))
+        Assert.True(File.Exists(moved & "PhotoData/" & Path.GetFileNameWithoutExtension(picked) & ".dta"))
+        Assert.Equal(files.Where(Function(f) f <> picked).ToArray(), Directory.GetFiles(folder).Select(Function(f) Path.GetFileName(f)).ToArray())
+        Assert.EndsWith("(1)", Ui(Function() n.Text))
+        Assert.EndsWith("(1)", Ui(Function() other.Text))
     End Sub
 
     ''' <summary>Brings the tab pages that hold a control to the front, as a user does before clicking it.</summary>
@@ -135,15 +152,21 @@ Public Class ElecTests
            End Sub)
     End Sub
 
-    ''' <summary>Opens a management-item dialog from its button, picks the first row of each list from the
-    ''' top down (each pick must give the next list rows) and presses its OK button.</summary>
+    ''' <summary>Opens a management-item dialog from its button, picks a row of each list from the top
+    ''' down (the first whose pick gives the next list rows) and presses its OK button.</summary>
     Private Shared Sub Choose(Of T As Form)(ByVal button As Button, ByVal ok As String, ByVal lists As Func(Of T, DataGridView()))
         Reveal(button)
         Post(Sub() button.PerformClick())
         Dim d As T = CType(Find(Function(f) TypeOf f Is T), T)
-        For Each g As DataGridView In lists(d)
-            Assert.True(Ui(Function() g.Rows.Count) > 0, GetType(T).Name & "." & g.Name & " lists no rows")
-            ClickCell(g, 0, 0)
+        Dim gs As DataGridView() = lists(d)
+        For i As Integer = 0 To gs.Length - 1
+            Dim g As DataGridView = gs(i)
+            Dim r As Integer = 0
+            Do
+                Assert.True(Ui(Function() g.Rows.Count) > r, GetType(T).Name & "." & g.Name & ": no row leads further")
+                ClickCell(g, 0, r)
+                r += 1
+            Loop Until i = gs.Length - 1 OrElse Ui(Function() gs(i + 1).Rows.Count) > 0
         Next
         Press(d, ok)
         Gone(d)
@@ -253,5 +276,27 @@ Public Class ElecTests
         Press(c, "キャンセル")
         Gone(c)
         Assert.Equal(1, Ui(Function() Frm.lstKousyu.Items.Count))
+    End Sub
+    <Fact>
+    Public Sub BusinessItemsArePickedFromTheCodeTables()
+        App.Start()
+        ' A new album for the design-work guideline (土木設計業務等), which has the 業務 tab.
+        Post(Sub() Frm.Mnu_NewFile.PerformClick())
+        If TypeOf Find(Function(f) TypeOf f Is Main.FrmMainMenu OrElse f.GetType().Name = "MessageBoxForm") IsNot Main.FrmMainMenu Then Answer("No")
+        Dim menu As Main.FrmMainMenu = CType(Find(Function(f) TypeOf f Is Main.FrmMainMenu), Main.FrmMainMenu)
+        Ui(Sub()
+               menu.rbElec.Checked = True
+               menu.cbAN1.SelectedIndex = 2
+           End Sub)
+        Press(menu, "実行")
+        Gone(menu)
+        Assert.Equal("土木設計20.5", M.DN_G)
+        Choose(Of Main.FrmKanriGC)(Frm.btnGCAdd, "追加", Function(d) {d.dgv_Code1, d.dgv_Code2, d.dgv_Code3, d.dgv_Code4, d.dgv_Code5})
+        Assert.Matches("^\w+$", Ui(Function() Frm.lstGCode.Items(0).Text))
+        Choose(Of Main.FrmKanriGK)(Frm.lstGKAdd, "追加", Function(d) {d.dgv_Bunrui, d.dgv_word})
+        Assert.NotEqual("", Ui(Function() Frm.lstGKey.Items(0).Text))
+        Choose(Of Main.FrmKanriHC)(Frm.btnHC1, "OK", Function(d) {d.dgv_Dai, d.dgv_Chu, d.dgv_Sho, d.dgv_Sai})
+        Assert.NotEqual("", Ui(Function() Frm.txtHKiC.Text))
+        Assert.NotEqual("", Ui(Function() Frm.txtHKiN.Text))
     End Sub
 End Class
