@@ -161,12 +161,13 @@ Public Class ElecTests
         Dim gs As DataGridView() = lists(d)
         For i As Integer = 0 To gs.Length - 1
             Dim g As DataGridView = gs(i)
+            Dim below As DataGridView = If(i < gs.Length - 1, gs(i + 1), Nothing)
             Dim r As Integer = 0
             Do
                 Assert.True(Ui(Function() g.Rows.Count) > r, GetType(T).Name & "." & g.Name & ": no row leads further")
                 ClickCell(g, 0, r)
                 r += 1
-            Loop Until i = gs.Length - 1 OrElse Ui(Function() gs(i + 1).Rows.Count) > 0
+            Loop Until below Is Nothing OrElse Ui(Function() below.Rows.Count) > 0
         Next
         Press(d, ok)
         Gone(d)
