@@ -47,6 +47,8 @@ Public Class frmDenChange
                 cbAN2.SelectedIndex = 1
             Case "デジタル18.1"
                 cbAN2.SelectedIndex = 2
+            Case "デジタル16.6"
+                cbAN2.SelectedIndex = 3
         End Select
     End Sub
 
@@ -119,13 +121,14 @@ Public Class frmDenChange
             End If
         End If
 
-        ' Any index other than 0 or 1 is stored as "デジタル18.1".
         If cbAN2.SelectedIndex = 0 Then
             DN_P = "デジタル22.9"
         ElseIf cbAN2.SelectedIndex = 1 Then
             DN_P = "デジタル20.5"
-        Else
+        ElseIf cbAN2.SelectedIndex = 2 Then
             DN_P = "デジタル18.1"
+        Else
+            DN_P = "デジタル16.6"
         End If
 
         Me.Close()
