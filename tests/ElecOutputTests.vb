@@ -1,12 +1,8 @@
 Imports Main = サクサク_工事写真メーカー７
 Imports M = サクサク_工事写真メーカー７.MdlMain
 
+''' <summary>Jobs 24-27: guideline change, data check, electronic-delivery output and its print preview.</summary>
 Public Class ElecOutputTests
-
-    Private Shared Sub Shot(ByVal name As String)
-        Threading.Thread.Sleep(700)
-        Shell("import -window root /tmp/el/" & name & ".png", AppWinStyle.Hide, True)
-    End Sub
 
     ''' <summary>A new 電子納品 album with the guideline picked on the mode menu (cbBunrui, cbAN1).</summary>
     Private Shared Sub NewElec(ByVal bunrui As Integer, ByVal an1 As Integer)
@@ -27,8 +23,8 @@ Public Class ElecOutputTests
         Ui(Sub() Frm.Refresh())
     End Sub
 
-    ''' <summary>Drops n JPEGs on the album's first photo folder, as from a file manager, and titles each in its editor.</summary>
-    Private Shared Sub PhotosIn(ByVal top As String, ByVal n As Integer)
+    ''' <summary>Adds the 区分 folder 道路改良 under a top folder, drops n JPEGs on it as from a file manager and, unless told not to, titles each in its editor.</summary>
+    Private Shared Sub PhotosIn(ByVal top As String, ByVal n As Integer, Optional ByVal titled As Boolean = True)
         Dim files As String() = Directory.GetFiles(Photos(n))
         Ui(Sub()
                Frm.TabMain.SelectedIndex = 1
@@ -49,7 +45,7 @@ Public Class ElecOutputTests
         Find(Function(f) f Is Frm AndAlso Ui(Function() AllNodes(Frm.tv_Folder.Nodes).Any(Function(t) t.Name.EndsWith("道路改良"))))
         Ui(Sub() Frm.tv_Folder.SelectedNode = AllNodes(Frm.tv_Folder.Nodes).First(Function(t) t.Name.EndsWith("道路改良")))
         [Call]("tv_Folder_DragDrop", Frm.tv_Folder, New DragEventArgs(New DataObject(DataFormats.FileDrop, files), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
-        For i As Integer = 0 To n - 1
+        For i As Integer = 0 To If(titled, n - 1, -1)
             Dim k As Integer = i
             Ui(Sub()
                    Frm.LstSMN.SelectedItems.Clear()
@@ -106,13 +102,21 @@ Public Class ElecOutputTests
     End Sub
 
     ''' <summary>電子納品データ出力 from the menu: the check passes, the output folder is typed in, No to showing it.</summary>
-    Private Shared Function Output() As String
+    Private Shared Function Output(Optional ByVal splitMB As Integer = 0) As String
         Dim dir As String = Path.Combine(Path.GetTempPath(), "elec-" & Guid.NewGuid.ToString("N"))
         Post(Sub() Frm.Mnu_DenS.PerformClick())
         Answer("OK")
         Assert.Equal("情報に不備はありません。データ出力を続行します。", Answer("OK"))
         Dim d As Form = Find(Function(f) TypeOf f Is Main.FrmE_Data)
-        Ui(Sub() CType(d, Main.FrmE_Data).txtFolderPath.Text = dir)
+        Ui(Sub()
+               Dim e As Main.FrmE_Data = CType(d, Main.FrmE_Data)
+               e.txtFolderPath.Text = dir
+               If splitMB > 0 Then
+                   e.rdbYes.Checked = True
+                   e.cmbMAX.SelectedIndex = 4
+                   e.numCAP.Value = splitMB
+               End If
+           End Sub)
         Press(d, "OK")
         Gone(d)
         Answer("No")
@@ -149,5 +153,126 @@ Public Class ElecOutputTests
             Assert.Equal("", XmlLint(photo))
             Assert.Equal("", XmlLint(Path.Combine(dir, album.Index)))
         Next
+    End Sub
+    ''' <summary>Raises a double-click on the list's selected row as the user's mouse does.</summary>
+    Private Shared Sub DoubleClickRow(ByVal list As ListView, ByVal text As String)
+        Ui(Sub() list.Items.Cast(Of ListViewItem)().First(Function(r) r.Text = text).Selected = True)
+        Dim m As Reflection.MethodInfo = GetType(Control).GetMethod("OnMouseDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        list.BeginInvoke(New Action(Sub() m.Invoke(list, New Object() {New MouseEventArgs(MouseButtons.Left, 2, 10, 10, 0)})))
+    End Sub
+
+    ''' <summary>The text of a page's RTF as the program shows it.</summary>
+    Private Shared Function Plain(ByVal rtf As String) As String
+        Return Ui(Function()
+                      Using r As New Main.RtfBox
+                          r.Rtf = rtf
+                          Return r.Text
+                      End Using
+                  End Function)
+    End Function
+
+    Private Shared Function Rows(ByVal list As ListView) As String()
+        Return Ui(Function() list.Items.Cast(Of ListViewItem)().Select(Function(r) r.Text).ToArray())
+    End Function
+
+    <Fact>
+    Public Sub GuidelineAndPhotoStandardChangeInTheirDialog()
+        App.Start()
+        NewAlbum(elec:=True)
+        Post(Sub() Frm.Mnu_DenH.PerformClick())
+        Dim d As Main.frmDenChange = CType(Find(Function(f) TypeOf f Is Main.frmDenChange), Main.frmDenChange)
+        ' 電気通信設備編 平成16年6月 brings its own photo standard, 平成16年6月.
+        Ui(Sub()
+               d.cbBunrui.SelectedIndex = 1
+               d.cbAN1.SelectedIndex = 1
+           End Sub)
+        Assert.Equal(3, Ui(Function() d.cbAN2.SelectedIndex))
+        Press(d, "OK")
+        Gone(d)
+        Assert.Equal("工事完成16.6電", M.DN_G)
+        Assert.Equal("デジタル16.6", M.DN_P)
+        Assert.Equal("工事完成図書(電)H16.6/デジタル写真管理16.6 ", Ui(Function() Frm.tv_Folder.Nodes(0).Text))
+        ' Reopened, the dialog shows the choice made.
+        Post(Sub() Frm.Mnu_DenH.PerformClick())
+        d = CType(Find(Function(f) TypeOf f Is Main.frmDenChange), Main.frmDenChange)
+        Assert.Equal({1, 1, 3}, Ui(Function() {d.cbBunrui.SelectedIndex, d.cbAN1.SelectedIndex, d.cbAN2.SelectedIndex}))
+        Press(d, "キャンセル")
+        Gone(d)
+    End Sub
+
+    <Fact>
+    Public Sub DataCheckListsWhatIsMissingAndARowOpensItsEditor()
+        App.Start()
+        NewAlbum(elec:=True)
+        Post(Sub() Frm.Mnu_DenC.PerformClick())
+        Dim d As Main.FrmDataCheck = CType(Find(Function(f) TypeOf f Is Main.FrmDataCheck), Main.FrmDataCheck)
+        Assert.Contains("出力する写真がありません。", Rows(d.lstErrList))
+        Assert.Contains("発注年度を入力してください。", Rows(d.lstErrList))
+        DoubleClickRow(d.lstErrList, "工種-工法型式を入力してください。")
+        Dim k As Form = Find(Function(f) TypeOf f Is Main.FrmKanriKou)
+        Press(k, "キャンセル")
+        Gone(k)
+        Gone(d)
+        Assert.Equal(2, Ui(Function() Frm.TabMain.SelectedIndex))
+    End Sub
+
+    <Fact>
+    Public Sub DataCheckSendsAnUntitledPhotoToItsEditorAndPassesOnceTitled()
+        App.Start()
+        NewAlbum(elec:=True)
+        PhotosIn("工事", 1, titled:=False)
+        KoujiItems()
+        Post(Sub() Frm.Mnu_DenC.PerformClick())
+        Dim d As Main.FrmDataCheck = CType(Find(Function(f) TypeOf f Is Main.FrmDataCheck), Main.FrmDataCheck)
+        Assert.Equal({"写真タイトルを入力してください。"}, Rows(d.lstErrList))
+        DoubleClickRow(d.lstErrList, "写真タイトルを入力してください。")
+        Dim ed As Main.FrmPhotoEdit = CType(Find(Function(f) TypeOf f Is Main.FrmPhotoEdit), Main.FrmPhotoEdit)
+        Assert.Equal(Drawing.Color.Red, Ui(Function() ed.Label7.ForeColor))
+        Ui(Sub()
+               ed.txtTitle.Text = "路体盛土"
+               ed.Close()
+           End Sub)
+        Gone(d)
+        Post(Sub() Frm.Mnu_DenC.PerformClick())
+        Assert.Equal("情報に不備はありません。", Answer("OK"))
+        d = CType(Find(Function(f) TypeOf f Is Main.FrmDataCheck), Main.FrmDataCheck)
+        Assert.Empty(Rows(d.lstErrList))
+        Ui(Sub() d.Close())
+        Gone(d)
+    End Sub
+
+    <Fact>
+    Public Sub SplitOutputGivesEachMediaFolderItsOwnValidXml()
+        App.Start()
+        NewAlbum(elec:=True)
+        PhotosIn("工事", 2)
+        KoujiItems()
+        Dim dir As String = Output(splitMB:=10)
+        Dim media As String = Path.Combine(dir, "1枚目")
+        Assert.False(Directory.Exists(Path.Combine(dir, "PHOTO")))
+        Assert.Equal(2, Directory.GetFiles(Path.Combine(media, "PHOTO", "PIC")).Length)
+        Assert.Equal("", XmlLint(Path.Combine(media, "PHOTO", "PHOTO.XML")))
+        Assert.Equal("", XmlLint(Path.Combine(media, "INDEX_C.XML")))
+    End Sub
+
+    <Fact>
+    Public Sub PrintPreviewBuildsPagesFromThePhotosWithTheChosenFields()
+        App.Start()
+        NewAlbum(elec:=True)
+        PhotosIn("工事", 2)
+        Post(Sub() Frm.TabMain.SelectedIndex = 0)
+        Dim d As Main.FrmTextSel = CType(Find(Function(f) TypeOf f Is Main.FrmTextSel), Main.FrmTextSel)
+        ' The title shows the photo title, the first text row the 区分.
+        Ui(Sub()
+               d.cbTitle.SelectedIndex = 13
+               d.cb1g.SelectedIndex = 2
+           End Sub)
+        Press(d, "OK")
+        Gone(d)
+        Ui(Sub() Frm.Refresh())
+        Assert.Matches("P000000\d\.JPG$", M.FilePath(0, 1))
+        Assert.Matches("P000000\d\.JPG$", M.FilePath(1, 1))
+        Assert.StartsWith("写真の題", Plain(M.PhotoTitle(0, 1)))
+        Assert.StartsWith("区分：道路改良" & vbLf, Plain(M.TextData(0, 1)))
     End Sub
 End Class
