@@ -22,6 +22,7 @@ Public Class SetExtensionTests
             Assert.Contains("%1", cmd)
             Assert.Contains("fileicon.ico,0", RegValue(home, k & "/DefaultIcon"))
         Next
+        Assert.True(File.Exists(Path.Combine(BuildDir, "fileicon.ico")))
     End Sub
 
     <Fact>
