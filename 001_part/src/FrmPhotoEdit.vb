@@ -67,11 +67,12 @@ Public Class FrmPhotoEdit
         strPath = IO.Path.GetDirectoryName(PreviewPath)
         strTmp = strPath
 
-        ' Walks the directory path from its right end, one character per pass. It collects folder
-        ' names innermost first into stArray and stops at the XML_Data folder or at 未分類. The
-        ' PreviewPath.Length bound only caps the passes, and at most 11 names fit in stArray.
+        ' Walks the directory path from its right end, one character per pass, taking "\" or
+        ' Mono's "/" as separator. It collects folder names innermost first into stArray and
+        ' stops at the XML_Data folder or at 未分類. The PreviewPath.Length bound only caps the
+        ' passes, and at most 11 names fit in stArray.
         For k = 1 To PreviewPath.Length
-            If Microsoft.VisualBasic.Strings.Right(strPath, 1) = "\" Then
+            If Microsoft.VisualBasic.Strings.Right(strPath, 1) = "\" Or Microsoft.VisualBasic.Strings.Right(strPath, 1) = "/" Then
                 ' j-1 is the length of the folder name just passed over, because j counts the
                 ' characters trimmed from strPath since the last backslash.
                 If Microsoft.VisualBasic.Strings.Right(strTmp, j - 1) = "XML_Data" Then
@@ -167,7 +168,7 @@ Public Class FrmPhotoEdit
         ' Per-photo data lives in a photodata subfolder beside the image, named after the image
         ' without its extension. Without that file the form keeps the path-derived and Exif
         ' values, and a new file is written on closing.
-        Dim dtaPath As String = IO.Path.GetDirectoryName(PreviewPath) & "\photodata\" & IO.Path.GetFileNameWithoutExtension(PreviewPath) & ".dta"
+        Dim dtaPath As String = IO.Path.GetDirectoryName(PreviewPath) & "\PhotoData\" & IO.Path.GetFileNameWithoutExtension(PreviewPath) & ".dta"
         Dim strRet As String
         Dim strDelete As String
         Dim intNo As Short
@@ -209,8 +210,9 @@ Public Class FrmPhotoEdit
             txtKasyo.Text = LineInput(intNo)
             ' The saved date replaces any Exif date set earlier in this handler, so an edited date
             ' survives reopening. It is stored without the picker's leading space, e.g.
-            ' "2015-03-07".
-            dtpDate.Text = LineInput(intNo)
+            ' "2015-03-07"; it is parsed as the Text setter does on Windows (Mono's expects the
+            ' picker's own format).
+            dtpDate.Value = Date.Parse(LineInput(intNo))
             '採用
             Do
                 strDelete = LineInput(intNo)
@@ -278,7 +280,7 @@ Public Class FrmPhotoEdit
             ' Slots are kept packed: a slot's open button is enabled only once the slot before it
             ' holds a drawing.
             If txtSanko1.Text <> "" Then
-                SankoPath(0) = IO.Path.GetDirectoryName(PreviewPath) & "\photodata\" & txtSanko1.Text
+                SankoPath(0) = IO.Path.GetDirectoryName(PreviewPath) & "\PhotoData\" & txtSanko1.Text
                 'グループボックスをEnabled
                 SankoBox1.Enabled = True
                 '削除ボタンをEnable
@@ -287,7 +289,7 @@ Public Class FrmPhotoEdit
                 btnSanko2.Enabled = True
             End If
             If txtSanko2.Text <> "" Then
-                SankoPath(1) = IO.Path.GetDirectoryName(PreviewPath) & "\photodata\" & txtSanko2.Text
+                SankoPath(1) = IO.Path.GetDirectoryName(PreviewPath) & "\PhotoData\" & txtSanko2.Text
                 'グループボックスをEnabled
                 SankoBox2.Enabled = True
                 '削除ボタンをEnable
@@ -296,7 +298,7 @@ Public Class FrmPhotoEdit
                 btnSanko3.Enabled = True
             End If
             If txtSanko3.Text <> "" Then
-                SankoPath(2) = IO.Path.GetDirectoryName(PreviewPath) & "\photodata\" & txtSanko3.Text
+                SankoPath(2) = IO.Path.GetDirectoryName(PreviewPath) & "\PhotoData\" & txtSanko3.Text
                 'グループボックスをEnabled
                 SankoBox3.Enabled = True
                 '削除ボタンをEnable
@@ -627,8 +629,8 @@ Public Class FrmPhotoEdit
             ' The chosen file is copied into photodata as D plus a seven-digit number, replacing
             ' any file of that name; number 3 with ".jpeg" becomes D0000003.JPG. SankoPath then
             ' points at the copy, not at the source file.
-            IO.File.Copy(SankoPath(intSanko), IO.Path.GetDirectoryName(PreviewPath) & "\photodata\D" & NewPictureNo.ToString("0000000") & strEx.ToUpper, True)
-            SankoPath(intSanko) = IO.Path.GetDirectoryName(PreviewPath) & "\photodata\D" & NewPictureNo.ToString("0000000") & strEx.ToUpper
+            IO.File.Copy(SankoPath(intSanko), IO.Path.GetDirectoryName(PreviewPath) & "\PhotoData\D" & NewPictureNo.ToString("0000000") & strEx.ToUpper, True)
+            SankoPath(intSanko) = IO.Path.GetDirectoryName(PreviewPath) & "\PhotoData\D" & NewPictureNo.ToString("0000000") & strEx.ToUpper
 
             '画像の場合、プレビュー表示
             If strEx = ".JPG" Or strEx = ".TIF" Then
@@ -974,7 +976,7 @@ Public Class FrmPhotoEdit
         ' The dta file is rewritten on every close, however the dialog is closed. The order of
         ' lines here must match the reader in the Load handler exactly: fixed lines first, then
         ' multi-line fields each ended by its own marker line.
-        FileOpen(intNo, IO.Path.GetDirectoryName(PreviewPath) & "\photodata\" & IO.Path.GetFileNameWithoutExtension(PreviewPath) & ".dta", OpenMode.Output)
+        FileOpen(intNo, IO.Path.GetDirectoryName(PreviewPath) & "\PhotoData\" & IO.Path.GetFileNameWithoutExtension(PreviewPath) & ".dta", OpenMode.Output)
         '上から順に、シリアル番号、ファイル名、日本語ファイル名、写真-大分類、調査区分、、工種、種別、細別、予備
         'シリアル
         PrintLine(intNo, txtSiri.Text)
