@@ -268,6 +268,8 @@ Public Class FrmPageDel
         End If
         ' Set after every completed action, so the ledger counts as changed.
         ChangeTag = "変更"
+        ' Mono ignores Close on a disabled form, so the form is enabled again first.
+        Me.Enabled = True
         Me.Close()
     End Sub
 End Class
