@@ -588,7 +588,8 @@ Partial Public Class FrmMain
             lngMax = LstFile.Items.Count
             LstFile.Items.Clear()
 
-            For Each fi In di.GetFiles()                                      ' ファイル情報の取得
+            ' By name, as Windows lists a folder; Mono gives the file system's own order.
+            For Each fi In di.GetFiles().OrderBy(Function(f) f.Name)                                    ' ファイル情報の取得
                 strFileExt = Microsoft.VisualBasic.Right(fi.Name, 4).ToLower
                 If strFileExt = ".jpg" Or strFileExt = "jpeg" Or strFileExt = ".bmp" Or _
                    strFileExt = ".gif" Or strFileExt = ".tif" Or strFileExt = "tiff" Or _
