@@ -60,6 +60,7 @@ Public Class FrmPhotoADD
         If rbIns.Checked = True Then
             If MaxPage = 300 Then
                 MsgBox("作成済みページ数が上限の" & 300 & "ページに達しているため、写真の挿入はできません。", vbCritical, "写真データ一括取り込み")
+                Me.Enabled = True
                 Me.Close()
                 Exit Sub
             Else
@@ -77,6 +78,7 @@ Public Class FrmPhotoADD
                     If Me.rbIns.Checked = True Then
                         If MaxPage = 300 Then
                             MsgBox("ページ数が上限の" & 300 & "ページを超えてしまうため、最後までデータを取り込むことができませんでした。", vbCritical, "写真データ一括取り込み")
+                            Me.Enabled = True
                             Me.Close()
                             Exit Sub
                         Else
@@ -100,6 +102,7 @@ Public Class FrmPhotoADD
                         ' set back to 300 and the remaining photos are skipped.
                         If MaxPage = 301 Then
                             MsgBox("ページ数が上限の" & 300 & "ページを超えてしまうため、最後までデータを取り込むことができませんでした。", vbCritical, "写真データ一括取り込み")
+                            Me.Enabled = True
                             Me.Close()
                             MaxPage = 300
                             Exit For
@@ -114,6 +117,7 @@ Public Class FrmPhotoADD
                         "製品版では" & 300 & "ページまで作成することができます。")
                         MaxPage = 5
                         Page = 5
+                        Me.Enabled = True
                         Me.Close()
                         Exit Sub
                     End If
@@ -129,6 +133,7 @@ Public Class FrmPhotoADD
                     If Me.rbIns.Checked = True Then
                         If MaxPage = 300 Then
                             MsgBox("ページ数が上限の" & 300 & "ページを超えてしまうため、最後までデータを取り込むことができませんでした。", vbCritical, "写真データ一括取り込み")
+                            Me.Enabled = True
                             Me.Close()
                             Exit Sub
                         Else
@@ -159,6 +164,7 @@ Public Class FrmPhotoADD
                         "製品版では" & 300 & "ページまで作成することができます。")
                         MaxPage = 5
                         Page = 5
+                        Me.Enabled = True
                         Me.Close()
                         Exit Sub
                     End If
@@ -170,6 +176,8 @@ Public Class FrmPhotoADD
         ' 6 photos from page 1 leave Page at 3 with Btn_No 0, which ends as page 2.
         If Btn_No = 0 Then Page -= 1
         ChangeTag = "変更"
+        ' Mono closes no disabled form, so the guard set above is lifted before each Close.
+        Me.Enabled = True
         Me.Close()
     End Sub
 
