@@ -9,8 +9,11 @@
 ''' way with the clipboard's own text before pasting.
 ''' Mono's reader also turns the closing \par of a document into one more line break, so text grows
 ''' a line at each round trip; the setters drop that last \par, as Windows does not add the line.
-''' Past the end of the text Mono's SelectionFont is Nothing where Windows gives the box's font, and a
-''' hidden box has no line layout until its window exists, so GetLineFromCharIndex creates it first.
+''' A selection that ends on the empty last line gets such a \par as well, so SelectedRtf drops it there.
+''' Past the end of the text Mono's SelectionFont is Nothing, and on an empty last line it and
+''' SelectionColor throw, where Windows gives the box's font and colour; and a hidden box has no line
+''' layout until its window exists, and making the window later drops the formatting, so
+''' GetLineFromCharIndex and the Rtf setter create it first.
 ''' </summary>
 Public Class RtfBox
     Inherits RichTextBox
@@ -20,12 +23,14 @@ Public Class RtfBox
             Return Mend(MyBase.Rtf, Text)
         End Get
         Set(ByVal value As String)
+            If Not IsHandleCreated Then CreateHandle()
             MyBase.Rtf = LastPar(value)
         End Set
     End Property
 
     Public Shadows Property SelectedRtf() As String
         Get
+            If SelectionStart + SelectionLength >= TextLength AndAlso SelectedText.EndsWith(vbLf) Then Return LastPar(Mend(MyBase.SelectedRtf, SelectedText))
             Return Mend(MyBase.SelectedRtf, SelectedText)
         End Get
         Set(ByVal value As String)
@@ -35,10 +40,27 @@ Public Class RtfBox
 
     Public Shadows Property SelectionFont() As Font
         Get
-            Return If(MyBase.SelectionFont, Font)
+            Try
+                Return If(MyBase.SelectionFont, Font)
+            Catch ex As NullReferenceException
+                Return Font
+            End Try
         End Get
         Set(ByVal value As Font)
             MyBase.SelectionFont = value
+        End Set
+    End Property
+
+    Public Shadows Property SelectionColor() As Color
+        Get
+            Try
+                Return MyBase.SelectionColor
+            Catch ex As NullReferenceException
+                Return ForeColor
+            End Try
+        End Get
+        Set(ByVal value As Color)
+            MyBase.SelectionColor = value
         End Set
     End Property
 
