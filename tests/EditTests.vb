@@ -136,6 +136,23 @@ Public Class EditTests
         Dim drawn As Bitmap = Ui(Function() New Bitmap(Frm.PctPhoto1.Image))
         Assert.True(Enumerable.Range(0, drawn.Width).Any(Function(x) drawn.GetPixel(x, drawn.Height \ 5 + 1).A > 0 OrElse drawn.GetPixel(x, drawn.Height * 4 \ 5).A > 0), "no drawing on the page")
         Assert.EndsWith("*", Ui(Function() Frm.Text))
+        ' A .wpb keeps the crop and the drawing.
+        Post(Sub() Frm.Mnu_NewSave.PerformClick())
+        Dim t As Form = Find(Function(x) TypeOf x Is Main.FrmSaveType)
+        Ui(Sub() Controls(t).OfType(Of RadioButton)().First(Function(r) r.Text = "画像データを含めて保存する").Checked = True)
+        Press(t, "OK")
+        Dim file As String = Path.Combine(dir, "drawn.wpb")
+        FileDialog(file)
+        NewAlbum()
+        Post(Sub() Frm.Mnu_Open.PerformClick())
+        FileDialog(file)
+        Ui(Sub() Frm.Refresh())
+        Assert.True(IO.File.Exists(M.IoPath(M.FilePath(0, 1))))
+        Assert.True(IO.File.Exists(M.IoPath(M.DrawPath(0, 1))))
+        Using b As New Bitmap(M.IoPath(M.FilePath(0, 1)))
+            Assert.Equal(cut.Width, b.Width)
+        End Using
+        Assert.NotNull(Ui(Function() Frm.PctPhoto1.Image))
     End Sub
 
     <Fact>
