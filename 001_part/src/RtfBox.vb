@@ -9,8 +9,13 @@
 ''' way with the clipboard's own text before pasting.
 ''' Mono's reader also turns the closing \par of a document into one more line break, so text grows
 ''' a line at each round trip; the setters drop that last \par, as Windows does not add the line.
-''' Past the end of the text Mono's SelectionFont is Nothing where Windows gives the box's font, and a
+''' A selection that ends in a line break gets that closing \par on top of its own, so SelectedRtf
+''' drops one.
+''' Past the end of the text Mono's SelectionFont and SelectionColor are Nothing or throw, where
+''' Windows gives the box's font and colour; and a
 ''' hidden box has no line layout until its window exists, so GetLineFromCharIndex creates it first.
+''' Once wrapped text is selected past its end, Mono loses a shorter SelectionLength (it selects
+''' nothing), so the setter empties the selection first.
 ''' </summary>
 Public Class RtfBox
     Inherits RichTextBox
@@ -26,6 +31,7 @@ Public Class RtfBox
 
     Public Shadows Property SelectedRtf() As String
         Get
+            If SelectedText.EndsWith(vbLf) Then Return LastPar(Mend(MyBase.SelectedRtf, SelectedText))
             Return Mend(MyBase.SelectedRtf, SelectedText)
         End Get
         Set(ByVal value As String)
@@ -35,10 +41,37 @@ Public Class RtfBox
 
     Public Shadows Property SelectionFont() As Font
         Get
-            Return If(MyBase.SelectionFont, Font)
+            Try
+                Return If(MyBase.SelectionFont, Font)
+            Catch ex As NullReferenceException
+                Return Font
+            End Try
         End Get
         Set(ByVal value As Font)
             MyBase.SelectionFont = value
+        End Set
+    End Property
+
+    Public Shadows Property SelectionColor() As Color
+        Get
+            Try
+                Return MyBase.SelectionColor
+            Catch ex As NullReferenceException
+                Return ForeColor
+            End Try
+        End Get
+        Set(ByVal value As Color)
+            MyBase.SelectionColor = value
+        End Set
+    End Property
+
+    Public Shadows Property SelectionLength() As Integer
+        Get
+            Return MyBase.SelectionLength
+        End Get
+        Set(ByVal value As Integer)
+            MyBase.SelectionLength = 0
+            MyBase.SelectionLength = value
         End Set
     End Property
 
