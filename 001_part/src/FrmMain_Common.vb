@@ -446,17 +446,20 @@ Partial Public Class FrmMain
 
     ''' <summary>
     ''' DrawString for the print pages, which draw in millimetres. Under Mono, libgdiplus ignores
-    ''' PageUnit for the text position and takes x, y as device units: points when printing (where
-    ''' it reports 300 dpi), pixels at DpiX in the preview. Elsewhere the call is passed on as is.
+    ''' PageUnit for the text position and takes x, y as device units: points when printing (whatever
+    ''' resolution it reports: 300 dpi, or 200 once a page's colour is set), pixels at DpiX in the
+    ''' preview, which draws on bitmaps at the screen's resolution. Elsewhere the call is passed on as is.
     ''' </summary>
     Private Sub PrtStr(ByVal g As Graphics, ByVal s As String, ByVal f As System.Drawing.Font, ByVal b As Brush, ByVal x As Single, ByVal y As Single)
         If Type.GetType("Mono.Runtime") IsNot Nothing And g.PageUnit = GraphicsUnit.Millimeter Then
-            Dim k As Single = If(g.DpiX = 300, 72, g.DpiX) / 25.4
+            Dim k As Single = If(g.DpiX = PreviewDpi, g.DpiX, 72) / 25.4
             x = x * k
             y = y * k
         End If
         g.DrawString(s, f, b, x, y)
     End Sub
+
+    Private Shared ReadOnly PreviewDpi As Single = New Bitmap(1, 1).HorizontalResolution
 
 #End Region
 End Class
