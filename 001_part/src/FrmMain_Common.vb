@@ -105,6 +105,13 @@ Partial Public Class FrmMain
         ' Forces single-sided output first so duplex is only on when Ryomen is set; the cover is
         ' printed before duplex is switched on below.
         If PrtDocPage.PrinterSettings.CanDuplex = True Then PrtDocPage.PrinterSettings.Duplex = Duplex.Simplex
+        ' Under Mono a preview leaves its own controller on the document it showed, so a later Print
+        ' would only draw the preview again; the documents get a printing controller back.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            PrtCoverPage.PrintController = New StandardPrintController
+            PrtIndexPage.PrintController = New StandardPrintController
+            PrtDocPage.PrintController = New StandardPrintController
+        End If
         ' Each pass prints one complete set (cover, index, photo pages); PrtPage_bu sets how many
         ' sets.
         For even = 1 To PrtPage_bu
