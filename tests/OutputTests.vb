@@ -1,0 +1,259 @@
+Imports System.Reflection
+Imports System.Text.RegularExpressions
+Imports Main = サクサク_工事写真メーカー７
+Imports M = サクサク_工事写真メーカー７.MdlMain
+
+''' <summary>Jobs 17-19: printing through FrmPrint to the cups-pdf printer "PDF", the print previews and the PDF export.</summary>
+Public Class OutputTests
+
+    ''' <summary>Where cups-pdf writes each print job (tests/printer sets it up).</summary>
+    Private Const Spool As String = "/root/PDF"
+
+    ''' <summary>Types into a slot's title (or its first text row) in place, as a click on it opens it, and leaves the box.</summary>
+    Private Shared Sub Write(ByVal slot As Integer, ByVal title As Boolean, ByVal s As String)
+        Dim n As String = CStr(slot + 1)
+        Dim v As Object = GetType(Main.FrmMain).GetField(If(title, "RTxtPhotoTitle", "RTxtLabel") & n, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Frm)
+        Dim label As Control = If(title, CType(v, Control), CType(v, Control())(0))
+        Ui(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(label, New Object() {EventArgs.Empty}))
+        Ui(Sub()
+               Controls(Frm).First(Function(c) c.Name = If(title, "RTxtPhotoTitleR", "RTxtBoxR") & n).Text = s
+               Frm.TabMain.Focus()
+           End Sub)
+    End Sub
+
+    ''' <summary>A new album: two cover fields; page 1 with two photos, a title and a text that wraps; page 2 with a photo and a title.</summary>
+    Private Shared Sub Album()
+        App.Start()
+        NewAlbum()
+        BrowseFolder(Photos(3))
+        Listed(3)
+        Ui(Sub()
+               Frm.TxtTitle.Text = "駅前広場整備工事"
+               Frm.TxtCoName.Text = "山田建設株式会社"
+           End Sub)
+        PutPhoto(0, 0)
+        PutPhoto(1, 1)
+        Write(0, True, "基礎配筋")
+        Write(0, False, "配筋検査の状況")
+        Ui(Sub() Frm.BtnNextpage.PerformClick())
+        Listed(3)
+        PutPhoto(2, 0)
+        Write(0, True, "埋戻し完了")
+        Ui(Sub() Frm.BtnToppage.PerformClick())
+    End Sub
+
+    ''' <summary>Waits until the image tab lists n photos.</summary>
+    Private Shared Sub Listed(ByVal n As Integer)
+        Dim until As Date = Now.AddSeconds(30)
+        Do Until Ui(Function() Frm.LstFile.Items.Count) >= n OrElse Now > until
+            Threading.Thread.Sleep(200)
+        Loop
+    End Sub
+
+    ''' <summary>Starts a click that opens modal dialogs; the flag it gives turns true once the click's handler has returned.</summary>
+    Private Shared Function Begin(ByVal item As ToolStripItem) As Func(Of Boolean)
+        Dim done As Boolean
+        Post(Sub()
+                 item.PerformClick()
+                 done = True
+             End Sub)
+        Return Function() done
+    End Function
+
+    Private Shared Sub Ended(ByVal done As Func(Of Boolean))
+        Dim until As Date = Now.AddSeconds(60)
+        Do Until done()
+            If Now > until Then Throw New TimeoutException("the click has not returned")
+            Threading.Thread.Sleep(100)
+        Loop
+    End Sub
+
+    ''' <summary>Clicks a preview menu item, waits until its dialog has drawn its pages, closes it; the number of pages.</summary>
+    Private Shared Function Preview(ByVal item As ToolStripItem) As Integer
+        Dim done As Func(Of Boolean) = Begin(item)
+        Dim d As PrintPreviewDialog = CType(Find(Function(f) TypeOf f Is PrintPreviewDialog), PrintPreviewDialog)
+        ' Mono's preview control keeps the pages it drew here.
+        Dim drawn As FieldInfo = GetType(PrintPreviewControl).GetField("page_infos", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Dim pages As Array = Nothing
+        Dim until As Date = Now.AddSeconds(60)
+        Do While pages Is Nothing AndAlso Now < until
+            Threading.Thread.Sleep(200)
+            pages = Ui(Function() CType(drawn.GetValue(d.PrintPreviewControl), Array))
+        Loop
+        Ui(Sub() d.Close())
+        Gone(d)
+        Ended(done)
+        Return If(pages Is Nothing, 0, pages.Length)
+    End Function
+
+    ''' <summary>Prints from the menu bar through FrmPrint as set by the given step; the PDFs the printer wrote, oldest first.</summary>
+    Private Shared Function Print(ByVal setup As Action(Of Main.FrmPrint), ByVal jobs As Integer) As String()
+        Dim before As String() = Directory.GetFiles(Spool)
+        Dim done As Func(Of Boolean) = Begin(Frm.Mnu_Print)
+        Dim p As Main.FrmPrint = CType(Find(Function(f) TypeOf f Is Main.FrmPrint), Main.FrmPrint)
+        Assert.Equal("PDF", Ui(Function() CStr(p.CmbPrinter.SelectedItem)))
+        Ui(Sub() setup(p))
+        Press(p, "印刷")
+        Gone(p)
+        Ended(done)
+        Dim found As String()
+        Dim until As Date = Now.AddSeconds(30)
+        Do
+            Threading.Thread.Sleep(300)
+            found = Directory.GetFiles(Spool).Except(before).OrderBy(Function(f) File.GetLastWriteTime(f)).ToArray()
+        Loop Until (found.Length >= jobs AndAlso Run("lpstat", "-o") = "") OrElse Now > until
+        Return found
+    End Function
+
+    ''' <summary>Exports from the menu bar: the notice, FrmPDFready as set by the given step, then the save dialog; the file.</summary>
+    Private Shared Function Export(ByVal setup As Action(Of Main.FrmPDFready)) As String
+        Dim pdf As String = Path.Combine(Path.GetTempPath(), "album-" & Guid.NewGuid.ToString("N") & ".pdf")
+        Dim done As Func(Of Boolean) = Begin(Frm.Mnu_PDFSave)
+        Answer("OK")
+        Dim r As Main.FrmPDFready = CType(Find(Function(f) TypeOf f Is Main.FrmPDFready), Main.FrmPDFready)
+        Ui(Sub() setup(r))
+        Press(r, "実行")
+        Gone(r)
+        FileDialog(pdf)
+        Assert.Equal("正常に出力されました。", Answer("OK"))
+        Ended(done)
+        Return pdf
+    End Function
+
+    ''' <summary>Runs a command and gives what it wrote, trimmed.</summary>
+    Private Shared Function Run(ByVal cmd As String, ByVal args As String) As String
+        Dim psi As New ProcessStartInfo(cmd, args)
+        psi.UseShellExecute = False
+        psi.RedirectStandardOutput = True
+        psi.StandardOutputEncoding = Text.Encoding.UTF8
+        Using p As Process = Process.Start(psi)
+            Dim o As String = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Return o.Trim()
+        End Using
+    End Function
+
+    Private Shared Function Pages(ByVal pdf As String) As Integer
+        Return CInt(Regex.Match(Run("pdfinfo", """" & pdf & """"), "Pages:\s+(\d+)").Groups(1).Value)
+    End Function
+
+    ''' <summary>The PDF's text, spaces and line breaks left out (the cover spreads its headings out).</summary>
+    Private Shared Function Words(ByVal pdf As String) As String
+        Return Regex.Replace(Run("pdftotext", """" & pdf & """ -"), "\s", "")
+    End Function
+
+    <Fact>
+    Public Sub PrintSendsCoverIndexAndPhotoPagesToThePrinter()
+        Album()
+        Dim pdfs As String() = Print(Sub(p)
+                                         p.rdbIndexY.Checked = True
+                                         p.RdbAll.Checked = True
+                                     End Sub, 3)
+        Assert.Equal(3, pdfs.Length)
+        Assert.Equal({1, 1, 2}, pdfs.Select(AddressOf Pages).ToArray())
+        Assert.Contains("工事写真報告書", Words(pdfs(0)))
+        Assert.Contains("駅前広場整備工事", Words(pdfs(0)))
+        Assert.Contains("山田建設株式会社", Words(pdfs(0)))
+        Assert.Contains("基礎配筋", Words(pdfs(1)))
+        Dim photo As String = Words(pdfs(2))
+        Assert.Contains("基礎配筋", photo)
+        Assert.Contains("配筋検査の状況", photo)
+        Assert.Contains("埋戻し完了", photo)
+        Assert.Contains("-2-", photo)
+    End Sub
+
+    <Fact>
+    Public Sub PrintOfAPageRangeAfterAPreviewPrintsOnlyThosePages()
+        Album()
+        ' A preview comes first, as a user checks the pages before printing them.
+        Assert.Equal(2, Preview(Frm.Mnu_MainP))
+        Dim pdfs As String() = Print(Sub(p)
+                                         p.RdbSitei.Checked = True
+                                         p.numSPage.Value = 2
+                                         p.numLpage.Value = 2
+                                     End Sub, 1)
+        Assert.Single(pdfs)
+        Assert.Equal(1, Pages(pdfs(0)))
+        Assert.Contains("埋戻し完了", Words(pdfs(0)))
+        Assert.DoesNotContain("基礎配筋", Words(pdfs(0)))
+    End Sub
+
+    <Fact>
+    Public Sub PreviewsDrawTheCoverTheIndexAndEachPhotoPage()
+        Album()
+        Assert.Equal(2, Preview(Frm.Mnu_MainP))
+        Assert.Equal(1, Preview(Frm.Mnu_CoverP))
+        Assert.Equal(1, Preview(Frm.Mnu_IndexP))
+        ' The page is shown again afterwards.
+        Assert.False(Ui(Function() Frm.Screen.Visible))
+    End Sub
+
+    <Fact>
+    Public Sub PreviewsOfAnEmptyAlbumSayThereIsNothingToShow()
+        App.Start()
+        NewAlbum()
+        Dim done As Func(Of Boolean) = Begin(Frm.Mnu_CoverP)
+        Assert.Equal("現場情報が入力されていません。", Answer("OK"))
+        Ended(done)
+        done = Begin(Frm.Mnu_MainP)
+        Assert.Equal("メインページに印刷データがありません。", Answer("OK"))
+        Ended(done)
+        Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)().ToArray(), Function(f) TypeOf f Is PrintPreviewDialog)
+    End Sub
+
+    <Fact>
+    Public Sub PdfHoldsTheCoverAndEachPhotoPageWithTheirTextAndNumbers()
+        Album()
+        Dim pdf As String = Export(Sub(r) r.RdbAll.Checked = True)
+        Assert.Equal(3, Pages(pdf))
+        Dim text As String = Words(pdf)
+        Assert.Contains("工事写真報告書", text)
+        Assert.Contains("駅前広場整備工事", text)
+        Assert.Contains("基礎配筋", text)
+        Assert.Contains("配筋検査の状況", text)
+        Assert.Contains("埋戻し完了", text)
+        Assert.Contains("-1-", text)
+        Assert.Contains("-2-", text)
+    End Sub
+
+    <Fact>
+    Public Sub PdfWithoutPageNumbersOrCancelledWritesAccordingly()
+        Album()
+        Dim pdf As String = Export(Sub(r)
+                                       r.RdbAll2.Checked = True
+                                       r.RdbPrintNo.Checked = True
+                                   End Sub)
+        Assert.Equal(2, Pages(pdf))
+        Assert.DoesNotContain("-1-", Words(pdf))
+        Assert.DoesNotContain("工事写真報告書", Words(pdf))
+        ' Cancel in the save dialog writes nothing and says nothing more.
+        Dim other As String = Path.ChangeExtension(pdf, ".other.pdf")
+        Dim done As Func(Of Boolean) = Begin(Frm.Mnu_PDFSave)
+        Answer("OK")
+        Press(Find(Function(f) TypeOf f Is Main.FrmPDFready), "実行")
+        Dim d As Form = Find(Function(f) f.GetType().Name = "DialogForm")
+        Ui(Sub() Controls(d).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = other)
+        Press(d, "Cancel")
+        Gone(d)
+        Ended(done)
+        Assert.False(File.Exists(other))
+    End Sub
+
+    <Fact>
+    Public Sub PdfOfAnEmptyAlbumGivesTheNoDataMessagesAndNoSaveDialog()
+        App.Start()
+        NewAlbum()
+        Dim done As Func(Of Boolean) = Begin(Frm.Mnu_PDFSave)
+        Answer("OK")
+        Dim r As Form = Find(Function(f) TypeOf f Is Main.FrmPDFready)
+        Press(r, "実行")
+        ' FrmPDFready stays open when its range holds nothing, and the user cancels it.
+        Assert.Equal("選択したページ範囲に印刷データがありません。", Answer("OK"))
+        Press(r, "キャンセル")
+        Gone(r)
+        Assert.Equal("現場情報が未入力の為、表紙は出力されません。", Answer("OK"))
+        Assert.Equal("写真ページに印刷データがない為、写真ページは出力されません。", Answer("OK"))
+        Ended(done)
+        Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)().ToArray(), Function(f) f.GetType().Name = "DialogForm")
+    End Sub
+End Class
