@@ -4,16 +4,19 @@
 ''' takes two hex digits as one byte, so "写真1 掘削" comes back as "Q99w1F1 c98R4A". The getters here
 ''' turn each such escape into \uN? (N the code as a signed 16-bit number), which Mono reads back.
 ''' The hex run alone is ambiguous ("°C" gives \'B0C, "Φ300" gives \'3A6300), so each escape is paired,
-''' in order, with the next character above 127 of Text or SelectedText. The setters pass through.
+''' in order, with the next character above 127 of Text or SelectedText.
 ''' Cut and Copy put Mono's RTF on the clipboard, so Paste (and Ctrl+V, Shift+Insert) mends it the same
 ''' way with the clipboard's own text before pasting.
 ''' Mono's reader also turns the closing \par of a document into one more line break, so text grows
 ''' a line at each round trip; the setters drop that last \par, as Windows does not add the line.
-''' A selection that ends on the empty last line gets such a \par as well, so SelectedRtf drops it there.
-''' Past the end of the text Mono's SelectionFont is Nothing, and on an empty last line it and
-''' SelectionColor throw, where Windows gives the box's font and colour; and a hidden box has no line
-''' layout until its window exists, and making the window later drops the formatting, so
-''' GetLineFromCharIndex and the Rtf setter create it first.
+''' A selection that ends in a line break gets that closing \par on top of its own, so SelectedRtf
+''' drops one.
+''' Past the end of the text Mono's SelectionFont and SelectionColor are Nothing or throw, where
+''' Windows gives the box's font and colour; and a hidden box has no line layout until its window
+''' exists, and making the window later drops the formatting, so GetLineFromCharIndex and the Rtf
+''' setter create it first.
+''' Once wrapped text is selected past its end, Mono loses a shorter SelectionLength (it selects
+''' nothing), so the setter empties the selection first.
 ''' </summary>
 Public Class RtfBox
     Inherits RichTextBox
@@ -30,7 +33,7 @@ Public Class RtfBox
 
     Public Shadows Property SelectedRtf() As String
         Get
-            If SelectionStart + SelectionLength >= TextLength AndAlso SelectedText.EndsWith(vbLf) Then Return LastPar(Mend(MyBase.SelectedRtf, SelectedText))
+            If SelectedText.EndsWith(vbLf) Then Return LastPar(Mend(MyBase.SelectedRtf, SelectedText))
             Return Mend(MyBase.SelectedRtf, SelectedText)
         End Get
         Set(ByVal value As String)
@@ -61,6 +64,16 @@ Public Class RtfBox
         End Get
         Set(ByVal value As Color)
             MyBase.SelectionColor = value
+        End Set
+    End Property
+
+    Public Shadows Property SelectionLength() As Integer
+        Get
+            Return MyBase.SelectionLength
+        End Get
+        Set(ByVal value As Integer)
+            MyBase.SelectionLength = 0
+            MyBase.SelectionLength = value
         End Set
     End Property
 
