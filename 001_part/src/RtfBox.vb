@@ -4,13 +4,19 @@
 ''' takes two hex digits as one byte, so "写真1 掘削" comes back as "Q99w1F1 c98R4A". The getters here
 ''' turn each such escape into \uN? (N the code as a signed 16-bit number), which Mono reads back.
 ''' The hex run alone is ambiguous ("°C" gives \'B0C, "Φ300" gives \'3A6300), so each escape is paired,
-''' in order, with the next character above 127 of Text or SelectedText. The setters pass through.
+''' in order, with the next character above 127 of Text or SelectedText.
 ''' Cut and Copy put Mono's RTF on the clipboard, so Paste (and Ctrl+V, Shift+Insert) mends it the same
 ''' way with the clipboard's own text before pasting.
 ''' Mono's reader also turns the closing \par of a document into one more line break, so text grows
 ''' a line at each round trip; the setters drop that last \par, as Windows does not add the line.
-''' Past the end of the text Mono's SelectionFont is Nothing where Windows gives the box's font, and a
-''' hidden box has no line layout until its window exists, so GetLineFromCharIndex creates it first.
+''' A selection that ends in a line break gets that closing \par on top of its own, so SelectedRtf
+''' drops one.
+''' Past the end of the text Mono's SelectionFont and SelectionColor are Nothing or throw, where
+''' Windows gives the box's font and colour; and a hidden box has no line layout until its window
+''' exists, and making the window later drops the formatting, so GetLineFromCharIndex and the Rtf
+''' setter create it first.
+''' Once wrapped text is selected past its end, Mono loses a shorter SelectionLength (it selects
+''' nothing), so the setter empties the selection first.
 ''' </summary>
 Public Class RtfBox
     Inherits RichTextBox
@@ -20,12 +26,14 @@ Public Class RtfBox
             Return Mend(MyBase.Rtf, Text)
         End Get
         Set(ByVal value As String)
+            If Not IsHandleCreated Then CreateHandle()
             MyBase.Rtf = LastPar(value)
         End Set
     End Property
 
     Public Shadows Property SelectedRtf() As String
         Get
+            If SelectedText.EndsWith(vbLf) Then Return LastPar(Mend(MyBase.SelectedRtf, SelectedText))
             Return Mend(MyBase.SelectedRtf, SelectedText)
         End Get
         Set(ByVal value As String)
@@ -35,10 +43,37 @@ Public Class RtfBox
 
     Public Shadows Property SelectionFont() As Font
         Get
-            Return If(MyBase.SelectionFont, Font)
+            Try
+                Return If(MyBase.SelectionFont, Font)
+            Catch ex As NullReferenceException
+                Return Font
+            End Try
         End Get
         Set(ByVal value As Font)
             MyBase.SelectionFont = value
+        End Set
+    End Property
+
+    Public Shadows Property SelectionColor() As Color
+        Get
+            Try
+                Return MyBase.SelectionColor
+            Catch ex As NullReferenceException
+                Return ForeColor
+            End Try
+        End Get
+        Set(ByVal value As Color)
+            MyBase.SelectionColor = value
+        End Set
+    End Property
+
+    Public Shadows Property SelectionLength() As Integer
+        Get
+            Return MyBase.SelectionLength
+        End Get
+        Set(ByVal value As Integer)
+            MyBase.SelectionLength = 0
+            MyBase.SelectionLength = value
         End Set
     End Property
 
