@@ -39,6 +39,32 @@ Public Class ToolTests
     End Sub
 
     <Fact>
+    Public Sub SettingsAreReadBackFromSetupIniInTheirPlaces()
+        App.Start()
+        NewAlbum()
+        Dim s As Main.FrmSetup = OpenSetup()
+        ' A font other than the one set, so the notice always comes.
+        Dim font As String = If(M.D_CoverF = "IPAGothic", "IPAMincho", "IPAGothic")
+        Ui(Sub()
+               s.txtWord1.Text = "一行目" & vbCrLf & "二行目"
+               s.txtTan24.Text = "最後の単語"
+               s.ComboBox1.SelectedItem = font
+           End Sub)
+        Press(s, "OK")
+        Answer("OK")
+        Gone(s)
+        ' The dialog reads setup.ini line by line: the two-line text, the last word and the font
+        ' come back in their own fields.
+        s = OpenSetup()
+        Assert.Equal("一行目" & vbCrLf & "二行目", Ui(Function() s.txtWord1.Text))
+        Assert.Equal("最後の単語", Ui(Function() s.txtTan24.Text))
+        Assert.Equal(font, Ui(Function() CStr(s.ComboBox1.SelectedItem)))
+        Press(s, "キャンセル")
+        Gone(s)
+        Assert.Equal("最後の単語", Ui(Function() Frm.MenuTan24.Text))
+    End Sub
+
+    <Fact>
     Public Sub AssociationButtonRunsTheRegistrationProgram()
         App.Start()
         NewAlbum()
@@ -62,34 +88,63 @@ Public Class ToolTests
         Assert.True(File.Exists(Path.Combine(Application.StartupPath, manual)))
     End Sub
 
+    ''' <summary>Enters a name and a made-up key (no key the program holds) in ライセンス入力 from the menu bar.</summary>
+    Private Shared Sub Register(ByVal name As String)
+        Post(Sub() Frm.Mnu_Regist.PerformClick())
+        Dim p As Main.FrmPass = CType(Find(Function(f) TypeOf f Is Main.FrmPass), Main.FrmPass)
+        Ui(Sub()
+               p.TxtName.Text = name
+               p.TxtKey.Text = "TEST-0000-0000"
+           End Sub)
+        Press(p, "登録")
+        Gone(p)
+    End Sub
+
+    ''' <summary>Puts the run's start state back: other tests see the trial as a new user.</summary>
+    Private Shared Sub Unregister(ByVal limit As String)
+        Interaction.SaveSetting("WorkPhotosys7", "Startup", "UserName", "未登録")
+        Interaction.SaveSetting("WorkPhotosys7", "Startup", "RegComp", "未登録")
+        Interaction.SaveSetting("WorkPhotosys7", "Startup", "Limit", limit)
+        M.RegComp = "未登録"
+    End Sub
+
     <Fact>
-    Public Sub RegisteredNameShowsInAboutAndTheTrialStays()
+    Public Sub RegisteredNameShowsInAbout()
         App.Start()
         NewAlbum()
+        Dim limit As String = Interaction.GetSetting("WorkPhotosys7", "Startup", "Limit")
         Try
-            Post(Sub() Frm.Mnu_Regist.PerformClick())
-            Dim p As Form = Find(Function(f) TypeOf f Is Main.FrmPass)
-            Ui(Sub()
-                   CType(p, Main.FrmPass).TxtName.Text = "試験 太郎"
-                   CType(p, Main.FrmPass).TxtKey.Text = "TEST-0000-0000"
-               End Sub)
-            Press(p, "登録")
-            Gone(p)
+            Register("試験 太郎")
             Post(Sub() Frm.Mnu_About.PerformClick())
             Dim a As Main.FrmAbout = CType(Find(Function(f) TypeOf f Is Main.FrmAbout), Main.FrmAbout)
             Assert.Equal("ユーザー名： 試験 太郎", Ui(Function() a.LblUserName.Text))
+            Assert.Equal("ライセンスキー： TEST-0000-0000", Ui(Function() a.LblReg.Text))
             Ui(Sub() a.Close())
             Gone(a)
-            ' Still unregistered: the menu offers the key entry again, with the name filled in.
+        Finally
+            Unregister(limit)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub KeyThatIsNoLicenceKeepsTheTrial()
+        App.Start()
+        NewAlbum()
+        Dim limit As String = Interaction.GetSetting("WorkPhotosys7", "Startup", "Limit")
+        Try
+            Register("試験 太郎")
+            ' The menu offers the key entry again, with the name filled in.
             Post(Sub() Frm.Mnu_Regist.PerformClick())
-            p = Find(Function(f) TypeOf f Is Main.FrmPass)
-            Assert.Equal("試験 太郎", Ui(Function() CType(p, Main.FrmPass).TxtName.Text))
+            Dim p As Main.FrmPass = CType(Find(Function(f) TypeOf f Is Main.FrmPass), Main.FrmPass)
+            Assert.Equal("試験 太郎", Ui(Function() p.TxtName.Text))
             Press(p, "キャンセル")
             Gone(p)
+            ' The next start's check counts it as a trial start and forgets the key.
+            PostCall("RegCon")
+            Assert.Contains("回まで起動できます", Answer("No"))
+            Assert.Equal("未登録", Interaction.GetSetting("WorkPhotosys7", "Startup", "RegComp"))
         Finally
-            Interaction.SaveSetting("WorkPhotosys7", "Startup", "UserName", "未登録")
-            Interaction.SaveSetting("WorkPhotosys7", "Startup", "RegComp", "未登録")
-            M.RegComp = "未登録"
+            Unregister(limit)
         End Try
     End Sub
 
