@@ -22,7 +22,8 @@ Public Class ToolTests
         Ui(Sub()
                s.txtKouName.Text = "橋梁工事"
                s.txtTan1.Text = "床掘り"
-               ' The boxes start blank: the fonts setup.ini names are Windows fonts, not installed here.
+               ' A new user's font boxes are blank: setup.ini's default fonts are Windows fonts, not
+               ' installed here; one is chosen, and OK warns that the fonts changed.
                For Each c As ComboBox In {s.ComboBox1, s.ComboBox2, s.ComboBox3, s.ComboBox4}
                    c.SelectedItem = "IPAGothic"
                Next
@@ -158,6 +159,11 @@ Public Class ToolTests
         NewAlbum()
         Dim dir As String = Photos(3)
         BrowseFolder(dir)
+        ' The listing lets calls in while it reads the thumbnails (DoEvents); it has ended when
+        ' its group is enabled again.
+        Do Until Ui(Function() Frm.GroupBox1.Enabled)
+            Threading.Thread.Sleep(100)
+        Loop
         PutPhoto(0, 0)
         PutPhoto(1, 1)
         PutPhoto(2, 2)
