@@ -73,6 +73,10 @@ Public Module App
             If Now > until Then Throw New TimeoutException(f.Text & " is still open")
             Threading.Thread.Sleep(200)
         Loop
+        ' Mono's finalizer for a closed form that was never disposed faults in Windows Forms code,
+        ' so the program's own closed dialog is disposed on the program's thread.
+        If TypeOf f Is Main.FrmMain OrElse f.GetType().Assembly IsNot GetType(Main.FrmMain).Assembly Then Return
+        If Not f.IsDisposed Then UiForm().BeginInvoke(New Action(AddressOf f.Dispose))
     End Sub
 
     ''' <summary>Types a path into the open file dialog and presses its Open or Save button.</summary>
@@ -119,11 +123,19 @@ Public Module App
                Frm.TabCon.SelectedIndex = 1
                Frm.TxtFilePath.Text = dir
            End Sub)
-        Post(Sub() Frm.BtnFolder.PerformClick())
+        ' The list fills after the dialog closes; the click has ended once it is full.
+        Dim listed As Boolean = False
+        Post(Sub()
+                 Frm.BtnFolder.PerformClick()
+                 listed = True
+             End Sub)
         Dim d As Form = Find(Function(f) Controls(f).Any(Function(c) c.GetType().Name = "FolderBrowserTreeView"))
         Press(d, "OK")
         Gone(d)
-        Ui(Sub() Frm.Refresh())
+        Dim until As Date = Now.AddSeconds(30)
+        Do Until listed OrElse Now > until
+            Threading.Thread.Sleep(200)
+        Loop
     End Sub
 
     ''' <summary>Puts the listed photo into a slot (0-2) of the current page with its イメージ button.</summary>
