@@ -14,6 +14,7 @@ Public Module App
     Public ReadOnly Notices As New List(Of String)
     ''' <summary>The main window's title right after the start.</summary>
     Public StartTitle As String
+    Private ReadOnly Closed As New List(Of Form)
 
     ''' <summary>Starts the program once for the test run and picks 工事写真 mode in its menu.</summary>
     Public Sub Start()
@@ -42,11 +43,17 @@ Public Module App
         Dim until As Date = Now.AddSeconds(seconds)
         Do While Now < until
             For Each f As Form In OpenForms()
-                If match(f) Then Return f
+                If Shown(f) AndAlso match(f) Then Return f
             Next
             Threading.Thread.Sleep(200)
         Loop
         Throw New TimeoutException("no such form among: " & String.Join(", ", OpenForms().Select(Function(f) f.GetType().Name & " " & f.Text)))
+    End Function
+
+    ''' <summary>Whether the form's Load has ended and it is on screen: Mono may run a call from
+    ''' another thread while it waits for a new window to map, before the form's Load.</summary>
+    Private Function Shown(ByVal f As Form) As Boolean
+        Return CBool(GetType(Form).GetField("shown_raised", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f))
     End Function
 
     Private Function OpenForms() As Form()
@@ -73,10 +80,10 @@ Public Module App
             If Now > until Then Throw New TimeoutException(f.Text & " is still open")
             Threading.Thread.Sleep(200)
         Loop
-        ' Mono's finalizer for a closed form that was never disposed faults in Windows Forms code,
-        ' so the program's own closed dialog is disposed on the program's thread.
-        If TypeOf f Is Main.FrmMain OrElse f.GetType().Assembly IsNot GetType(Main.FrmMain).Assembly Then Return
-        If Not f.IsDisposed Then UiForm().BeginInvoke(New Action(AddressOf f.Dispose))
+        ' Mono's finalizer for a closed form that was never disposed faults in Windows Forms code:
+        ' the closed dialog is kept from it for the run (disposing it under the program would end
+        ' the modal loop it may still be in).
+        Closed.Add(f)
     End Sub
 
     ''' <summary>Types a path into the open file dialog and presses its Open or Save button.</summary>

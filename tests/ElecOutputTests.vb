@@ -136,7 +136,7 @@ Public Class ElecOutputTests
         End Using
     End Function
 
-    <Fact(Skip:="Times out since the lead's test-driver changes (disposing closed dialogs); see the issue note")>
+    <Fact>
     Public Sub OutputWritesValidXmlForAKoujiAndAGyoumuAlbum()
         App.Start()
         For Each album In {New With {.Bunrui = 0, .An1 = 0, .Top = "工事", .Index = "INDEX_C.XML", .Dtd = "INDE_C05.DTD"},
@@ -216,7 +216,7 @@ Public Class ElecOutputTests
         Assert.Equal(2, Ui(Function() Frm.TabMain.SelectedIndex))
     End Sub
 
-    <Fact(Skip:="Times out since the lead's test-driver changes (disposing closed dialogs); see the issue note")>
+    <Fact>
     Public Sub DataCheckSendsAnUntitledPhotoToItsEditorAndPassesOnceTitled()
         App.Start()
         NewAlbum(elec:=True)
@@ -241,7 +241,7 @@ Public Class ElecOutputTests
         Gone(d)
     End Sub
 
-    <Fact(Skip:="Times out since the lead's test-driver changes (disposing closed dialogs); see the issue note")>
+    <Fact>
     Public Sub SplitOutputGivesEachMediaFolderItsOwnValidXml()
         App.Start()
         NewAlbum(elec:=True)
@@ -255,7 +255,7 @@ Public Class ElecOutputTests
         Assert.Equal("", XmlLint(Path.Combine(media, "INDEX_C.XML")))
     End Sub
 
-    <Fact(Skip:="Times out since the lead's test-driver changes (disposing closed dialogs); see the issue note")>
+    <Fact>
     Public Sub PrintPreviewBuildsPagesFromThePhotosWithTheChosenFields()
         App.Start()
         NewAlbum(elec:=True)

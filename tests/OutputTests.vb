@@ -142,7 +142,7 @@ Public Class OutputTests
         Return Regex.Replace(Run("pdftotext", """" & pdf & """ -"), "\s", "")
     End Function
 
-    <Fact(Skip:="Flaky under Mono: the printed text is sometimes incomplete; see the issue note")>
+    <Fact>
     Public Sub PrintSendsCoverIndexAndPhotoPagesToThePrinter()
         Album()
         Dim pdfs As String() = Print(Sub(p)
