@@ -179,6 +179,30 @@ Public Class OutputTests
     End Sub
 
     <Fact>
+    Public Sub A3PrintsTwoPagesSideBySideOnOneSheet()
+        Album()
+        Try
+            ' Duplex is a duplex printer's choice: its right half moves 10 mm, not onto the left page.
+            Dim pdfs As String() = Print(Sub(p)
+                                             p.RdbAll2.Checked = True
+                                             p.rdbA3.Checked = True
+                                             p.RdbRyomenY.Checked = True
+                                         End Sub, 1)
+            Assert.Contains("(A3)", Run("pdfinfo", """" & pdfs(0) & """"))
+            Dim png As String = Path.ChangeExtension(pdfs(0), Nothing)
+            ' One pixel a millimetre: page 1's first photo on the left half, page 2's on the right.
+            Run("pdftoppm", "-r 25.4 -png -singlefile """ & pdfs(0) & """ """ & png & """")
+            Using sheet As New Drawing.Bitmap(png & ".png")
+                Assert.InRange(CInt(sheet.GetPixel(40, 40).R), 20, 60)
+                Assert.InRange(CInt(sheet.GetPixel(240, 40).R), 100, 140)
+            End Using
+        Finally
+            M.D_PrintSize = "A4"
+            M.Ryomen = False
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PreviewsDrawTheCoverTheIndexAndEachPhotoPage()
         Album()
         Assert.Equal(2, Preview(Frm.Mnu_MainP))

@@ -58,12 +58,12 @@ Partial Public Class FrmMain
 
         Do
 
-            ' On sheets where RyoumenH is odd and Ryomen is set, every x position on the sheet
-            ' moves 10 mm left. RyoumenH keeps counting across calls, so the shift alternates from
-            ' sheet to sheet.
+            ' On pages where RyoumenH is odd and Ryomen is set, every x position of the page
+            ' moves 10 mm left, the right half of an A3 sheet too. RyoumenH keeps counting across
+            ' calls, so the shift alternates from page to page.
             If RyoumenH Mod 2 = 1 Then
                 If Ryomen = True Then
-                    ryoumenPoint = -10
+                    ryoumenPoint = ryoumenPoint - 10
                 End If
             End If
 

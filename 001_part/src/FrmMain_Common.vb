@@ -122,7 +122,7 @@ Partial Public Class FrmMain
                     ' No Exit For, so if the driver lists several A4 entries the last one is used;
                     ' if none is listed, the previous paper size remains.
                     For Each szCover In PrtCoverPage.PrinterSettings.PaperSizes
-                        If szCover.Kind = pkCover Then
+                        If PaperIs(szCover, pkCover) Then
                             PrtCoverPage.DefaultPageSettings.PaperSize = szCover
                         End If
                     Next szCover
@@ -130,7 +130,7 @@ Partial Public Class FrmMain
                 Else
                     pkCover = PaperKind.A3
                     For Each szCover In PrtCoverPage.PrinterSettings.PaperSizes
-                        If szCover.Kind = pkCover Then
+                        If PaperIs(szCover, pkCover) Then
                             PrtCoverPage.DefaultPageSettings.PaperSize = szCover
                         End If
                     Next szCover
@@ -156,7 +156,7 @@ Partial Public Class FrmMain
                 'A4を指定
                 pkIndex = PaperKind.A4
                 For Each szIndex In PrtIndexPage.PrinterSettings.PaperSizes
-                    If szIndex.Kind = pkIndex Then
+                    If PaperIs(szIndex, pkIndex) Then
                         PrtIndexPage.DefaultPageSettings.PaperSize = szIndex
                     End If
                 Next szIndex
@@ -174,7 +174,7 @@ Partial Public Class FrmMain
                 If D_PrintSize = "A4" Then
                     pk = PaperKind.A4
                     For Each sz In PrtDocPage.PrinterSettings.PaperSizes
-                        If sz.Kind = pk Then
+                        If PaperIs(sz, pk) Then
                             PrtDocPage.DefaultPageSettings.PaperSize = sz
                         End If
                     Next sz
@@ -182,7 +182,7 @@ Partial Public Class FrmMain
                 Else
                     pk = PaperKind.A3
                     For Each sz In PrtDocPage.PrinterSettings.PaperSizes
-                        If sz.Kind = pk Then
+                        If PaperIs(sz, pk) Then
                             PrtDocPage.DefaultPageSettings.PaperSize = sz
                         End If
                     Next sz
@@ -226,7 +226,7 @@ Partial Public Class FrmMain
         If D_PrintSizeC = "A4" Then
             pkCover = PaperKind.A4
             For Each szCover In PrtCoverPage.PrinterSettings.PaperSizes
-                If szCover.Kind = pkCover Then
+                If PaperIs(szCover, pkCover) Then
                     PrtCoverPage.DefaultPageSettings.PaperSize = szCover
                 End If
             Next szCover
@@ -234,7 +234,7 @@ Partial Public Class FrmMain
         Else
             pkCover = PaperKind.A3
             For Each szCover In PrtCoverPage.PrinterSettings.PaperSizes
-                If szCover.Kind = pkCover Then
+                If PaperIs(szCover, pkCover) Then
                     PrtCoverPage.DefaultPageSettings.PaperSize = szCover
                 End If
             Next szCover
@@ -305,7 +305,7 @@ Partial Public Class FrmMain
         PrtDocPage.DefaultPageSettings.Landscape = False
         pkIndex = PaperKind.A4
         For Each szIndex In PrtDocPage.PrinterSettings.PaperSizes
-            If szIndex.Kind = pkIndex Then
+            If PaperIs(szIndex, pkIndex) Then
                 PrtDocPage.DefaultPageSettings.PaperSize = szIndex
             End If
         Next szIndex
@@ -377,14 +377,14 @@ Partial Public Class FrmMain
             PrtDocPage.DefaultPageSettings.Landscape = False
             pkMain = PaperKind.A4
             For Each szMain In PrtDocPage.PrinterSettings.PaperSizes
-                If szMain.Kind = pkMain Then
+                If PaperIs(szMain, pkMain) Then
                     PrtDocPage.DefaultPageSettings.PaperSize = szMain
                 End If
             Next szMain
         Else
             pkMain = PaperKind.A3
             For Each szMain In PrtDocPage.PrinterSettings.PaperSizes
-                If szMain.Kind = pkMain Then
+                If PaperIs(szMain, pkMain) Then
                     PrtDocPage.DefaultPageSettings.PaperSize = szMain
                 End If
             Next szMain

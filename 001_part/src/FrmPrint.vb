@@ -117,7 +117,7 @@ Public Class FrmPrint
             ' The Else branch runs for each size listed before A3. Those passes disable the A3
             ' options and check A4. Finding A3 later re-enables them, but re-checks A3 only when
             ' the saved size is A3.
-            If psz.Kind = System.Drawing.Printing.PaperKind.A3 Then
+            If PaperIs(psz, System.Drawing.Printing.PaperKind.A3) Then
                 lblA3.Text = "Ａ３印刷：　可"
                 rdbA3.Enabled = True
                 If D_PrintSize = "A3" Then rdbA3.Checked = True

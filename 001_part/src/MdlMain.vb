@@ -686,4 +686,12 @@ Module MdlMain
         Return p.Replace("\"c, System.IO.Path.DirectorySeparatorChar)
     End Function
 
+    ''' <summary>
+    ''' Whether a printer's paper is of this kind. Mono names CUPS's ISO sizes (A3, A4) but gives them the
+    ''' kind Custom, so their name is compared too.
+    ''' </summary>
+    Public Function PaperIs(ByVal sz As System.Drawing.Printing.PaperSize, ByVal pk As System.Drawing.Printing.PaperKind) As Boolean
+        Return sz.Kind = pk OrElse (sz.Kind = System.Drawing.Printing.PaperKind.Custom AndAlso sz.PaperName = pk.ToString())
+    End Function
+
 End Module
