@@ -28,11 +28,12 @@ Partial Public Class FrmMain
         ' same amount, so the block stays anchored at the bottom. Example: 5 lines start at 98
         ' with step 32, giving 98, 130, 162, 194, 226.
         Start_Top = 86 + ((8 - TextLine(0, Page)) * 4)
-        ' Assigning the quotient to a Short rounds it to a whole pixel, so the last line lands on
-        ' 226 only when the step divides evenly. With 8 lines the step is 140 / 7 = 20. With 6
-        ' lines it is 132 / 5 = 26.4, stored as 26. One line divides by zero, and converting the
-        ' infinite result to Short throws OverflowException.
-        Top_Space = (140 - ((8 - TextLine(0, Page)) * 4)) / (TextLine(0, Page) - 1)
+        ' Assigning the quotient to a Short rounds it to a whole pixel; the half line less (8.5,
+        ' as in TextLayout1) keeps the rounding from pushing the last line past 226. With 8 lines
+        ' the step is 138 / 7, stored as 20; with 7 it is 134 / 6, stored as 22 (23 would leave
+        ' out the seventh line). One line divides by zero, and converting the infinite result to
+        ' Short throws OverflowException.
+        Top_Space = (140 - ((8.5 - TextLine(0, Page)) * 4)) / (TextLine(0, Page) - 1)
         ' cnt indexes Line1 and RTxtLabel1 once per pass, so both arrays need as many elements as
         ' the loop runs, up to 8. Lines beyond the count are not hidden here and keep their
         ' earlier state.
@@ -59,7 +60,7 @@ Partial Public Class FrmMain
 
         cnt = 0
         Start_Top = 378 + ((8 - TextLine(1, Page)) * 4)
-        Top_Space = (140 - ((8 - TextLine(1, Page)) * 4)) / (TextLine(1, Page) - 1)
+        Top_Space = (140 - ((8.5 - TextLine(1, Page)) * 4)) / (TextLine(1, Page) - 1)
         For i = Start_Top To 518 Step Top_Space
 
             Line2(cnt).Top = i
@@ -94,7 +95,7 @@ Partial Public Class FrmMain
         cnt = 0
         ' Same scheme as TextLayout2, but the left column is 7 pixels lower and ends at 233.
         Start_Top = 93 + ((8 - TextLine(0, Page)) * 4)
-        Top_Space = (140 - ((8 - TextLine(0, Page)) * 4)) / (TextLine(0, Page) - 1)
+        Top_Space = (140 - ((8.5 - TextLine(0, Page)) * 4)) / (TextLine(0, Page) - 1)
         For i = Start_Top To 233 Step Top_Space
 
             Line1(cnt).Top = i
@@ -117,7 +118,7 @@ Partial Public Class FrmMain
         '右列
         cnt = 0
         Start_Top = 378 + ((8 - TextLine(1, Page)) * 4)
-        Top_Space = (140 - ((8 - TextLine(1, Page)) * 4)) / (TextLine(1, Page) - 1)
+        Top_Space = (140 - ((8.5 - TextLine(1, Page)) * 4)) / (TextLine(1, Page) - 1)
         For i = Start_Top To 518 Step Top_Space
 
             Line2(cnt).Top = i
@@ -151,7 +152,7 @@ Partial Public Class FrmMain
         '左列
         cnt = 0
         Start_Top = 86 + ((8 - TextLine(0, Page)) * 4)
-        Top_Space = (140 - ((8 - TextLine(0, Page)) * 4)) / (TextLine(0, Page) - 1)
+        Top_Space = (140 - ((8.5 - TextLine(0, Page)) * 4)) / (TextLine(0, Page) - 1)
         For i = Start_Top To 226 Step Top_Space
 
             Line1(cnt).Top = i
@@ -173,7 +174,7 @@ Partial Public Class FrmMain
         cnt = 0
         ' The right column here is 18 pixels lower than in the other two layouts and ends at 536.
         Start_Top = 396 + ((8 - TextLine(1, Page)) * 4)
-        Top_Space = (140 - ((8 - TextLine(1, Page)) * 4)) / (TextLine(1, Page) - 1)
+        Top_Space = (140 - ((8.5 - TextLine(1, Page)) * 4)) / (TextLine(1, Page) - 1)
         For i = Start_Top To 536 Step Top_Space
 
             Line2(cnt).Top = i
