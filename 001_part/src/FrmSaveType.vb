@@ -21,6 +21,7 @@ Public Class FrmSaveType
 
             SetupIni_L()
             D_SaveType = D_SaveType2
+            D_SaveOPT = rdbSave3.Checked
             SetupIni_S()
 
             MsgBox("保存形式を変更は「初期設定」から行うことができます。")
