@@ -832,7 +832,7 @@ Partial Public Class FrmMain
                 PathName = .FileName & ".wpf"
             End If
         End With
-        If DN = " 【工事写真モード】" And D_SaveOPT AndAlso System.IO.Directory.Exists(System.IO.Path.GetFileNameWithoutExtension(PathName)) Then
+        If DN = " 【工事写真モード】" And D_SaveOPT AndAlso System.IO.Directory.Exists(System.IO.Path.GetDirectoryName(PathName) & "\" & System.IO.Path.GetFileNameWithoutExtension(PathName)) Then
             MsgBox("同名のフォルダが既に存在します。別の名前を指定してください。", MsgBoxStyle.OkOnly)
             Exit Sub
         End If
