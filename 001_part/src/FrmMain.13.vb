@@ -65,10 +65,8 @@ Partial Public Class FrmMain
             Temp = Strings.Left(Temp, (Len(Temp) - 2))
             TxtCom.Text = Temp
 
-            ' From here MaxPage holds the page count minus one, and wpf1 pages are indexed from 0.
-            ' A count of 3 reads pages 0 to 2, which is nine path lines.
-            MaxPage = MaxPage - 1
-            For j = 0 To MaxPage
+            ' A count of 3 reads pages 1 to 3, which is nine path lines.
+            For j = 1 To MaxPage
                 For i = 0 To 2
                     PathData = LineInput(FNo)
 
@@ -79,7 +77,7 @@ Partial Public Class FrmMain
             Next j
 
             Temp = ""
-            For j = 0 To MaxPage
+            For j = 1 To MaxPage
                 For i = 0 To 2
 
 LoopLoad:
@@ -116,7 +114,7 @@ LoadEnd:
                 tempVer = LineInput(FNo)
 
                 PathData = LineInput(FNo)
-                MaxPage = CShort(PathData) - 1
+                MaxPage = CShort(PathData)
 
                 'タイトル
                 TxtTitle.Text = LineInput(FNo)
@@ -149,7 +147,7 @@ LoadEnd:
                 Temp = Strings.Left(Temp, (Len(Temp) - 2))
                 TxtCom.Text = Temp
 
-                For j = 0 To MaxPage
+                For j = 1 To MaxPage
                     For i = 0 To 2
                         PathData = LineInput(FNo)
 
@@ -159,7 +157,7 @@ LoadEnd:
                     Next i
                 Next j
                 Temp = ""
-                For j = 0 To MaxPage
+                For j = 1 To MaxPage
                     For i = 0 To 2
 
 LoopLoad2:
@@ -335,7 +333,6 @@ GetNext:
             ' wpf2 and wpf3 always store 50 pages of 3 photos, with pages numbered from 1,
             ' whatever MaxPage says. Each block below therefore has a fixed line count: 150 paths,
             ' 150 captions, 1,200 caption lines, 150 titles, 150 turns, 150 sizes and 50 layouts.
-            ' Unlike Load_wpf1, MaxPage keeps the count as read.
             For j = 1 To 50
                 For i = 0 To 2
                     PathData = LineInput(FNo)
