@@ -199,6 +199,8 @@ Partial Public Class FrmMain
             Or Strings.Right(Me.tempVer, 2) = "DN" _
             Then
                 MsgBox("このバージョンは電子納品形式データに対応しておりません。", MsgBoxStyle.OkOnly, "読み込みエラー")
+                PathName = "（無題）"
+                PathNameB = ""
 
                 For Each Fr As Form In My.Application.OpenForms
                     If Fr.Text = "ファイルを開いています" Then
@@ -238,6 +240,8 @@ Partial Public Class FrmMain
                 FileClose(i)
 
                 MsgBox("ファイル形式が異なるため読み込みできません", MsgBoxStyle.OkOnly, "読み込みエラー")
+                PathName = "（無題）"
+                PathNameB = ""
 
                 For Each Fr As Form In My.Application.OpenForms
                     If Fr.Text = "ファイルを開いています" Then
