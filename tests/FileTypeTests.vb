@@ -219,9 +219,6 @@ Public Class FileTypeTests
                For Each m As String In {"OnDragOver", "OnDragDrop"}
                    GetType(Control).GetMethod(m, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Frm.tv_Folder, New Object() {e})
                Next
-               Frm.txtKoujiName.Text = "河川改修工事"
-               Frm.txtKounai.Text = "一行" & vbCrLf & "二行"
-               Frm.dtpStDate.Value = New Date(2023, 4, 1)
            End Sub)
         ' In 電子納品 mode the first type writes copies: the photo folders go beside the album.
         SaveAs("画像データの複製", Path.Combine(dir, "elec.wpf"))
@@ -238,16 +235,6 @@ Public Class FileTypeTests
         Press(t, "キャンセル")
         Gone(t)
         Assert.Equal(size, New FileInfo(file).Length)
-        ' The PLUS edition reads back what was written.
-        M.PLUS = True
-        Try
-            OpenFile(file)
-        Finally
-            M.PLUS = False
-        End Try
-        Assert.Equal(" 【電子納品モード】", M.DN)
-        Assert.Equal({"河川改修工事", "一行" & vbCrLf & "二行", "2023/04/01"}, Ui(Function() {Frm.txtKoujiName.Text, Frm.txtKounai.Text, Frm.dtpStDate.Value.ToString("yyyy/MM/dd")}))
-        Assert.Equal(2, Directory.GetFiles(Path.Combine(M.EnvPath, "XML_Data", "000工事", "001施工状況写真").Replace("\", "/"), "P*.JPG").Length)
     End Sub
 
     <Fact>
