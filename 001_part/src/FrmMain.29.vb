@@ -469,12 +469,12 @@ Partial Public Class FrmMain
         Me.lblKoukantxt.Text = "対象領域の最東端の外側境界の経度を記入する。度(4 桁) 分(2 桁) 秒(2 桁)　該当がない場合は「9999 99 99」とする。"
     End Sub
 
-    Private Sub txtS_do1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtS_Do.Enter, txtS_Do.MouseEnter, txtN_Sec.Enter, txtN_Sec.MouseEnter, txtN_Min.Enter, txtN_Min.MouseEnter, txtN_Sec1.Enter, txtN_Sec1.MouseEnter, txtN_Min1.Enter, txtN_Min1.MouseEnter, txtS_Do1.Enter, txtS_Do1.MouseEnter
+    Private Sub txtS_do1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtN_Do.Enter, txtN_Do.MouseEnter, txtN_Sec.Enter, txtN_Sec.MouseEnter, txtN_Min.Enter, txtN_Min.MouseEnter, txtN_Sec1.Enter, txtN_Sec1.MouseEnter, txtN_Min1.Enter, txtN_Min1.MouseEnter, txtN_Do1.Enter, txtN_Do1.MouseEnter
         Me.gbKoukan.Text = "北側境界座標緯度"
         Me.lblKoukantxt.Text = "対象領域の最北端の外側境界の経度を記入する。度(4 桁) 分(2 桁) 秒(2 桁)　該当がない場合は「9999 99 99」とする。"
     End Sub
 
-    Private Sub txtN_do1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtS_Sec.Enter, txtS_Sec.MouseEnter, txtS_Min.Enter, txtS_Min.MouseEnter, txtN_Do.Enter, txtN_Do.MouseEnter, txtS_Sec1.Enter, txtS_Sec1.MouseEnter, txtS_Min1.Enter, txtS_Min1.MouseEnter, txtN_Do1.Enter, txtN_Do1.MouseEnter
+    Private Sub txtN_do1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtS_Sec.Enter, txtS_Sec.MouseEnter, txtS_Min.Enter, txtS_Min.MouseEnter, txtS_Do.Enter, txtS_Do.MouseEnter, txtS_Sec1.Enter, txtS_Sec1.MouseEnter, txtS_Min1.Enter, txtS_Min1.MouseEnter, txtS_Do1.Enter, txtS_Do1.MouseEnter
         Me.gbKoukan.Text = "南側境界座標緯度"
         Me.lblKoukantxt.Text = "対象領域の最南端の外側境界の経度を記入する。度(4 桁) 分(2 桁) 秒(2 桁)　該当がない場合は「9999 99 99」とする。"
     End Sub
