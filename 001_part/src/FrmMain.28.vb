@@ -159,9 +159,8 @@ Partial Public Class FrmMain
         txtRosen.Text = WideAlphaNumToNarrow(txtRosen.Text)
         txtRosen1.Text = WideAlphaNumToNarrow(txtRosen1.Text)
 
-        ' When the first box is empty, the text of the other tab's box is stored. Clearing only
-        ' txtRosen keeps whatever txtRosen1 holds.
-        If txtRosen.Text <> "" Then
+        ' The tab title decides which of the two boxes holds the name the user just typed.
+        If MainTab3.Text = "工事管理項目" Then
             KanriRosen(cmbSuiNo.SelectedIndex) = txtRosen.Text
         Else
             KanriRosen(cmbSuiNo.SelectedIndex) = txtRosen1.Text
