@@ -534,18 +534,10 @@ Partial Public Class FrmMain
         lstSoku1.Items(ELNum).SubItems(1).Text = KanriTMP(0) & "+" & KanriTMP(1)
         lstSoku1.Items(ELNum).SubItems(2).Text = KanriTMP(2) & "+" & KanriTMP(3)
 
-        If KanriTMP(0) <> "" Then
-            KanriSo_StA(cmbSuiNo.SelectedIndex, ELNum) = KanriTMP(0) '行間のカウント値を挿入
-        End If
-        If KanriTMP(1) <> "" Then
-            KanriSo_StB(cmbSuiNo.SelectedIndex, ELNum) = KanriTMP(1) '行間のカウント値を挿入
-        End If
-        If KanriTMP(2) <> "" Then
-            KanriSo_EnA(cmbSuiNo.SelectedIndex, ELNum) = KanriTMP(2) '行間のカウント値を挿入
-        End If
-        If KanriTMP(3) <> "" Then
-            KanriSo_EnB(cmbSuiNo.SelectedIndex, ELNum) = KanriTMP(3) '行間のカウント値を挿入
-        End If
+        KanriSo_StA(cmbSuiNo.SelectedIndex, ELNum) = KanriTMP(0) '行間のカウント値を挿入
+        KanriSo_StB(cmbSuiNo.SelectedIndex, ELNum) = KanriTMP(1) '行間のカウント値を挿入
+        KanriSo_EnA(cmbSuiNo.SelectedIndex, ELNum) = KanriTMP(2) '行間のカウント値を挿入
+        KanriSo_EnB(cmbSuiNo.SelectedIndex, ELNum) = KanriTMP(3) '行間のカウント値を挿入
 
         KanriTMP(0) = ""
         KanriTMP(1) = ""

@@ -39,20 +39,10 @@ Partial Public Class FrmMain
             lstKyori1.Items.Item(idx).SubItems(1).Text = KanriTMP(0) & "+" & KanriTMP(1)
             lstKyori1.Items.Item(idx).SubItems(2).Text = KanriTMP(2) & "+" & KanriTMP(3)
 
-            ' An empty part leaves the stored value unchanged, so a blank in the dialog cannot
-            ' clear a field that already has a value.
-            If KanriTMP(0) <> "" Then
-                KanriDi_StA(cmbSuiNo.SelectedIndex, idx) = KanriTMP(0)
-            End If
-            If KanriTMP(1) <> "" Then
-                KanriDi_StB(cmbSuiNo.SelectedIndex, idx) = KanriTMP(1)
-            End If
-            If KanriTMP(2) <> "" Then
-                KanriDi_EnA(cmbSuiNo.SelectedIndex, idx) = KanriTMP(2)
-            End If
-            If KanriTMP(3) <> "" Then
-                KanriDi_EnB(cmbSuiNo.SelectedIndex, idx) = KanriTMP(3)
-            End If
+            KanriDi_StA(cmbSuiNo.SelectedIndex, idx) = KanriTMP(0)
+            KanriDi_StB(cmbSuiNo.SelectedIndex, idx) = KanriTMP(1)
+            KanriDi_EnA(cmbSuiNo.SelectedIndex, idx) = KanriTMP(2)
+            KanriDi_EnB(cmbSuiNo.SelectedIndex, idx) = KanriTMP(3)
 
             'TagAttにデータ長を入れる
             changeTagC()
