@@ -585,9 +585,10 @@ Partial Public Class FrmMain
             Next
             'これが最後の路線なら
             If cmbSuiNo.SelectedIndex = CNT_Obj - 1 Then
-                ' When the last entry is deleted, the previous entry is selected before the item
-                ' is removed. With only one entry this becomes -1.
+                ' When the last entry is deleted, the previous entry is selected in both combo boxes
+                ' before the item is removed. With only one entry this becomes -1.
                 cmbSuiNo.SelectedIndex = CNT_Obj - 2
+                cmbSuiNo1.SelectedIndex = CNT_Obj - 2
             End If
 
             ' The last label is always removed, whichever entry was deleted, so the numbering
