@@ -36,7 +36,7 @@ Public Class FrmKanriKou
 
             For i As Short = 0 To dgv_Kousyu.RowCount - 1
                 If dgv_Kousyu.Rows(i).Cells(1).Value = KanriTMP(0) Then
-                    dgv_Kousyu.Rows(i).Selected = True
+                    dgv_Kousyu.CurrentCell = dgv_Kousyu(1, i)
 
                     ' Column 0 holds the work type ID that filters the method list.
                     Tmp4ID = dgv_Kousyu(0, dgv_Kousyu.SelectedRows(0).Index).Value
@@ -44,7 +44,7 @@ Public Class FrmKanriKou
 
                     For j = 0 To dgv_Kouhou.RowCount - 1
                         If dgv_Kouhou.Rows(j).Cells(1).Value = KanriTMP(1) Then
-                            dgv_Kouhou.Rows(j).Selected = True
+                            dgv_Kouhou.CurrentCell = dgv_Kouhou(1, j)
                         End If
                     Next
 
