@@ -36,6 +36,14 @@ Public Class KanriTests
         list.BeginInvoke(New Action(Sub() m.Invoke(list, New Object() {New MouseEventArgs(MouseButtons.Left, 2, 10, 10, 0)})))
     End Sub
 
+    ''' <summary>Clicks a cell of a dialog's grid as a user does.</summary>
+    Private Shared Sub ClickCell(ByVal g As DataGridView, ByVal col As Integer, ByVal row As Integer)
+        Ui(Sub()
+               g.CurrentCell = g(g.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Visible AndAlso c.Index >= col).Index, row)
+               GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g, New Object() {New DataGridViewCellEventArgs(col, row)})
+           End Sub)
+    End Sub
+
     Private Shared Function Rows(ByVal list As ListView) As String()
         Return Ui(Function() list.Items.Cast(Of ListViewItem)().Select(Function(r) String.Join("|", r.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(x) x.Text.Trim()))).ToArray())
     End Function
@@ -138,5 +146,23 @@ Public Class KanriTests
         Assert.Equal({"0035", "40", "20", "0034", "50", "10"}, Ui(Function() {Frm.txtN_Do1.Text, Frm.txtN_Min1.Text, Frm.txtN_Sec1.Text, Frm.txtS_Do1.Text, Frm.txtS_Min1.Text, Frm.txtS_Sec1.Text}))
         Ui(Sub() north(0).Focus())
         Assert.Equal("北側境界座標緯度", Ui(Function() Frm.gbKoukan.Text))
+    End Sub
+
+    <Fact>
+    Public Sub AnEditedWorkTypePairOpensOnItsRowsAndIsKeptByChange()
+        App.Start()
+        NewAlbum(elec:=True)
+        Dim a As Main.FrmKanriKou = Open(Of Main.FrmKanriKou)(Frm.btnKouADD)
+        ClickCell(a.dgv_Kousyu, 0, 2)
+        ClickCell(a.dgv_Kouhou, 0, 1)
+        Press(a, "追加")
+        Gone(a)
+        Dim pair As String() = Rows(Frm.lstKousyu)
+        DoubleClickRow(Frm.lstKousyu, 0)
+        Dim d As Main.FrmKanriKou = CType(Find(Function(f) TypeOf f Is Main.FrmKanriKou), Main.FrmKanriKou)
+        Assert.Equal({2, 1}, Ui(Function() {d.dgv_Kousyu.CurrentRow.Index, d.dgv_Kouhou.CurrentRow.Index}))
+        Press(d, "変更")
+        Gone(d)
+        Assert.Equal(pair, Rows(Frm.lstKousyu))
     End Sub
 End Class
