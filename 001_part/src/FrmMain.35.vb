@@ -70,7 +70,7 @@ Partial Public Class FrmMain
                 '新しいPageを取り込む場合は初期値に戻す
                 For i = 0 To 2
                     PhotoTitle(i, Page) = ""
-                    TextData(Btn_No, Page) = ""
+                    TextData(i, Page) = ""
                     For j = 0 To 7
                         TextTmp(j, i, Page) = ""
                     Next j
