@@ -255,7 +255,7 @@ Partial Public Class FrmMain
         Try
             ' An exception anywhere ends the walk. Pages loaded before it are still formatted and
             ' shown below.
-            For Each CompanyDirectory In ParaPath.GetDirectories
+            For Each CompanyDirectory In ParaPath.GetDirectories().OrderBy(Function(d) d.Name)
                 If CompanyDirectory.Name = "PhotoData" Then Continue For  'デジカメフォルダは飛ばす
                 ' This name is skipped only at the first level; PhotoData is skipped at every
                 ' level.
@@ -263,60 +263,61 @@ Partial Public Class FrmMain
 
                 ' The first level is only descended into and never passed to XMLtoPD. Levels
                 ' Dir(1) to Dir(9) are loaded parent first, and anything deeper is not visited.
+                ' Each level is walked by name, so pages follow the folders' number prefixes.
                 Dir(0) = CompanyDirectory.FullName
 
                 Dim ZenDirectory As System.IO.DirectoryInfo
                 ZenDirectory = New System.IO.DirectoryInfo(Dir(0) & "\")
-                For Each ZenTop In ZenDirectory.GetDirectories() '中に入っているフォルダのFileInfoオブジェクトの配列を取得する
+                For Each ZenTop In ZenDirectory.GetDirectories().OrderBy(Function(d) d.Name) '中に入っているフォルダのFileInfoオブジェクトの配列を取得する
                     '「情報を表示する( )」メソッドを呼び出す
                     If ZenTop.Name <> "PhotoData" Then
                         Dir(1) = ZenTop.FullName
                         XMLtoPD(Dir(1))
                         Dim ZenSub1 As System.IO.DirectoryInfo 'これより下の階層
                         ZenSub1 = New System.IO.DirectoryInfo(Dir(1) & "\")
-                        For Each ZenSub1a In ZenSub1.GetDirectories() '中に入っているフォルダのFileInfoオブジェクトの配列を取得する
+                        For Each ZenSub1a In ZenSub1.GetDirectories().OrderBy(Function(d) d.Name) '中に入っているフォルダのFileInfoオブジェクトの配列を取得する
                             If ZenSub1a.Name <> "PhotoData" Then
                                 Dir(2) = ZenSub1a.FullName
                                 XMLtoPD(Dir(2))
                                 Dim ZenSub2 As System.IO.DirectoryInfo 'これより下の階層
                                 ZenSub2 = New System.IO.DirectoryInfo(Dir(2) & "\")
-                                For Each ZenSub2a In ZenSub2.GetDirectories() '中に入っているフォルダのFileInfoオブジェクトの配列を取得する
+                                For Each ZenSub2a In ZenSub2.GetDirectories().OrderBy(Function(d) d.Name) '中に入っているフォルダのFileInfoオブジェクトの配列を取得する
                                     If ZenSub2a.Name <> "PhotoData" Then
                                         Dir(3) = ZenSub2a.FullName
                                         XMLtoPD(Dir(3))
                                         Dim ZenSub3 As System.IO.DirectoryInfo 'これより下の階層
                                         ZenSub3 = New System.IO.DirectoryInfo(Dir(3) & "\")
-                                        For Each ZenSub3a In ZenSub3.GetDirectories() '中に入っているフォルダのFileInfoオブジェクトの配列を取得する
+                                        For Each ZenSub3a In ZenSub3.GetDirectories().OrderBy(Function(d) d.Name) '中に入っているフォルダのFileInfoオブジェクトの配列を取得する
                                             If ZenSub3a.Name <> "PhotoData" Then
                                                 Dir(4) = ZenSub3a.FullName
                                                 XMLtoPD(Dir(4))
                                                 Dim ZenSub4 As System.IO.DirectoryInfo 'これより下の階層
                                                 ZenSub4 = New System.IO.DirectoryInfo(Dir(4) & "\")
-                                                For Each ZenSub4a In ZenSub4.GetDirectories() '中に入っているフォルダのFileInfoオブジェクトの配列を取得する
+                                                For Each ZenSub4a In ZenSub4.GetDirectories().OrderBy(Function(d) d.Name) '中に入っているフォルダのFileInfoオブジェクトの配列を取得する
                                                     If ZenSub4a.Name <> "PhotoData" Then
                                                         Dir(5) = ZenSub4a.FullName
                                                         XMLtoPD(Dir(5))
                                                         Dim ZenSub5 As System.IO.DirectoryInfo 'これより下の階層
                                                         ZenSub5 = New System.IO.DirectoryInfo(Dir(5) & "\")
-                                                        For Each ZenSub5a In ZenSub5.GetDirectories() '中に入っているフォルダのFileInfoオブジェクトの配列を取得する
+                                                        For Each ZenSub5a In ZenSub5.GetDirectories().OrderBy(Function(d) d.Name) '中に入っているフォルダのFileInfoオブジェクトの配列を取得する
                                                             If ZenSub5a.Name <> "PhotoData" Then
                                                                 Dir(6) = ZenSub5a.FullName
                                                                 XMLtoPD(Dir(6))
                                                                 Dim ZenSub6 As System.IO.DirectoryInfo 'これより下の階層
                                                                 ZenSub6 = New System.IO.DirectoryInfo(Dir(6) & "\")
-                                                                For Each ZenSub6a In ZenSub6.GetDirectories() '中に入っているフォルダのFileInfoオブジェクトの配列を取得する
+                                                                For Each ZenSub6a In ZenSub6.GetDirectories().OrderBy(Function(d) d.Name) '中に入っているフォルダのFileInfoオブジェクトの配列を取得する
                                                                     If ZenSub6a.Name <> "PhotoData" Then
                                                                         Dir(7) = ZenSub6a.FullName
                                                                         XMLtoPD(Dir(7))
                                                                         Dim ZenSub7 As System.IO.DirectoryInfo 'これより下の階層
                                                                         ZenSub7 = New System.IO.DirectoryInfo(Dir(7) & "\")
-                                                                        For Each ZenSub7a In ZenSub7.GetDirectories() '中に入っているフォルダのFileInfoオブジェクトの配列を取得する
+                                                                        For Each ZenSub7a In ZenSub7.GetDirectories().OrderBy(Function(d) d.Name) '中に入っているフォルダのFileInfoオブジェクトの配列を取得する
                                                                             If ZenSub7a.Name <> "PhotoData" Then
                                                                                 Dir(8) = ZenSub7a.FullName
                                                                                 XMLtoPD(Dir(8))
                                                                                 Dim ZenSub8 As System.IO.DirectoryInfo 'これより下の階層
                                                                                 ZenSub8 = New System.IO.DirectoryInfo(Dir(8) & "\")
-                                                                                For Each ZenSub8a In ZenSub8.GetDirectories() '中に入っているフォルダのFileInfoオブジェクトの配列を取得する
+                                                                                For Each ZenSub8a In ZenSub8.GetDirectories().OrderBy(Function(d) d.Name) '中に入っているフォルダのFileInfoオブジェクトの配列を取得する
                                                                                     If ZenSub8a.Name <> "PhotoData" Then
                                                                                         Dir(9) = ZenSub8a.FullName
                                                                                         XMLtoPD(Dir(9))

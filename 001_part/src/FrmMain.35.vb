@@ -47,7 +47,7 @@ Partial Public Class FrmMain
             Exit Sub
         End If
 
-        files1 = dirInfo1.GetFiles   '写真台帳データの配列を作成
+        files1 = dirInfo1.GetFiles.OrderBy(Function(f) f.Name).ToArray()   '写真台帳データの配列を作成
 
         For Each fInfo1 As System.IO.FileInfo In files1
 
