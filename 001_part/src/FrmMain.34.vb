@@ -246,7 +246,7 @@ Partial Public Class FrmMain
         ParaPath = New System.IO.DirectoryInfo(EnvPath & "\XML_Data\")
         ReDim Dir(10)
 
-        Btn_No = 0 : Page = 1 : Cxl = False
+        Btn_No = 0 : Page = 1 : MaxPage = 1 : Cxl = False
 
         lblStatus.Text = "印刷用データを更新しています．．．"
         ' Repaints now so the status text shows before the long walk.

@@ -64,11 +64,12 @@ Partial Public Class FrmMain
                 Exit Sub    '取込み終了
             End If
 
-            ' Btn_No is 0 only when a new page starts. The titles and text of all three slots are
-            ' cleared once there, so a partly filled page keeps its earlier slots.
+            ' Btn_No is 0 only when a new page starts. The photos, titles and text of all three
+            ' slots are cleared once there, so a partly filled page keeps its earlier slots.
             If Btn_No = 0 Then
                 '新しいPageを取り込む場合は初期値に戻す
                 For i = 0 To 2
+                    FilePath(i, Page) = ""
                     PhotoTitle(i, Page) = ""
                     TextData(i, Page) = ""
                     For j = 0 To 7
