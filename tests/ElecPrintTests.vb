@@ -119,8 +119,9 @@ Public Class ElecPrintTests
         ' Two photos go: the album is one page of two.
         Ui(Sub() Frm.TabMain.SelectedIndex = 1)
         Ui(Sub()
+               Dim later As String() = Frm.LstSMN.Items.Cast(Of ListViewItem)().Select(Function(x) x.Text).OrderBy(Function(x) x).Skip(2).ToArray()
                For Each item As ListViewItem In Frm.LstSMN.Items
-                   item.Selected = item.Text >= "P0000003"
+                   item.Selected = later.Contains(item.Text)
                Next
            End Sub)
         Post(Sub() Frm.btnFileDel.PerformClick())
