@@ -47,7 +47,7 @@ Partial Public Class FrmMain
             Exit Sub
         End If
 
-        files1 = dirInfo1.GetFiles   '写真台帳データの配列を作成
+        files1 = dirInfo1.GetFiles.OrderBy(Function(f) f.Name).ToArray()   '写真台帳データの配列を作成
 
         For Each fInfo1 As System.IO.FileInfo In files1
 
@@ -64,13 +64,14 @@ Partial Public Class FrmMain
                 Exit Sub    '取込み終了
             End If
 
-            ' Btn_No is 0 only when a new page starts. The titles and text of all three slots are
-            ' cleared once there, so a partly filled page keeps its earlier slots.
+            ' Btn_No is 0 only when a new page starts. The photos, titles and text of all three
+            ' slots are cleared once there, so a partly filled page keeps its earlier slots.
             If Btn_No = 0 Then
                 '新しいPageを取り込む場合は初期値に戻す
                 For i = 0 To 2
+                    FilePath(i, Page) = ""
                     PhotoTitle(i, Page) = ""
-                    TextData(Btn_No, Page) = ""
+                    TextData(i, Page) = ""
                     For j = 0 To 7
                         TextTmp(j, i, Page) = ""
                     Next j
