@@ -124,8 +124,16 @@ Public Class ElecPrintTests
                    item.Selected = later.Contains(item.Text)
                Next
            End Sub)
-        Post(Sub() Frm.btnFileDel.PerformClick())
+        Dim deleted As Boolean
+        Post(Sub()
+                 Frm.btnFileDel.PerformClick()
+                 deleted = True
+             End Sub)
         Answer("OK")
+        Dim until As Date = Now.AddSeconds(30)
+        Do Until deleted OrElse Now > until
+            Threading.Thread.Sleep(100)
+        Loop
         Fields()
         Dim pdf As String = Print()
         Dim text As String = Regex.Replace(Run("pdftotext", """" & pdf & """ -"), "\s", "")

@@ -65,9 +65,26 @@ Public Class ElecTests
 
     ''' <summary>Opens FrmFolderADD from a main-window button with a folder selected.</summary>
     Private Shared Function FolderDialog(ByVal button As Button) As Main.FrmFolderADD
-        Post(Sub() button.PerformClick())
+        clicked = False
+        Post(Sub()
+                 button.PerformClick()
+                 clicked = True
+             End Sub)
         Return CType(Find(Function(f) TypeOf f Is Main.FrmFolderADD), Main.FrmFolderADD)
     End Function
+
+    ''' <summary>Set once the click that opened the folder dialog has returned: it rebuilds the tree after the dialog.</summary>
+    Private Shared clicked As Boolean
+
+    ''' <summary>Closes the folder dialog and waits until the tree is rebuilt.</summary>
+    Private Shared Sub CloseDialog(ByVal d As Form)
+        Press(d, "閉じる")
+        Gone(d)
+        Dim until As Date = Now.AddSeconds(30)
+        Do Until clicked OrElse Now > until
+            Threading.Thread.Sleep(100)
+        Loop
+    End Sub
 
     <Fact>
     Public Sub FolderTreeListsTheClassesInNumberOrderAndAddsAndRenamesAFolder()
@@ -89,8 +106,7 @@ Public Class ElecTests
         Dim name As String = Ui(Function() d.txt_FolderName.Text)
         Assert.Equal(CStr(Ui(Function() g(0, 0).Value)), name)
         Press(d, "追加")
-        Press(d, "閉じる")
-        Gone(d)
+        CloseDialog(d)
         Assert.True(Directory.Exists(XmlData() & "/000工事/001施工状況写真/000" & name & "/PhotoData"))
         Assert.Equal({"工種：" & name & " "}, Children(Node(Frm.tv_Folder, "000工事/001施工状況写真")))
         ' Renaming keeps the folder's number.
@@ -98,8 +114,7 @@ Public Class ElecTests
         d = FolderDialog(Frm.btnFReName)
         Ui(Sub() d.txt_FolderName.Text = "新しい工種")
         Press(d, "変更")
-        Press(d, "閉じる")
-        Gone(d)
+        CloseDialog(d)
         Assert.False(Directory.Exists(XmlData() & "/000工事/001施工状況写真/000" & name))
         Assert.Equal({"工種：新しい工種 "}, Children(Node(Frm.tv_Folder, "000工事/001施工状況写真")))
         Assert.True(Directory.Exists(XmlData() & "/000工事/001施工状況写真/000新しい工種"))
@@ -185,8 +200,7 @@ Public Class ElecTests
             Press(d, "追加")
             Ui(Sub() d.Refresh())
         Next
-        Press(d, "閉じる")
-        Gone(d)
+        CloseDialog(d)
         Assert.Equal({"工種：甲 ", "工種：乙 ", "工種：丙 "}, Children(Node(Frm.tv_Folder, k)))
         Pick(k & "/002丙")
         Ui(Sub() Frm.btnFolderU.PerformClick())
