@@ -124,19 +124,20 @@ Public Class ElecTests
     Public Sub DroppedJpegsAreNumberedIntoTheFolderAndMoveToAnother()
         App.Start()
         NewAlbum(elec:=True)
-        Dim dir As String = Photos(2)
+        Dim dir As String = Photos(6)
         Pick("000工事/000着手前及び完成写真")
         Dim n As TreeNode = Node(Frm.tv_Folder, "000工事/000着手前及び完成写真")
         Dim at As Drawing.Point = Ui(Function() New Drawing.Point(n.Bounds.X + 5, n.Bounds.Y + 3))
-        Drop(Frm.tv_Folder, at, Path.Combine(dir, "p1.jpg"), Path.Combine(dir, "p2.jpg"))
+        Drop(Frm.tv_Folder, at, Directory.GetFiles(dir))
         Dim folder As String = XmlData() & "/000工事/000着手前及び完成写真"
         Dim files As String() = Directory.GetFiles(folder).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f).ToArray()
-        Assert.Equal(2, files.Length)
+        Assert.Equal(6, files.Length)
         Assert.All(files, Sub(f) Assert.Matches("^P\d{7}\.JPG$", f))
+        ' The list shows them in number order, whatever order the file system keeps.
+        Assert.Equal(files, Ui(Function() Frm.LstSMN.Items.Cast(Of ListViewItem)().Select(Function(r) r.Text).ToArray()))
         Assert.True(File.Exists(folder & "/PhotoData/" & Path.GetFileNameWithoutExtension(files(0)) & ".dta"))
-        Assert.Equal(2, Ui(Function() Frm.LstSMN.Items.Count))
-        Assert.EndsWith("(2)", Ui(Function() n.Text))
-        Assert.Equal("選択フォルダ：着手前及び完成写真 (2)", Ui(Function() Frm.lblF_Name.Text))
+        Assert.EndsWith("(6)", Ui(Function() n.Text))
+        Assert.Equal("選択フォルダ：着手前及び完成写真 (6)", Ui(Function() Frm.lblF_Name.Text))
         ' A photo dragged from the list onto another folder moves there with its data file.
         Ui(Sub() Frm.LstSMN.Items(1).Selected = True)
         Dim picked As String = Ui(Function() Frm.LstSMN.Items(1).Text)
@@ -151,8 +152,8 @@ Public Class ElecTests
         Dim moved As String = XmlData() & "/000工事/003使用材料写真/"
         Assert.True(File.Exists(moved & picked))
         Assert.True(File.Exists(moved & "PhotoData/" & Path.GetFileNameWithoutExtension(picked) & ".dta"))
-        Assert.Equal(files.Where(Function(f) f <> picked).ToArray(), Directory.GetFiles(folder).Select(Function(f) Path.GetFileName(f)).ToArray())
-        Assert.EndsWith("(1)", Ui(Function() n.Text))
+        Assert.Equal(files.Where(Function(f) f <> picked).ToArray(), Directory.GetFiles(folder).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f).ToArray())
+        Assert.EndsWith("(5)", Ui(Function() n.Text))
         Assert.EndsWith("(1)", Ui(Function() other.Text))
     End Sub
 

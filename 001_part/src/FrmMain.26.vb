@@ -310,7 +310,7 @@ Partial Public Class FrmMain
 
             Try
                 '個数を数えるだけのループ
-                For Each fi In di.GetFiles()
+                For Each fi In di.GetFiles().OrderBy(Function(f) f.Name)
 
                     ' The last four characters are lowercased, so "jpeg" and "tiff" match without
                     ' the dot.
@@ -334,7 +334,7 @@ Partial Public Class FrmMain
                 LstCount = LstSMN.Items.Count
                 LstSMN.Items.Clear()
 
-                For Each fi In di.GetFiles()
+                For Each fi In di.GetFiles().OrderBy(Function(f) f.Name)
 
                     Extension = Microsoft.VisualBasic.Right(fi.Name, 4).ToLower
                     If Extension = ".jpg" Or _

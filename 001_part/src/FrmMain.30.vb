@@ -114,8 +114,8 @@ Partial Public Class FrmMain
 
             '使用PHOTO/PICフォルダーのファイルを取得
             Dim OpeDirDel As New DirectoryInfo(ErrMess & "\PHOTO\PIC")
-            ' GetFiles does not guarantee an order, and photos fill folders in the order returned.
-            Dim Files As FileInfo() = OpeDirDel.GetFiles()
+            ' Photos fill the folders in the order of their names (GetFiles guarantees no order).
+            Dim Files As FileInfo() = OpeDirDel.GetFiles().OrderBy(Function(f) f.Name).ToArray()
             For Each Filen As FileInfo In Files
                 Dim FPath As String = ErrMess & "\" & CntTNo & "枚目"
                 If System.IO.Directory.Exists(FPath) = False Then

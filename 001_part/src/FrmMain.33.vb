@@ -102,7 +102,7 @@ Partial Public Class FrmMain
             ' Folders directly under XML_Data get no entry of their own. Only the levels below
             ' them, down to the tenth level, are passed to PhotoADD, and deeper folders are never
             ' visited.
-            For Each subdir1 In mk1dir.GetDirectories
+            For Each subdir1 In mk1dir.GetDirectories.OrderBy(Function(d) d.Name)
 
                 ' 未分類 is skipped only at this top level. PhotoData is skipped at every level, and
                 ' so is everything beneath it.
@@ -113,7 +113,7 @@ Partial Public Class FrmMain
 
                     ' Each level repeats the same step, so a change to the skip rule or the
                     ' PhotoADD call must be made at every depth.
-                    For Each subdir2 In mk2dir.GetDirectories
+                    For Each subdir2 In mk2dir.GetDirectories.OrderBy(Function(d) d.Name)
 
                         ' PhotoADD runs before the folder's own subfolders are searched, so a
                         ' parent's entries always come before its children's.
@@ -124,56 +124,56 @@ Partial Public Class FrmMain
                             '検索フォルダの内容を繰り返す
                             Dim mk3dir As New DirectoryInfo(FOLD(1) & "\")
                             'フォルダが見つかればループ
-                            For Each subdir3 In mk3dir.GetDirectories
+                            For Each subdir3 In mk3dir.GetDirectories.OrderBy(Function(d) d.Name)
                                 If subdir3.Name <> "PhotoData" Then
                                     FOLD(2) = subdir3.FullName
                                     'XMLファイル作成
                                     PhotoADD(freeNum, FOLD(2))
                                     Dim mk4dir As New DirectoryInfo(FOLD(2) & "\")
                                     'フォルダが見つかればループ
-                                    For Each subdir4 In mk4dir.GetDirectories
+                                    For Each subdir4 In mk4dir.GetDirectories.OrderBy(Function(d) d.Name)
                                         If subdir4.Name <> "PhotoData" Then
                                             FOLD(3) = subdir4.FullName
                                             'XMLファイル作成
                                             PhotoADD(freeNum, FOLD(3))
                                             Dim mk5dir As New DirectoryInfo(FOLD(3) & "\")
                                             'フォルダが見つかればループ
-                                            For Each subdir5 In mk5dir.GetDirectories
+                                            For Each subdir5 In mk5dir.GetDirectories.OrderBy(Function(d) d.Name)
                                                 If subdir5.Name <> "PhotoData" Then
                                                     FOLD(4) = subdir5.FullName
                                                     'XMLファイル作成
                                                     PhotoADD(freeNum, FOLD(4))
                                                     Dim mk6dir As New DirectoryInfo(FOLD(4) & "\")
                                                     'フォルダが見つかればループ
-                                                    For Each subdir6 In mk6dir.GetDirectories
+                                                    For Each subdir6 In mk6dir.GetDirectories.OrderBy(Function(d) d.Name)
                                                         If subdir6.Name <> "PhotoData" Then
                                                             FOLD(5) = subdir6.FullName
                                                             'XMLファイル作成
                                                             PhotoADD(freeNum, FOLD(5))
                                                             Dim mk7dir As New DirectoryInfo(FOLD(5) & "\")
                                                             'フォルダが見つかればループ
-                                                            For Each subdir7 In mk7dir.GetDirectories
+                                                            For Each subdir7 In mk7dir.GetDirectories.OrderBy(Function(d) d.Name)
                                                                 If subdir7.Name <> "PhotoData" Then
                                                                     FOLD(6) = subdir7.FullName
                                                                     'XMLファイル作成
                                                                     PhotoADD(freeNum, FOLD(6))
                                                                     Dim mk8dir As New DirectoryInfo(FOLD(6) & "\")
                                                                     'フォルダが見つかればループ
-                                                                    For Each subdir8 In mk8dir.GetDirectories
+                                                                    For Each subdir8 In mk8dir.GetDirectories.OrderBy(Function(d) d.Name)
                                                                         If subdir8.Name <> "PhotoData" Then
                                                                             FOLD(7) = subdir8.FullName
                                                                             'XMLファイル作成
                                                                             PhotoADD(freeNum, FOLD(7))
                                                                             Dim mk9dir As New DirectoryInfo(FOLD(7) & "\")
                                                                             'フォルダが見つかればループ
-                                                                            For Each subdir9 In mk9dir.GetDirectories
+                                                                            For Each subdir9 In mk9dir.GetDirectories.OrderBy(Function(d) d.Name)
                                                                                 If subdir9.Name <> "PhotoData" Then
                                                                                     FOLD(8) = subdir9.FullName
                                                                                     'XMLファイル作成
                                                                                     PhotoADD(freeNum, FOLD(8))
                                                                                     Dim mk10dir As New DirectoryInfo(FOLD(8) & "\")
                                                                                     'フォルダが見つかればループ
-                                                                                    For Each subdir10 In mk10dir.GetDirectories
+                                                                                    For Each subdir10 In mk10dir.GetDirectories.OrderBy(Function(d) d.Name)
                                                                                         If subdir10.Name <> "PhotoData" Then
                                                                                             FOLD(9) = subdir10.FullName
                                                                                             'XMLファイル作成

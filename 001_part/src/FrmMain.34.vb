@@ -23,7 +23,7 @@ Partial Public Class FrmMain
         Dim CommDtaFile As String, PhotoDtaFile As String
         Dim tmp As String
 
-        For Each listPhotoFile In ClothesDirectory.GetFiles
+        For Each listPhotoFile In ClothesDirectory.GetFiles.OrderBy(Function(f) f.Name)
 
 
             ' Every file in F_Path is treated as a photo and needs a matching .dta in the
