@@ -120,6 +120,8 @@ Public Class ToolTests
             Dim a As Main.FrmAbout = CType(Find(Function(f) TypeOf f Is Main.FrmAbout), Main.FrmAbout)
             Assert.Equal("ユーザー名： 試験 太郎", Ui(Function() a.LblUserName.Text))
             Assert.Equal("ライセンスキー： TEST-0000-0000", Ui(Function() a.LblReg.Text))
+            ' Its picture is Title7.pn_ from the program's folder.
+            Assert.NotNull(Ui(Function() a.BackgroundImage))
             Ui(Sub() a.Close())
             Gone(a)
         Finally
