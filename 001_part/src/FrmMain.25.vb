@@ -179,7 +179,7 @@ Partial Public Class FrmMain
                         Cursor = Cursors.Default
                         UpdateFrm.Close()
                         Me.Enabled = True
-                        Exit Sub
+                        Exit For
                     End If
                 Next i
                 Dragpath = ""
@@ -222,7 +222,7 @@ Partial Public Class FrmMain
                         Cursor = Cursors.Default
                         UpdateFrm.Close()
                         Me.Enabled = True
-                        Exit Sub
+                        Exit For
                     End If
 
                 Next i
