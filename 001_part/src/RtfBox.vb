@@ -17,6 +17,7 @@
 ''' setter create it first.
 ''' Once wrapped text is selected past its end, Mono loses a shorter SelectionLength (it selects
 ''' nothing), so the setter empties the selection first.
+''' Setting Rtf or SelectedRtf to Nothing empties it, as on Windows, where Mono throws.
 ''' </summary>
 Public Class RtfBox
     Inherits RichTextBox
@@ -83,7 +84,7 @@ Public Class RtfBox
     End Function
 
     Private Shared Function LastPar(ByVal rtf As String) As String
-        If rtf Is Nothing Then Return rtf
+        If rtf Is Nothing Then Return ""
         Return System.Text.RegularExpressions.Regex.Replace(rtf, "\\par\s*}\s*$", "}")
     End Function
 
