@@ -68,8 +68,9 @@ Public Class FrmPDFready
 			Next Parts
 		Next PPage
 
-		' When nothing is found, the dialog stays open and Cxl keeps its earlier value.
-		If strPrint = "" Then
+		' When nothing is found, the dialog stays open and Cxl keeps its earlier value; the cover
+		' alone spans no page and is checked by the caller.
+		If strPrint = "" And RdbCover.Checked = False Then
 			MsgBox("選択したページ範囲に印刷データがありません。", MsgBoxStyle.Information, "印刷データ確認")
 			Exit Sub
 		End If
