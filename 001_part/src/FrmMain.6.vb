@@ -60,10 +60,10 @@ Partial Public Class FrmMain
             Sel = MsgBox("読み込み済みのイメージを上書きしてもよろしいですか？", MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo, "イメージ " & Btn_No + 1 & " 上書き確認")
             If Sel = MsgBoxResult.No Then Exit Sub
         End If
-        ' The path must be stored before ImgRead, which reads it back from FilePath.
+        ' The path and the reset turn must be stored before ImgRead, which reads them back.
         FilePath(Btn_No, Page) = TxtFilePath.Text & "\" & LstFile.FocusedItem.Text
-        ImgRead()
         PhotoTurn(Btn_No, Page) = 0
+        ImgRead()
         changeTagC()
 
         '再表示
