@@ -1,7 +1,8 @@
 Imports System.Text.RegularExpressions
 Imports Main = サクサク_工事写真メーカー７
+Imports M = サクサク_工事写真メーカー７.MdlMain
 
-''' <summary>Job 19's branches the other tests leave: the PDF of the cover alone.</summary>
+''' <summary>Jobs 9 and 19: branches the other tests leave (a photo over a turned one, the PDF of the cover alone).</summary>
 Public Class PhotoTests
 
     Private Shared Function Run(ByVal cmd As String, ByVal args As String) As String
@@ -35,5 +36,24 @@ Public Class PhotoTests
         Assert.Equal("正常に出力されました。", Answer("OK"))
         Assert.Equal("1", Regex.Match(Run("pdfinfo", """" & pdf & """"), "Pages:\s+(\d+)").Groups(1).Value)
         Assert.Contains("駅前広場整備工事", Regex.Replace(Run("pdftotext", """" & pdf & """ -"), "\s", ""))
+    End Sub
+
+    ''' <summary>A photo put by BtnImage1 over a turned one starts unturned, on the page as in the data.</summary>
+    <Fact>
+    Public Sub PhotoPutOverATurnedOneIsShownUnturned()
+        App.Start()
+        NewAlbum()
+        BrowseFolder(Photos(2))
+        PutPhoto(0, 0)
+        Ui(Sub() Frm.BtnTurn1.PerformClick())
+        Assert.Equal(New Drawing.Size(207, 276), Ui(Function() Frm.PctPhoto1.BackgroundImage.Size))
+        Ui(Sub()
+               Frm.LstFile.Items(1).Selected = True
+               Frm.LstFile.FocusedItem = Frm.LstFile.Items(1)
+           End Sub)
+        Post(Sub() Frm.BtnImage1.PerformClick())
+        Assert.Contains("上書き", Answer("Yes"))
+        Assert.Equal(0, M.PhotoTurn(0, 1))
+        Assert.Equal(New Drawing.Size(276, 207), Ui(Function() Frm.PctPhoto1.BackgroundImage.Size))
     End Sub
 End Class
