@@ -79,9 +79,10 @@ Partial Public Class FrmMain
 
                 Case MsgBoxResult.Yes '変更を保存
                     FileUpdate()
+                    If Cxl Then Exit Sub
                 Case MsgBoxResult.Cancel
                     ' Cancel sets Cxl so the caller can tell the new ledger was abandoned. Yes
-                    ' saves first, and No falls through and discards the edits.
+                    ' saves first (a cancelled save also sets Cxl), and No falls through and discards the edits.
                     Cxl = True
                     Exit Sub '作業にもどる
             End Select
