@@ -239,6 +239,8 @@ Partial Public Class FrmMain
                 End If
             Next szCover
             PrtCoverPage.DefaultPageSettings.Landscape = True
+            ' Mono's preview draws on a bitmap of the paper's size whatever Landscape says, so it gets the paper turned.
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then PrtCoverPage.DefaultPageSettings.PaperSize = New PaperSize("A3", 1654, 1169)
         End If
         'ﾌﾟﾚﾋﾞｭｰの印刷ボタン非表示
         tStrip = TryCast(PrtPreviewCover.Controls("toolStrip1"), ToolStrip)
@@ -389,6 +391,7 @@ Partial Public Class FrmMain
                 End If
             Next szMain
             PrtDocPage.DefaultPageSettings.Landscape = True
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then PrtDocPage.DefaultPageSettings.PaperSize = New PaperSize("A3", 1654, 1169)
         End If
 
         tStrip = TryCast(PrtPreviewDoc.Controls("toolStrip1"), ToolStrip)
