@@ -196,6 +196,21 @@ Public Module App
         Post(Sub() m.Invoke(Frm, args))
     End Sub
 
+    ''' <summary>The plain text of stored RTF, read as the page reads it.</summary>
+    Public Function Plain(ByVal rtf As String) As String
+        Return Ui(Function()
+                      Using r As New Main.RtfBox
+                          r.Rtf = rtf
+                          Return r.Text
+                      End Using
+                  End Function)
+    End Function
+
+    ''' <summary>Every node of a tree, each before its children.</summary>
+    Public Function AllNodes(ByVal nodes As TreeNodeCollection) As IEnumerable(Of TreeNode)
+        Return nodes.Cast(Of TreeNode)().SelectMany(Function(t) (New TreeNode() {t}).Concat(AllNodes(t.Nodes)))
+    End Function
+
     ''' <summary>All the program's forms live on its one thread; any open one takes calls for it.</summary>
     Private Function UiForm() As Form
         If Frm IsNot Nothing Then Return Frm

@@ -33,15 +33,6 @@ Public Class EditBranchTests
         Return slots.Select(Function(s) Path.GetFileName(M.IoPath(M.FilePath(s(0), s(1))))).ToArray()
     End Function
 
-    Private Shared Function Plain(ByVal rtf As String) As String
-        Return Ui(Function()
-                      Using r As New Main.RtfBox
-                          r.Rtf = rtf
-                          Return r.Text
-                      End Using
-                  End Function)
-    End Function
-
     ''' <summary>Picks a layout in FrmLayout with the layout button.</summary>
     Private Shared Sub Layout(ByVal n As Integer)
         Post(Sub() Frm.BtnLayout.PerformClick())

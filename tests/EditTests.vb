@@ -26,16 +26,6 @@ Public Class EditTests
         Post(Sub() m.Invoke(c, New Object() {e}))
     End Sub
 
-    ''' <summary>The plain text of stored RTF, read as the page reads it.</summary>
-    Private Shared Function Plain(ByVal rtf As String) As String
-        Return Ui(Function()
-                      Using r As New Main.RtfBox
-                          r.Rtf = rtf
-                          Return r.Text
-                      End Using
-                  End Function)
-    End Function
-
     ''' <summary>Drags the mouse over the preview's drawing layer from a to b (fractions of its size) through the form's own handlers.</summary>
     Private Shared Sub Drag(ByVal f As Main.FrmPreview, ByVal x1 As Single, ByVal y1 As Single, ByVal x2 As Single, ByVal y2 As Single)
         Ui(Sub()

@@ -60,10 +60,6 @@ Public Class ElecOutputTests
         Next
     End Sub
 
-    Private Shared Function AllNodes(ByVal nodes As TreeNodeCollection) As IEnumerable(Of TreeNode)
-        Return nodes.Cast(Of TreeNode)().SelectMany(Function(t) (New TreeNode() {t}).Concat(AllNodes(t.Nodes)))
-    End Function
-
     ''' <summary>The 工事 items the data check asks for, typed in as a user does (lists through their rows).</summary>
     Private Shared Sub KoujiItems()
         Ui(Sub()
@@ -160,16 +156,6 @@ Public Class ElecOutputTests
         Dim m As Reflection.MethodInfo = GetType(Control).GetMethod("OnMouseDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
         list.BeginInvoke(New Action(Sub() m.Invoke(list, New Object() {New MouseEventArgs(MouseButtons.Left, 2, 10, 10, 0)})))
     End Sub
-
-    ''' <summary>The text of a page's RTF as the program shows it.</summary>
-    Private Shared Function Plain(ByVal rtf As String) As String
-        Return Ui(Function()
-                      Using r As New Main.RtfBox
-                          r.Rtf = rtf
-                          Return r.Text
-                      End Using
-                  End Function)
-    End Function
 
     Private Shared Function Rows(ByVal list As ListView) As String()
         Return Ui(Function() list.Items.Cast(Of ListViewItem)().Select(Function(r) r.Text).ToArray())

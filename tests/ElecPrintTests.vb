@@ -16,10 +16,6 @@ Public Class ElecPrintTests
         [Call]("tv_Folder_DragDrop", Frm.tv_Folder, New DragEventArgs(New DataObject(DataFormats.FileDrop, files), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
     End Sub
 
-    Private Shared Function AllNodes(ByVal nodes As TreeNodeCollection) As IEnumerable(Of TreeNode)
-        Return nodes.Cast(Of TreeNode)().SelectMany(Function(t) (New TreeNode() {t}).Concat(AllNodes(t.Nodes)))
-    End Function
-
     ''' <summary>Back to the album tab: FrmTextSel opens; the title shows the file name, the first row the 区分, no other row anything.</summary>
     Private Shared Sub Fields()
         Post(Sub() Frm.TabMain.SelectedIndex = 0)
@@ -33,18 +29,6 @@ Public Class ElecPrintTests
         Gone(d)
         Ui(Sub() Frm.Refresh())
     End Sub
-
-    Private Shared Function Run(ByVal cmd As String, ByVal args As String) As String
-        Dim psi As New ProcessStartInfo(cmd, args)
-        psi.UseShellExecute = False
-        psi.RedirectStandardOutput = True
-        psi.StandardOutputEncoding = Text.Encoding.UTF8
-        Using p As Process = Process.Start(psi)
-            Dim o As String = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            Return o.Trim()
-        End Using
-    End Function
 
     ''' <summary>Prints the photo pages from the menu bar through FrmPrint; the PDF the printer wrote.</summary>
     Private Shared Function Print() As String
@@ -97,16 +81,6 @@ Public Class ElecPrintTests
         ' Each slot keeps only its own fields.
         Assert.StartsWith("区分：着手前及び完成写真" & vbLf, Plain(M.TextData(1, 1)))
     End Sub
-
-    ''' <summary>The text of a page's RTF as the program shows it.</summary>
-    Private Shared Function Plain(ByVal rtf As String) As String
-        Return Ui(Function()
-                      Using r As New Main.RtfBox
-                          r.Rtf = rtf
-                          Return r.Text
-                      End Using
-                  End Function)
-    End Function
 
     <Fact>
     Public Sub PhotosDeletedSinceTheLastVisitAreLeftOutOfThePrint()

@@ -120,19 +120,6 @@ Public Class OutputTests
         Return pdf
     End Function
 
-    ''' <summary>Runs a command and gives what it wrote, trimmed.</summary>
-    Private Shared Function Run(ByVal cmd As String, ByVal args As String) As String
-        Dim psi As New ProcessStartInfo(cmd, args)
-        psi.UseShellExecute = False
-        psi.RedirectStandardOutput = True
-        psi.StandardOutputEncoding = Text.Encoding.UTF8
-        Using p As Process = Process.Start(psi)
-            Dim o As String = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            Return o.Trim()
-        End Using
-    End Function
-
     Private Shared Function Pages(ByVal pdf As String) As Integer
         Return CInt(Regex.Match(Run("pdfinfo", """" & pdf & """"), "Pages:\s+(\d+)").Groups(1).Value)
     End Function

@@ -5,18 +5,6 @@ Imports M = サクサク_工事写真メーカー７.MdlMain
 ''' <summary>Jobs 9 and 19: branches the other tests leave (a photo over a turned one, the PDF of the cover alone).</summary>
 Public Class PhotoTests
 
-    Private Shared Function Run(ByVal cmd As String, ByVal args As String) As String
-        Dim psi As New ProcessStartInfo(cmd, args)
-        psi.UseShellExecute = False
-        psi.RedirectStandardOutput = True
-        psi.StandardOutputEncoding = Text.Encoding.UTF8
-        Using p As Process = Process.Start(psi)
-            Dim o As String = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            Return o.Trim()
-        End Using
-    End Function
-
     ''' <summary>表紙のみ spans no page: the dialog's check reads no page data (Mono threw on the empty page 0) and lets it through.</summary>
     <Fact>
     Public Sub PdfOfTheCoverAloneHoldsOnlyTheCover()

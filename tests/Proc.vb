@@ -28,6 +28,19 @@ Public Module Proc
         Return Process.Start(psi)
     End Function
 
+    ''' <summary>Runs a command and gives what it wrote, trimmed.</summary>
+    Public Function Run(ByVal cmd As String, ByVal args As String) As String
+        Dim psi As New ProcessStartInfo(cmd, args)
+        psi.UseShellExecute = False
+        psi.RedirectStandardOutput = True
+        psi.StandardOutputEncoding = Text.Encoding.UTF8
+        Using p As Process = Process.Start(psi)
+            Dim o As String = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Return o.Trim()
+        End Using
+    End Function
+
     Public Function Xdo(ByVal args As String) As String
         Dim psi As New ProcessStartInfo("xdotool", args)
         psi.UseShellExecute = False
