@@ -69,7 +69,7 @@ Public Class OutputTests
     End Sub
 
     ''' <summary>Clicks a preview menu item, waits until its dialog has drawn its pages, closes it; the number of pages.</summary>
-    Private Shared Function Preview(ByVal item As ToolStripItem) As Integer
+    Private Shared Function Preview(ByVal item As ToolStripItem) As Drawing.Bitmap()
         Dim done As Func(Of Boolean) = Begin(item)
         Dim d As PrintPreviewDialog = CType(Find(Function(f) TypeOf f Is PrintPreviewDialog), PrintPreviewDialog)
         ' Mono's preview control keeps the pages it drew here.
@@ -80,10 +80,12 @@ Public Class OutputTests
             Threading.Thread.Sleep(200)
             pages = Ui(Function() CType(drawn.GetValue(d.PrintPreviewControl), Array))
         Loop
+        ' Copies of the drawn pages, which the preview disposes as it closes.
+        Dim copies As Drawing.Bitmap() = Ui(Function() If(pages, New Object() {}).Cast(Of Object)().Select(Function(p) New Drawing.Bitmap(CType(p.GetType().GetProperty("Image").GetValue(p), Drawing.Image))).ToArray())
         Ui(Sub() d.Close())
         Gone(d)
         Ended(done)
-        Return If(pages Is Nothing, 0, pages.Length)
+        Return copies
     End Function
 
     ''' <summary>Prints from the menu bar through FrmPrint as set by the given step; the PDFs the printer wrote, oldest first.</summary>
@@ -153,7 +155,7 @@ Public Class OutputTests
     Public Sub PrintOfAPageRangeAfterAPreviewPrintsOnlyThosePages()
         Album()
         ' A preview comes first, as a user checks the pages before printing them.
-        Assert.Equal(2, Preview(Frm.Mnu_MainP))
+        Assert.Equal(2, Preview(Frm.Mnu_MainP).Length)
         Dim pdfs As String() = Print(Sub(p)
                                          p.RdbSitei.Checked = True
                                          p.numSPage.Value = 2
@@ -192,9 +194,14 @@ Public Class OutputTests
     <Fact>
     Public Sub PreviewsDrawTheCoverTheIndexAndEachPhotoPage()
         Album()
-        Assert.Equal(2, Preview(Frm.Mnu_MainP))
-        Assert.Equal(1, Preview(Frm.Mnu_CoverP))
-        Assert.Equal(1, Preview(Frm.Mnu_IndexP))
+        Assert.Equal(2, Preview(Frm.Mnu_MainP).Length)
+        Dim cover As Drawing.Bitmap() = Preview(Frm.Mnu_CoverP)
+        Assert.Equal(1, cover.Length)
+        ' The cover title, drawn from 60 mm down to its rule at 70 mm, stands there in the preview too.
+        Dim img As Drawing.Bitmap = cover(0)
+        Dim mm As Double = img.Height / 297
+        Assert.InRange(Enumerable.Range(CInt(30 * mm), CInt(39 * mm)).First(Function(y) Enumerable.Range(CInt(64 * mm), CInt(90 * mm)).Any(Function(x) img.GetPixel(x, y).GetBrightness() < 0.5)) / mm, 58, 70)
+        Assert.Equal(1, Preview(Frm.Mnu_IndexP).Length)
         ' The page is shown again afterwards.
         Assert.False(Ui(Function() Frm.Screen.Visible))
     End Sub

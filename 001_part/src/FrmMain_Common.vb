@@ -469,7 +469,7 @@ Partial Public Class FrmMain
         g.DrawString(s, f, b, x, y)
     End Sub
 
-    Private Shared ReadOnly PreviewDpi As Single = New Bitmap(1, 1).HorizontalResolution
+    Private Shared ReadOnly PreviewDpi As Single = Graphics.FromImage(New Bitmap(1, 1)).DpiX
 
 #End Region
 End Class
