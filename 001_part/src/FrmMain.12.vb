@@ -30,10 +30,12 @@ Partial Public Class FrmMain
         Next
 
         If ChangeTag = "変更" Then
-            ' Yes saves first, No discards the changes, and Cancel stops before the file dialog.
+            ' Yes saves first, No discards the changes, and Cancel or a cancelled save stops before the file dialog.
             Select Case MsgBox(Path.GetFileNameWithoutExtension(PathName) & " の内容は変更されています。" & vbCrLf & "変更を保存しますか？", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, Nothing)
                 Case MsgBoxResult.Yes
+                    Cxl = False
                     FileUpdate()
+                    If Cxl Then Exit Sub
                 Case MsgBoxResult.Cancel
                     Exit Sub
             End Select

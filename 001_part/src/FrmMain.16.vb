@@ -419,7 +419,7 @@ Partial Public Class FrmMain
                 Call FileNewSaveB()
             Else                             '未定の場合は選択画面を表示
                 ' If the dialog leaves D_SaveType2 at anything other than 1 or 2, nothing is
-                ' saved.
+                ' saved and Cxl is set, as by the file dialog's cancel.
                 Dim D As New FrmSaveType
                 Call D.ShowDialog()
                 Me.Refresh()
@@ -427,6 +427,8 @@ Partial Public Class FrmMain
                     Call FileNewSave()
                 ElseIf D_SaveType2 = 2 Then
                     Call FileNewSaveB()
+                Else
+                    Cxl = True
                 End If
             End If
         Else
