@@ -86,6 +86,11 @@ Public Class FileTypeTests
             Post(Sub() Frm.Mnu_NewSave.PerformClick())
             FileDialog(Path.Combine(dir, "dup.wpf"))
             Assert.Contains("同名のフォルダが既に存在します", Answer("OK"))
+            ' The refused name is not kept: 上書き保存 asks for one.
+            Post(Sub() Frm.Mnu_Save.PerformClick())
+            Dim d2 As Form = Find(Function(f) f.GetType().Name = "DialogForm")
+            Press(d2, "Cancel")
+            Gone(d2)
             Assert.Empty(Directory.GetFileSystemEntries(Path.Combine(dir, "dup")))
         Finally
             M.D_SaveType = 3
