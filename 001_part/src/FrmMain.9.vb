@@ -834,6 +834,7 @@ Partial Public Class FrmMain
         End With
         If DN = " 【工事写真モード】" And D_SaveOPT AndAlso System.IO.Directory.Exists(System.IO.Path.GetDirectoryName(PathName) & "\" & System.IO.Path.GetFileNameWithoutExtension(PathName)) Then
             MsgBox("同名のフォルダが既に存在します。別の名前を指定してください。", MsgBoxStyle.OkOnly)
+            Cxl = True
             PathName = "（無題）"
             Exit Sub
         End If
