@@ -73,10 +73,12 @@ Public Module App
         Return text
     End Function
 
-    ''' <summary>Waits until the form is closed.</summary>
+    ''' <summary>Waits until the form is closed: out of the open forms and hidden. Mono takes a modal
+    ''' dialog out of the open forms as soon as a button with a DialogResult is clicked, before the
+    ''' button's Click handler has run; the dialog is hidden once its modal loop has ended.</summary>
     Public Sub Gone(ByVal f As Form, Optional ByVal seconds As Integer = 30)
         Dim until As Date = Now.AddSeconds(seconds)
-        Do While OpenForms().Contains(f)
+        Do While OpenForms().Contains(f) OrElse f.Visible
             If Now > until Then Throw New TimeoutException(f.Text & " is still open")
             Threading.Thread.Sleep(200)
         Loop
