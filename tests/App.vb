@@ -88,6 +88,15 @@ Public Module App
         Closed.Add(f)
     End Sub
 
+    ''' <summary>Waits until the condition holds, with the limit of the waits above.</summary>
+    Public Sub Wait(ByVal done As Func(Of Boolean), Optional ByVal seconds As Integer = 30)
+        Dim until As Date = Now.AddSeconds(seconds)
+        Do Until done()
+            If Now > until Then Throw New TimeoutException("still waiting after " & seconds & " s")
+            Threading.Thread.Sleep(200)
+        Loop
+    End Sub
+
     ''' <summary>Types a path into the open file dialog and presses its Open or Save button.</summary>
     Public Sub FileDialog(ByVal path As String)
         Dim d As Form = Find(Function(f) f.GetType().Name = "DialogForm")

@@ -15,9 +15,7 @@ Public Class FileTypeTests
         NewAlbum()
         Dim dir As String = Photos(n)
         BrowseFolder(dir)
-        Do Until Ui(Function() Frm.GroupBox1.Enabled)
-            Threading.Thread.Sleep(100)
-        Loop
+        Wait(Function() Ui(Function() Frm.GroupBox1.Enabled))
         For i As Integer = 0 To n - 1
             If i > 0 AndAlso i Mod 3 = 0 Then Ui(Sub() Frm.BtnNext.PerformClick())
             Dim name As String = "p" & i + 1 & ".jpg"

@@ -23,9 +23,7 @@ Public Class PrintBranchTests
         Dim size As Drawing.Size = Ui(Function() CType(pages(0), Drawing.Printing.PreviewPageInfo).Image.Size)
         Ui(Sub() d.Close())
         Gone(d)
-        Do Until done
-            Threading.Thread.Sleep(100)
-        Loop
+        Wait(Function() done)
         Return size
     End Function
 
@@ -34,9 +32,7 @@ Public Class PrintBranchTests
         App.Start()
         NewAlbum()
         BrowseFolder(Photos(1))
-        Do Until Ui(Function() Frm.LstFile.Items.Count) >= 1
-            Threading.Thread.Sleep(200)
-        Loop
+        Wait(Function() Ui(Function() Frm.LstFile.Items.Count) >= 1)
         PutPhoto(0, 0)
         Ui(Sub() Frm.TxtTitle.Text = "駅前広場整備工事")
         Try

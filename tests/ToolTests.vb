@@ -163,9 +163,7 @@ Public Class ToolTests
         BrowseFolder(dir)
         ' The listing lets calls in while it reads the thumbnails (DoEvents); it has ended when
         ' its group is enabled again.
-        Do Until Ui(Function() Frm.GroupBox1.Enabled)
-            Threading.Thread.Sleep(100)
-        Loop
+        Wait(Function() Ui(Function() Frm.GroupBox1.Enabled))
         PutPhoto(0, 0)
         PutPhoto(1, 1)
         PutPhoto(2, 2)
