@@ -66,13 +66,18 @@ Public Module Proc
         Return ""
     End Function
 
-    ''' <summary>Waits for the window and presses keys in it (a message box's default button is Return).</summary>
+    ''' <summary>Waits for the window and presses keys in it (a message box's default button is Return)
+    ''' until it is gone: keys sent before the box takes them are lost, and the box would stay.</summary>
     Public Function AnswerWindow(ByVal title As String, Optional ByVal keys As String = "Return", Optional ByVal seconds As Integer = 30) As Boolean
         Dim id As String = WaitWindow(title, seconds)
         If id = "" Then Return False
-        Threading.Thread.Sleep(500)
-        Xdo("windowactivate --sync " & id)
-        Xdo("key --window " & id & " " & keys)
-        Return True
+        Dim until As Date = Now.AddSeconds(seconds)
+        Do
+            Threading.Thread.Sleep(500)
+            Xdo("windowactivate --sync " & id)
+            Xdo("key --window " & id & " " & keys)
+            If Not Xdo("search --onlyvisible --name .").Split(ControlChars.Lf).Contains(id) Then Return True
+        Loop While Now < until
+        Return False
     End Function
 End Module
