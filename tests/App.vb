@@ -73,10 +73,12 @@ Public Module App
         Return text
     End Function
 
-    ''' <summary>Waits until the form is closed.</summary>
+    ''' <summary>Waits until the form is closed: out of the open forms and hidden. Mono takes a modal
+    ''' dialog out of the open forms as soon as a button with a DialogResult is clicked, before the
+    ''' button's Click handler has run; the dialog is hidden once its modal loop has ended.</summary>
     Public Sub Gone(ByVal f As Form, Optional ByVal seconds As Integer = 30)
         Dim until As Date = Now.AddSeconds(seconds)
-        Do While OpenForms().Contains(f)
+        Do While OpenForms().Contains(f) OrElse f.Visible
             If Now > until Then Throw New TimeoutException(f.Text & " is still open")
             Threading.Thread.Sleep(200)
         Loop
@@ -84,6 +86,15 @@ Public Module App
         ' the closed dialog is kept from it for the run (disposing it under the program would end
         ' the modal loop it may still be in).
         Closed.Add(f)
+    End Sub
+
+    ''' <summary>Waits until the condition holds, with the limit of the waits above.</summary>
+    Public Sub Wait(ByVal done As Func(Of Boolean), Optional ByVal seconds As Integer = 30)
+        Dim until As Date = Now.AddSeconds(seconds)
+        Do Until done()
+            If Now > until Then Throw New TimeoutException("still waiting after " & seconds & " s")
+            Threading.Thread.Sleep(200)
+        Loop
     End Sub
 
     ''' <summary>Types a path into the open file dialog and presses its Open or Save button.</summary>
