@@ -264,16 +264,6 @@ Public Class FileTypeTests
         Assert.EndsWith("*", Ui(Function() Frm.Text))
     End Sub
 
-    ''' <summary>Waits for the window (a control or a box) named exactly so and clicks it.</summary>
-    Private Shared Function Click(ByVal name As String) As Boolean
-        Dim id As String = WaitWindow(name)
-        If id = "" Then Return False
-        Threading.Thread.Sleep(500)
-        Xdo("mousemove --window " & id & " 5 5 click 1")
-        Threading.Thread.Sleep(1000)
-        Return True
-    End Function
-
     <Fact>
     Public Sub ModeMenuOpensTheChosenAlbumAtTheStart()
         Dim dir As String = Album(1)

@@ -53,17 +53,27 @@ Public Module Proc
         End Using
     End Function
 
-    ''' <summary>Waits for a visible window whose whole title is the given text; its id, or "".</summary>
-    Public Function WaitWindow(ByVal title As String, Optional ByVal seconds As Integer = 30) As String
+    ''' <summary>Waits for a visible window whose whole title is the given text, other than the one given; its id, or "".</summary>
+    Public Function WaitWindow(ByVal title As String, Optional ByVal seconds As Integer = 30, Optional ByVal other As String = "") As String
         Dim until As Date = Now.AddSeconds(seconds)
         Do While Now < until
             ' xdotool's own name match misses Japanese titles, so the names are compared here.
             For Each id As String In Xdo("search --onlyvisible --name .").Split(ControlChars.Lf)
-                If id <> "" AndAlso Xdo("getwindowname " & id) = title Then Return id
+                If id <> "" AndAlso id <> other AndAlso Xdo("getwindowname " & id) = title Then Return id
             Next
             Threading.Thread.Sleep(300)
         Loop
         Return ""
+    End Function
+
+    ''' <summary>Waits for the window (a control or a box) named exactly so and clicks it.</summary>
+    Public Function Click(ByVal name As String) As Boolean
+        Dim id As String = WaitWindow(name)
+        If id = "" Then Return False
+        Threading.Thread.Sleep(500)
+        Xdo("mousemove --window " & id & " 5 5 click 1")
+        Threading.Thread.Sleep(1000)
+        Return True
     End Function
 
     ''' <summary>Waits for the window and presses keys in it (a message box's default button is Return).</summary>

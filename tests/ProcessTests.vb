@@ -44,7 +44,7 @@ Public Class ProcessTests
     Private Function OpenWith(ByVal home As String, ByVal file As String, ByVal firstRun As Boolean) As Process
         ' X gives a new program's windows the ids an ended one had.
         Clicked.Clear()
-        Dim p As Process = Launch(MainExe, home, file)
+        Dim p As Process = If(file Is Nothing, Launch(MainExe, home), Launch(MainExe, home, file))
         Try
             Assert.True(ClickNew("No"), "no trial notice")
             If firstRun Then
@@ -120,5 +120,36 @@ Public Class ProcessTests
                 p.Kill()
             End Try
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub CodeTablesAreReadAgainAfterAnExit()
+        Dim home As String = NewHome()
+        ' The test process's own program may show an untitled album too.
+        Dim own As String = WaitWindow(MainTitle & " - （無題）", 1)
+        For Each first As Boolean In {True, False}
+            Using p As Process = OpenWith(home, Nothing, first)
+                Try
+                    ' 電子納品 mode, a 区分 folder in the tree, then フォルダの追加, whose dialog reads the code tables.
+                    Assert.True(Click("電子納品モードで電子納品が可能な写真帳を作成する") AndAlso Click("実行"), "no mode menu")
+                    Dim w As String = WaitWindow(MainTitle & " - （無題）", other:=own)
+                    Xdo("windowmove " & w & " 60 40")
+                    Threading.Thread.Sleep(1000)
+                    Xdo("mousemove --window " & w & " 138 218 click 1")
+                    Xdo("mousemove --window " & w & " 60 88 click 1")
+                    Assert.NotEqual("", WaitWindow("工種フォルダの追加", 10))
+                    If Not first Then Exit Try
+                    ' 閉じる, then ファイル → 終了 and No to saving.
+                    Assert.True(Click("閉じる"))
+                    Xdo("mousemove --window " & w & " 58 14 click 1")
+                    Threading.Thread.Sleep(1000)
+                    Xdo("mousemove --window " & w & " 74 353 click 1")
+                    Assert.True(ClickNew("No"), "no save prompt")
+                    Assert.True(p.WaitForExit(30000), "the program did not end")
+                Finally
+                    If Not p.HasExited Then p.Kill()
+                End Try
+            End Using
+        Next
     End Sub
 End Class
