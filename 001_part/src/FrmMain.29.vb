@@ -283,7 +283,8 @@ Partial Public Class FrmMain
                 txtHSho.Text = KanriTMP(3)
             Else
                 txtHKiC.Text = KanriTMP(0)
-                txtHKiN.Text = KanriTMP(1) & KanriTMP(2) & KanriTMP(3) & KanriTMP(4)
+                ' The row's 表示名 is the whole office name (joined after the parts it is made of, it stood twice).
+                txtHKiN.Text = KanriTMP(4)
             End If
         End If
         ' The buffer is cleared whether or not the dialog returned anything.
