@@ -24,8 +24,14 @@ Public Class ElecOutputTests
     End Sub
 
     ''' <summary>Adds the 区分 folder 道路改良 under a top folder, drops n JPEGs on it as from a file manager and, unless told not to, titles each in its editor.</summary>
-    Private Shared Sub PhotosIn(ByVal top As String, ByVal n As Integer, Optional ByVal titled As Boolean = True)
+    Private Shared Sub PhotosIn(ByVal top As String, ByVal n As Integer, Optional ByVal titled As Boolean = True, Optional ByVal padMB As Integer = 0)
         Dim files As String() = Directory.GetFiles(Photos(n))
+        ' Zeros after a JPEG's end make its file padMB bigger and leave the picture as it is.
+        For Each f As String In files
+            Using s As New FileStream(f, FileMode.Open)
+                s.SetLength(s.Length + padMB * 1048576L)
+            End Using
+        Next
         Ui(Sub()
                Frm.TabMain.SelectedIndex = 1
                Frm.tv_Folder.SelectedNode = Frm.tv_Folder.Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(t) t.Text.StartsWith(top))
@@ -230,15 +236,23 @@ Public Class ElecOutputTests
     <Fact>
     Public Sub SplitOutputGivesEachMediaFolderItsOwnValidXml()
         App.Start()
-        NewAlbum(elec:=True)
-        PhotosIn("工事", 2)
-        KoujiItems()
-        Dim dir As String = Output(splitMB:=10)
-        Dim media As String = Path.Combine(dir, "1枚目")
-        Assert.False(Directory.Exists(Path.Combine(dir, "PHOTO")))
-        Assert.Equal(2, Directory.GetFiles(Path.Combine(media, "PHOTO", "PIC")).Length)
-        Assert.Equal("", XmlLint(Path.Combine(media, "PHOTO", "PHOTO.XML")))
-        Assert.Equal("", XmlLint(Path.Combine(media, "INDEX_C.XML")))
+        For Each album In {New With {.An1 = 0, .Top = "工事", .Index = "INDEX_C.XML"}, New With {.An1 = 2, .Top = "測量", .Index = "INDEX_D.XML"}}
+            NewElec(0, album.An1)
+            ' Two 6 MB photos take a 10 MB medium each.
+            PhotosIn(album.Top, 2, padMB:=6)
+            If album.Index = "INDEX_C.XML" Then KoujiItems() Else GyoumuItems()
+            Dim dir As String = Output(splitMB:=10)
+            Assert.False(Directory.Exists(Path.Combine(dir, "PHOTO")))
+            For m As Integer = 1 To 2
+                Dim media As String = Path.Combine(dir, m & "枚目")
+                Dim pic As String = Path.GetFileName(Directory.GetFiles(Path.Combine(media, "PHOTO", "PIC")).Single())
+                ' Each medium's PHOTO.XML gives its photo that medium's number, its index the number and the total.
+                Assert.Matches(pic & "</写真ファイル名>\s*<写真ファイル日本語名>[^<]*</写真ファイル日本語名>\s*<メディア番号>" & m & "<", File.ReadAllText(Path.Combine(media, "PHOTO", "PHOTO.XML"), Text.Encoding.GetEncoding(932)))
+                Assert.Contains("<メディア番号>" & m & "</メディア番号>" & vbCrLf & "    <メディア総枚数>2<", File.ReadAllText(Path.Combine(media, album.Index), Text.Encoding.GetEncoding(932)))
+                Assert.Equal("", XmlLint(Path.Combine(media, "PHOTO", "PHOTO.XML")))
+                Assert.Equal("", XmlLint(Path.Combine(media, album.Index)))
+            Next
+        Next
     End Sub
 
     <Fact>

@@ -122,9 +122,8 @@ Partial Public Class FrmMain
                     System.IO.Directory.CreateDirectory(FPath)
                     System.IO.Directory.CreateDirectory(FPath & "\PHOTO\PIC")
                     System.IO.Directory.CreateDirectory(FPath & "\PHOTO\DRA")
-                    ' Every numbered folder gets its own PHOTO.XML and DTD, so each one is
-                    ' complete on its own.
-                    System.IO.File.Copy(ErrMess & "\PHOTO\PHOTO.XML", FPath & "\PHOTO\PHOTO.XML", True)
+                    ' Every numbered folder gets its own DTD here and its own PHOTO.XML after the
+                    ' split, so each one is complete on its own.
                     ' Any DN_P not listed falls back to PHOTO05.
                     Dim DTDSel As String = "05"
                     Select Case DN_P
@@ -179,7 +178,6 @@ Partial Public Class FrmMain
                         System.IO.Directory.CreateDirectory(FPath)
                         System.IO.Directory.CreateDirectory(FPath & "\PHOTO\PIC")
                         System.IO.Directory.CreateDirectory(FPath & "\PHOTO\DRA")
-                        System.IO.File.Copy(ErrMess & "\PHOTO\PHOTO.XML", FPath & "\PHOTO\PHOTO.XML", True)
                         Dim DTDSel As String = "05"
                         Select Case DN_P
                             Case "デジタル22.9"
@@ -205,6 +203,20 @@ Partial Public Class FrmMain
 
                     End If
                 End If
+            Next
+
+            ' PHOTO05 wrote メディア番号 1 for every photo: each photo gets the number of the folder
+            ' its file went to, and every folder gets the PHOTO.XML so numbered.
+            Dim XmlL As String() = Split(System.IO.File.ReadAllText(ErrMess & "\PHOTO\PHOTO.XML", System.Text.Encoding.GetEncoding(932)), vbCrLf)
+            Dim MNo As Short = 1
+            For k As Integer = 0 To XmlL.Length - 1
+                For cnt As Short = 1 To CntFNo
+                    If XmlL(k).Contains("<写真ファイル名>") AndAlso System.IO.File.Exists(ErrMess & "\" & cnt & "枚目\PHOTO\PIC\" & XmlL(k).Split("<"c, ">"c)(2)) Then MNo = cnt
+                Next
+                If XmlL(k).Contains("<メディア番号>") Then XmlL(k) = "        <メディア番号>" & MNo & "</メディア番号>"
+            Next
+            For cnt As Short = 1 To CntFNo
+                System.IO.File.WriteAllText(ErrMess & "\" & cnt & "枚目\PHOTO\PHOTO.XML", Join(XmlL, vbCrLf), System.Text.Encoding.GetEncoding(932))
             Next
 
             '写真フォルダ削除

@@ -40,8 +40,8 @@ Partial Public Class FrmMain
                 PrintLine(infnum, "<!DOCTYPE gyomudata SYSTEM ""INDE_D04.DTD"">")
                 PrintLine(infnum, "<gyomudata DTD_version=""04"">")
                 PrintLine(infnum, "<基礎情報>")
-                PrintLine(infnum, "    <メディア番号>1</メディア番号>")
-                PrintLine(infnum, "    <メディア総枚数>1</メディア総枚数>")
+                PrintLine(infnum, "    <メディア番号>" & CStr(MediaC) & "</メディア番号>")
+                PrintLine(infnum, "    <メディア総枚数>" & CStr(MediaM) & "</メディア総枚数>")
                 PrintLine(infnum, "    <適用要領基準>土木200805-01</適用要領基準>")
 
             ElseIf DN_G = "土木設計22.9電" Then
@@ -53,8 +53,8 @@ Partial Public Class FrmMain
                 PrintLine(infnum, "<!DOCTYPE gyomudata SYSTEM ""IND_ED04.DTD"">")
                 PrintLine(infnum, "<gyomudata DTD_version=""04"">")
                 PrintLine(infnum, "<基礎情報>")
-                PrintLine(infnum, "    <メディア番号>1</メディア番号>")
-                PrintLine(infnum, "    <メディア総枚数>1</メディア総枚数>")
+                PrintLine(infnum, "    <メディア番号>" & CStr(MediaC) & "</メディア番号>")
+                PrintLine(infnum, "    <メディア総枚数>" & CStr(MediaM) & "</メディア総枚数>")
                 PrintLine(infnum, "    <適用要領基準>電通201009-01</適用要領基準>")
 
             ElseIf DN_G = "土木設計16.6電" Then
@@ -66,8 +66,8 @@ Partial Public Class FrmMain
                 PrintLine(infnum, "<!DOCTYPE gyomudata SYSTEM ""IND_ED03.DTD"">")
                 PrintLine(infnum, "<gyomudata DTD_version=""03"">")
                 PrintLine(infnum, "<基礎情報>")
-                PrintLine(infnum, "    <メディア番号>1</メディア番号>")
-                PrintLine(infnum, "    <メディア総枚数>1</メディア総枚数>")
+                PrintLine(infnum, "    <メディア番号>" & CStr(MediaC) & "</メディア番号>")
+                PrintLine(infnum, "    <メディア総枚数>" & CStr(MediaM) & "</メディア総枚数>")
                 PrintLine(infnum, "    <適用要領基準>電通200406-01</適用要領基準>")
 
             ElseIf DN_G = "土木設計18.3機" Then
@@ -79,8 +79,8 @@ Partial Public Class FrmMain
                 PrintLine(infnum, "<!DOCTYPE gyomudata SYSTEM ""IND_MD02.DTD"">")
                 PrintLine(infnum, "<gyomudata DTD_version=""02"">")
                 PrintLine(infnum, "<基礎情報>")
-                PrintLine(infnum, "    <メディア番号>1</メディア番号>")
-                PrintLine(infnum, "    <メディア総枚数>1</メディア総枚数>")
+                PrintLine(infnum, "    <メディア番号>" & CStr(MediaC) & "</メディア番号>")
+                PrintLine(infnum, "    <メディア総枚数>" & CStr(MediaM) & "</メディア総枚数>")
                 PrintLine(infnum, "    <適用要領基準>機械200603-01</適用要領基準>")
 
             End If
