@@ -86,6 +86,20 @@ Public Class ElecTests
         Loop
     End Sub
 
+    ''' <summary>Clicks a button that asks first, answers OK and waits until the click has ended (it rebuilds the tree).</summary>
+    Private Shared Function ClickOK(ByVal b As Button) As String
+        Dim done As Boolean = False
+        b.BeginInvoke(New Action(Sub()
+                                     b.PerformClick()
+                                     done = True
+                                 End Sub))
+        ClickOK = Answer("OK")
+        Dim until As Date = Now.AddSeconds(30)
+        Do Until done OrElse Now > until
+            Threading.Thread.Sleep(100)
+        Loop
+    End Function
+
     <Fact>
     Public Sub FolderTreeListsTheClassesInNumberOrderAndAddsAndRenamesAFolder()
         App.Start()
@@ -109,15 +123,19 @@ Public Class ElecTests
         CloseDialog(d)
         Assert.True(Directory.Exists(XmlData() & "/000工事/001施工状況写真/000" & name & "/PhotoData"))
         Assert.Equal({"工種：" & name & " "}, Children(Node(Frm.tv_Folder, "000工事/001施工状況写真")))
-        ' Renaming keeps the folder's number.
+        ' Renaming keeps the folder's number, and the photos below it take the new 区分.
+        Dim n As TreeNode = Node(Frm.tv_Folder, "000工事/001施工状況写真/000" & name)
         Pick("000工事/001施工状況写真/000" & name)
+        Drop(Frm.tv_Folder, Ui(Function() New Drawing.Point(n.Bounds.X + 5, n.Bounds.Y + 3)), Directory.GetFiles(Photos(1)))
+        Pick("000工事/001施工状況写真")
         d = FolderDialog(Frm.btnFReName)
-        Ui(Sub() d.txt_FolderName.Text = "新しい工種")
+        Ui(Sub() d.txt_FolderName.Text = "新しい区分")
         Press(d, "変更")
         CloseDialog(d)
-        Assert.False(Directory.Exists(XmlData() & "/000工事/001施工状況写真/000" & name))
-        Assert.Equal({"工種：新しい工種 "}, Children(Node(Frm.tv_Folder, "000工事/001施工状況写真")))
-        Assert.True(Directory.Exists(XmlData() & "/000工事/001施工状況写真/000新しい工種"))
+        Assert.False(Directory.Exists(XmlData() & "/000工事/001施工状況写真"))
+        Assert.Equal({"工種：" & name & " (1)"}, Children(Node(Frm.tv_Folder, "000工事/001新しい区分")))
+        Dim dta As String = Directory.GetFiles(XmlData() & "/000工事/001新しい区分/000" & name & "/PhotoData", "*.dta").Single()
+        Assert.Equal("新しい区分", File.ReadAllLines(dta)(4))
     End Sub
 
     <Fact>
@@ -196,7 +214,9 @@ Public Class ElecTests
         Dim k As String = "000工事/000着手前及び完成写真"
         Pick(k)
         Dim d As Main.FrmFolderADD = FolderDialog(Frm.btn_Folder)
-        For Each name As String In {"甲", "乙", "丙"}
+        For Each name As String In {"甲", "乙", "丙", "丁"}
+            ' 丁 goes below 乙.
+            If name = "丁" Then Ui(Sub() d.tv_Folder.SelectedNode = Node(d.tv_Folder, k & "/001乙"))
             Ui(Sub() d.txt_FolderName.Text = name)
             Press(d, "追加")
             Ui(Sub() d.Refresh())
@@ -214,12 +234,25 @@ Public Class ElecTests
         Assert.Equal({"工種：丙 ", "工種：甲 ", "工種：乙 "}, Children(Node(Frm.tv_Folder, k)))
         ' Deleting renumbers the later folders so that their numbers follow their places again.
         Pick(k & "/000丙")
-        Post(Sub() Frm.btnFolderDel.PerformClick())
-        Assert.Contains("フォルダを削除してもよろしいですか", Answer("OK"))
+        Assert.Contains("フォルダを削除してもよろしいですか", ClickOK(Frm.btnFolderDel))
         Assert.Equal({"000甲", "001乙", "PhotoData"}, Directory.GetDirectories(XmlData() & "/" & k).Select(Function(x) Path.GetFileName(x)).OrderBy(Function(x) x, StringComparer.Ordinal).ToArray())
         Assert.Equal({"工種：甲 ", "工種：乙 "}, Children(Node(Frm.tv_Folder, k)))
+        ' Every node below a renumbered folder follows it: each one can be clicked, and so in the dialog.
+        For Each n As TreeNode In Ui(Function() AllNodes(Frm.tv_Folder.Nodes).ToArray())
+            Ui(Sub() Frm.tv_Folder.SelectedNode = n)
+        Next
+        Pick(k)
+        d = FolderDialog(Frm.btn_Folder)
+        Ui(Sub() d.tv_Folder.SelectedNode = Node(d.tv_Folder, k & "/000甲"))
+        ClickOK(d.btnFolderDel)
+        Assert.All(Ui(Function() AllNodes(d.tv_Folder.Nodes).ToArray()), Sub(n) Assert.True(Directory.Exists(n.Name), n.Name))
+        CloseDialog(d)
         ' The fixed top folder cannot be deleted.
         Pick("000工事")
+        Assert.False(Ui(Function() Frm.btnFolderDel.Enabled))
+        ' Nor, after 新規作成, the folder selected in the last album.
+        Pick(k)
+        NewAlbum(elec:=True)
         Assert.False(Ui(Function() Frm.btnFolderDel.Enabled))
     End Sub
 

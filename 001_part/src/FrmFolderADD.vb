@@ -989,11 +989,11 @@ Public Class FrmFolderADD
         Next
 
         'フォルダ名変更時にファイルが存在するならば
-        If System.IO.Directory.GetFiles(Me.tv_Folder.SelectedNode.Name).Length <> 0 Then
-            Dim PhotoReN As String
-
-            ' Clearing these makes PhotoDataRef derive the classification from the new path on its
-            ' first call. Later files in the same folder reuse it.
+        ' The photos of the folder and of all its subfolders (not what PhotoData holds) get the
+        ' new name. Clearing these makes PhotoDataRef derive the classification from each
+        ' photo's own path.
+        For Each PhotoReN As String In System.IO.Directory.GetFiles(Me.tv_Folder.SelectedNode.Name, "*", System.IO.SearchOption.AllDirectories)
+            If System.IO.Path.GetFileName(System.IO.Path.GetDirectoryName(PhotoReN)) = "PhotoData" Then Continue For
             TmpBunrui = ""
             TmpKubun = ""
             TmpKousyu = ""
@@ -1001,12 +1001,9 @@ Public Class FrmFolderADD
             TmpSaibetu = ""
             TmpYobi = ""
 
-            For Each PhotoReN In System.IO.Directory.GetFiles(Me.tv_Folder.SelectedNode.Name)
+            PhotoDataRef(PhotoReN)
 
-                PhotoDataRef(PhotoReN)
-
-            Next
-        End If
+        Next
         txt_FolderName.Text = ""
 
     End Sub
@@ -1063,11 +1060,16 @@ Public Class FrmFolderADD
                         fStr = Me.tv_Folder.SelectedNode.Parent.Name & "\" & f.ToString("000") & FNo
 
                         System.IO.Directory.Move(FName2, fStr)
-                        Me.tv_Folder.SelectedNode.Parent.Nodes(f + 1).Name = fStr
 
                     Next f
 
-                    Me.tv_Folder.SelectedNode.Remove()
+                    ' Every node below a renumbered sibling holds its old path in Name, so the tree
+                    ' is rebuilt from disk, as after ↑, and the parent is selected again.
+                    Dim PName As String = IoPath(Me.tv_Folder.SelectedNode.Parent.Name)
+                    tv_folderLoad()
+                    For Each node As TreeNode In GetAllNodes(Me.tv_Folder.Nodes)
+                        If node.Name = PName Then Me.tv_Folder.SelectedNode = node
+                    Next
 
                 End If
             Case Else

@@ -394,6 +394,14 @@ Partial Public Class FrmMain
 
 		DragFlag = True
 		tv_Folder.Nodes.Clear()
+		' The last album's selection goes with its nodes: nothing is selected and the buttons that
+		' act on the selected folder itself are off, as at the start.
+		tv_Folder.SelectedNode = Nothing
+		lblF_Name.Text = "選択フォルダ："
+		btnFolderU.Enabled = False
+		btnFolderD.Enabled = False
+		btnFolderDel.Enabled = False
+		btnFReName.Enabled = False
 		LstSMN.Items.Clear()
 		' Setting this index raises TabMain_SelectedIndexChanged at once, before any folder below
 		' is created, so its Case 1 check sees the current DN and the current state of

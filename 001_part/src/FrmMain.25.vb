@@ -55,14 +55,15 @@ Partial Public Class FrmMain
                         OldFolder = tv_Folder.SelectedNode.Parent.Name & "\" & (File_NO + 1).ToString("000") & SMNCode
                         NewFolder = tv_Folder.SelectedNode.Parent.Name & "\" & File_NO.ToString("000") & SMNCode
                         System.IO.Directory.Move(OldFolder, NewFolder)
-                        ' The node's Name holds the folder path, so it has to follow the rename or
-                        ' later drops and deletes would use the old path.
-                        tv_Folder.SelectedNode.Parent.Nodes(File_NO + 1).Name = NewFolder
                     Next File_NO
 
-                    ' The node is removed only after renumbering, because the loop finds its
-                    ' siblings through SelectedNode.Index and SelectedNode.Parent.
-                    tv_Folder.SelectedNode.Remove()
+                    ' Every node below a renumbered sibling holds its old path in Name, so the tree
+                    ' is rebuilt from disk, as after ↑, and the parent is selected again.
+                    Dim PName As String = IoPath(tv_Folder.SelectedNode.Parent.Name)
+                    tv_folderLoad()
+                    For Each node As TreeNode In GetAllNodes(tv_Folder.Nodes)
+                        If node.Name = PName Then tv_Folder.SelectedNode = node
+                    Next
                     changeTagC()
                 Else
                 End If
