@@ -120,6 +120,14 @@ Public Class EditTests
                f.btnKaku.Checked = True
            End Sub)
         Drag(f, 0.2, 0.2, 0.8, 0.8)
+        ' The text tool writes Japanese and ASCII in the font it starts with, none picked by hand.
+        Assert.Equal("ＭＳ ゴシック", Ui(Function() f.cmbFont.Text))
+        Ui(Sub() f.btnText.Checked = True)
+        Ui(Sub() GetType(Main.FrmPreview).GetMethod("ImgPhoto_MouseDown", Flags).Invoke(f, New Object() {f.ImgDraw, New MouseEventArgs(MouseButtons.Left, 1, f.ImgDraw.Width * 0.3, f.ImgDraw.Height \ 2, 0)}))
+        Ui(Sub() f.txtDraw.Text = "写真 No.1")
+        Press(f, "描画")
+        Dim text As Bitmap = Ui(Function() New Bitmap(f.ImgDraw.Image))
+        Assert.True(Enumerable.Range(text.Width * 3 \ 10, text.Width \ 3).Any(Function(x) text.GetPixel(x, text.Height \ 2 - 2).A > 0), "no text on the photo")
         Press(f, "閉じる")
         Gone(f)
         Assert.EndsWith("drawP1-1.png", M.DrawPath(0, 1))

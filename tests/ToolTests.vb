@@ -22,8 +22,8 @@ Public Class ToolTests
         Ui(Sub()
                s.txtKouName.Text = "橋梁工事"
                s.txtTan1.Text = "床掘り"
-               ' A new user's font boxes are blank: setup.ini's default fonts are Windows fonts, not
-               ' installed here; one is chosen, and OK warns that the fonts changed.
+               ' Another font than setup.ini's defaults (ＭＳ ゴシック, ＭＳ 明朝) is chosen, and OK warns
+               ' that the fonts changed.
                For Each c As ComboBox In {s.ComboBox1, s.ComboBox2, s.ComboBox3, s.ComboBox4}
                    c.SelectedItem = "IPAGothic"
                Next
