@@ -249,4 +249,40 @@ Public Class EditBranchTests
         Assert.Equal(6, M.TextLine(2, 1))
         Assert.Equal(8, M.TextLine(1, 1))
     End Sub
+
+    <Fact>
+    Public Sub MouseFromBoxToBoxInPlaceKeepsEveryTitleAndTextOverSaveAndOpen()
+        Filled(6)
+        Dim box = Function(n As String) CType(GetType(Main.FrmMain).GetField(n, Flags).GetValue(Frm), Object)
+        Dim click = Sub(c As Control)
+                        Dim pt As Point = Ui(Function() c.PointToScreen(New Point(20, 6)))
+                        Xdo("mousemove " & pt.X & " " & pt.Y & " click 1")
+                        Threading.Thread.Sleep(700)
+                    End Sub
+        ' Each slot's title without Enter, then its text in two lines, box after box, on two pages.
+        For p As Integer = 1 To 2
+            For s As Integer = 1 To 3
+                click(box("RTxtPhotoTitle" & s))
+                Xdo("type --delay 30 T" & p & s)
+                click(box("RTxtLabel" & s)(0))
+                Xdo("type --delay 30 A" & p & s)
+                Xdo("key Return")
+                Xdo("type --delay 30 B" & p & s)
+            Next
+            ' Back to slot 1's title; Enter leaves it, and 次 turns the page.
+            click(box("RTxtPhotoTitle1"))
+            Xdo("key Return")
+            click(Frm.BtnNext)
+        Next
+        Post(Sub() Frm.Mnu_NewSave.PerformClick())
+        Dim t As Form = Find(Function(f) TypeOf f Is Main.FrmSaveType)
+        Press(t, "OK")
+        Dim file As String = Path.Combine(Path.GetDirectoryName(M.IoPath(M.FilePath(0, 1))), "typed.wpf")
+        FileDialog(file)
+        NewAlbum()
+        Post(Sub() Frm.Mnu_Open.PerformClick())
+        FileDialog(file)
+        Dim want = From p In {1, 2} From s In {1, 2, 3} Select "T" & p & s & " A" & p & s & vbLf & "B" & p & s
+        Assert.Equal(want, From p In {1, 2} From s In {0, 1, 2} Select Plain(M.PhotoTitle(s, p)) & " " & Plain(M.TextData(s, p)))
+    End Sub
 End Class

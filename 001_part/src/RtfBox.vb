@@ -18,6 +18,11 @@
 ''' Once wrapped text is selected past its end, Mono loses a shorter SelectionLength (it selects
 ''' nothing), so the setter empties the selection first.
 ''' Setting Rtf or SelectedRtf to Nothing empties it, as on Windows, where Mono throws.
+''' Mono moves the focus before it raises MouseDown; where the focus change pumps messages (an in-place
+''' editor's LostFocus runs PageReflesh, which sets this box's Rtf and calls DoEvents), the button's
+''' release and the Click are handled first. Mono's late MouseDown then works on the replaced lines and
+''' throws, or holds the mouse captured so the next click anywhere comes here; OnMouseDown lets go of the
+''' mouse and drops that press.
 ''' </summary>
 Public Class RtfBox
     Inherits RichTextBox
@@ -31,6 +36,11 @@ Public Class RtfBox
             MyBase.Rtf = LastPar(value)
         End Set
     End Property
+
+    Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+        If Control.MouseButtons = MouseButtons.None Then Capture = False : Return
+        MyBase.OnMouseDown(e)
+    End Sub
 
     Public Shadows Property SelectedRtf() As String
         Get
