@@ -18,10 +18,11 @@ Partial Public Class FrmMain
         For Each Pct As PictureBox In New PictureBox() {PctPhoto1, PctPhoto2, PctPhoto3, PctMame1, PctMame2, PctMame3}
             Pct.AllowDrop = True
         Next
-        ' A photo's date and name sit in its lower left corner: PageReflesh places them in the photo.
-        PctPhoto1.Controls.AddRange(New Control() {lblPhotoDate1, lblPhotoName1})
-        PctPhoto2.Controls.AddRange(New Control() {lblPhotoDate2, lblPhotoName2})
-        PctPhoto3.Controls.AddRange(New Control() {lblPhotoDate3, lblPhotoName3})
+        ' A photo's date and name sit in its lower left corner, its inset (豆図) in its lower right:
+        ' PageReflesh and MameChange place them in the photo.
+        PctPhoto1.Controls.AddRange(New Control() {lblPhotoDate1, lblPhotoName1, PctMame1})
+        PctPhoto2.Controls.AddRange(New Control() {lblPhotoDate2, lblPhotoName2, PctMame2})
+        PctPhoto3.Controls.AddRange(New Control() {lblPhotoDate3, lblPhotoName3, PctMame3})
 
         SetupReflesh()
         ' The designer's and SetupReflesh's text changes mark the album changed; nothing is yet.
