@@ -119,6 +119,16 @@ Public Class EditTests
                f.rdbDrawON.Checked = True
                f.btnKaku.Checked = True
            End Sub)
+        ' After a colour from the colour box's dialog, the wheel over the photo zooms in again.
+        Raise(f.ColorBox, "OnClick", EventArgs.Empty, True)
+        Dim c As Form = Find(Function(x) x.Text = "Color")
+        Press(c, "OK")
+        Gone(c)
+        Dim pt As Point = Ui(Function() f.ImgDraw.PointToScreen(New Point(20, 20)))
+        Process.Start("xdotool", "mousemove " & pt.X & " " & pt.Y & " click 4").WaitForExit()
+        Threading.Thread.Sleep(500)
+        Assert.Equal(fit * 2, Ui(Function() f.ImgPhoto.Width))
+        Ui(Sub() f.btnFit.PerformClick())
         Drag(f, 0.2, 0.2, 0.8, 0.8)
         Press(f, "閉じる")
         Gone(f)
@@ -265,6 +275,11 @@ Public Class EditTests
         Ui(Sub() Frm.MenuMameNo.PerformClick())
         Assert.False(Ui(Function() Frm.PctMame1.Visible))
         Assert.Equal("", M.MamePath(0, 1))
+        ' Slot 2's inset stands in slot 2's photo, in its lower right corner.
+        Raise(Rows(1)(0), "OnClick", EventArgs.Empty)
+        Ui(Sub() Frm.MenuMameYes.PerformClick())
+        Assert.Same(Frm.PctPhoto2, Ui(Function() Frm.PctMame2.Parent))
+        Assert.Equal(New Rectangle(155, 116, 105, 79), Ui(Function() Frm.PctMame2.Bounds))
     End Sub
 
     <Fact>

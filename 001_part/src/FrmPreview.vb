@@ -922,6 +922,8 @@ Public Class FrmPreview
             DrawTextRef()
 
         End If
+        ' Mono gives the form no focus back after the dialog, and the wheel (Form1_MouseWheel) needs it.
+        Focus()
 
     End Sub
 
