@@ -143,6 +143,9 @@ Public Class OutputTests
         Assert.Contains("工事写真報告書", Words(pdfs(0)))
         Assert.Contains("駅前広場整備工事", Words(pdfs(0)))
         Assert.Contains("山田建設株式会社", Words(pdfs(0)))
+        ' The title's first character is as wide as its 24 pt font (Mono printed fonts a third too large).
+        Dim w As Match = Regex.Match(Run("pdftotext", "-bbox """ & pdfs(0) & """ -"), "<word xMin=""([\d.]+)"" yMin=""[\d.]+"" xMax=""([\d.]+)""")
+        Assert.InRange(Val(w.Groups(2).Value) - Val(w.Groups(1).Value), 23, 25)
         Assert.Contains("基礎配筋", Words(pdfs(1)))
         Dim photo As String = Words(pdfs(2))
         Assert.Contains("基礎配筋", photo)

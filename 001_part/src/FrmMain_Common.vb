@@ -458,13 +458,16 @@ Partial Public Class FrmMain
     ''' DrawString for the print pages, which draw in millimetres. Under Mono, libgdiplus ignores
     ''' PageUnit for the text position and takes x, y as device units: points when printing (whatever
     ''' resolution it reports: 300 dpi, or 200 once a page's colour is set), pixels at DpiX in the
-    ''' preview, which draws on bitmaps at the screen's resolution. Elsewhere the call is passed on as is.
+    ''' preview, which draws on bitmaps at the screen's resolution. When printing it also sizes fonts in
+    ''' pixels at the screen's resolution on that surface of points, so they are drawn at the screen's
+    ''' resolution over 72 of their size (11 pt as 14.7 pt) unless scaled back. Elsewhere the call is passed on as is.
     ''' </summary>
     Private Sub PrtStr(ByVal g As Graphics, ByVal s As String, ByVal f As System.Drawing.Font, ByVal b As Brush, ByVal x As Single, ByVal y As Single)
         If Type.GetType("Mono.Runtime") IsNot Nothing And g.PageUnit = GraphicsUnit.Millimeter Then
             Dim k As Single = If(g.DpiX = PreviewDpi, g.DpiX, 72) / 25.4
             x = x * k
             y = y * k
+            If g.DpiX <> PreviewDpi Then f = New System.Drawing.Font(f.FontFamily, f.SizeInPoints * 72 / PreviewDpi, f.Style)
         End If
         g.DrawString(s, f, b, x, y)
     End Sub
