@@ -95,8 +95,7 @@ Public Class ElecOutputTests
                Frm.txtGName.Text = "県道測量業務"
                Frm.txtJuN.Text = "測量株式会社"
                Frm.txtGaiyo.Text = "路線測量"
-               ' Typed, as a new album's empty box may still hold index 0 from the last album.
-               Frm.cmbVerNo1.Text = CStr(Frm.cmbVerNo1.Items(0))
+               Frm.cmbVerNo1.SelectedIndex = 0
                Frm.cmbGNai.SelectedIndex = 2
                Frm.lstAdr1.Items.Add(New ListViewItem({"13101", "東京都千代田区"}))
                Frm.lstGCode.Items.Add("0102")

@@ -642,6 +642,8 @@ Partial Public Class FrmMain
 			'//-------------------------------------------
 			cmbGNai.SelectedIndex = 0
 			cmbSoku1.SelectedIndex = 0
+			' Mono keeps the last album's index when the text is emptied, and picking that item again then shows nothing.
+			cmbVerNo1.SelectedIndex = -1
 			cmbVerNo1.Text = ""
 			txtKouGNo.Text = ""
 			txtSCode.Text = ""
