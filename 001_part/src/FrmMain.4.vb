@@ -224,7 +224,7 @@ Partial Public Class FrmMain
     Private Sub RTxtPhotoTitle1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles RTxtPhotoTitleR1.LostFocus
         ' While a font, size or style box has focus, or TxtFont is set, the editor stays open and
         ' nothing is committed. Key presses clear TxtFont, so a later focus loss does commit.
-        If (cmbStyle.Focused Or cmbSize.Focused Or cmbFont.Focused = True Or TxtFont) Then Exit Sub        'ツールバーをクリックした時はリターン（フォーカスを外さない）
+        If (cmbStyle.Focused Or cmbSize.Focused Or cmbFont.Focused = True Or TxtFont Or ToolPressed()) Then Exit Sub        'ツールバーをクリックした時はリターン（フォーカスを外さない）
         RTxtPhotoTitleR1.Visible = False
         If PhotoTitle(0, Page) <> RTxtPhotoTitleR1.Rtf Then changeTagC()
         PhotoTitle(0, Page) = RTxtPhotoTitleR1.Rtf
@@ -254,7 +254,7 @@ Partial Public Class FrmMain
         RTxtPhotoTitleR3.Text = ""
     End Sub
     Private Sub RTxtPhotoTitle2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles RTxtPhotoTitleR2.LostFocus
-        If (cmbStyle.Focused Or cmbSize.Focused Or cmbFont.Focused = True Or TxtFont) Then Exit Sub        'ツールバーをクリックした時はリターン（フォーカスを外さない）
+        If (cmbStyle.Focused Or cmbSize.Focused Or cmbFont.Focused = True Or TxtFont Or ToolPressed()) Then Exit Sub        'ツールバーをクリックした時はリターン（フォーカスを外さない）
         RTxtPhotoTitleR2.Visible = False
         If PhotoTitle(1, Page) <> RTxtPhotoTitleR2.Rtf Then changeTagC()
         PhotoTitle(1, Page) = RTxtPhotoTitleR2.Rtf
@@ -282,7 +282,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub RTxtPhotoTitle3_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles RTxtPhotoTitleR3.LostFocus
-        If (cmbStyle.Focused Or cmbSize.Focused Or cmbFont.Focused = True Or TxtFont) Then Exit Sub        'ツールバーをクリックした時はリターン（フォーカスを外さない）
+        If (cmbStyle.Focused Or cmbSize.Focused Or cmbFont.Focused = True Or TxtFont Or ToolPressed()) Then Exit Sub        'ツールバーをクリックした時はリターン（フォーカスを外さない）
         RTxtPhotoTitleR3.Visible = False
         If PhotoTitle(2, Page) <> RTxtPhotoTitleR3.Rtf Then changeTagC()
         PhotoTitle(2, Page) = RTxtPhotoTitleR3.Rtf
@@ -401,7 +401,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub RTxtboxR1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles RTxtBoxR1.LostFocus
-        If (cmbStyle.Focused Or cmbSize.Focused Or cmbFont.Focused = True Or TxtFont) Then Exit Sub        'ツールバーをクリックした時はリターン（フォーカスを外さない）
+        If (cmbStyle.Focused Or cmbSize.Focused Or cmbFont.Focused = True Or TxtFont Or ToolPressed()) Then Exit Sub        'ツールバーをクリックした時はリターン（フォーカスを外さない）
 
         RTxtBoxR1.Visible = False
         If TextData(0, Page) <> RTxtBoxR1.Rtf Then changeTagC()
@@ -428,7 +428,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub RTxtboxR2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles RTxtBoxR2.LostFocus
-        If (cmbStyle.Focused Or cmbSize.Focused Or cmbFont.Focused = True Or TxtFont) Then Exit Sub        'ツールバーをクリックした時はリターン（フォーカスを外さない）
+        If (cmbStyle.Focused Or cmbSize.Focused Or cmbFont.Focused = True Or TxtFont Or ToolPressed()) Then Exit Sub        'ツールバーをクリックした時はリターン（フォーカスを外さない）
 
         RTxtBoxR2.Visible = False
         If TextData(1, Page) <> RTxtBoxR2.Rtf Then changeTagC()
@@ -457,7 +457,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub RTxtboxR3_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles RTxtBoxR3.LostFocus
-        If (cmbStyle.Focused Or cmbSize.Focused Or cmbFont.Focused = True Or TxtFont) Then Exit Sub        'ツールバーをクリックした時はリターン（フォーカスを外さない）
+        If (cmbStyle.Focused Or cmbSize.Focused Or cmbFont.Focused = True Or TxtFont Or ToolPressed()) Then Exit Sub        'ツールバーをクリックした時はリターン（フォーカスを外さない）
 
         RTxtBoxR3.Visible = False
         If TextData(2, Page) <> RTxtBoxR3.Rtf Then changeTagC()

@@ -634,6 +634,14 @@ cmbSize.Leave, cmbStyle.Leave
         End If
     End Sub
 
+    ''' <summary>
+    ''' Whether the focus is going to a font, size or style box. Mono raises an editor's LostFocus before
+    ''' the box pressed is Focused (Windows after), the form's ActiveControl being that box already.
+    ''' </summary>
+    Private Function ToolPressed() As Boolean
+        Return {cmbStyle.Control, cmbSize.Control, cmbFont.Control}.Contains(ActiveControl)
+    End Function
+
     Private Sub MenuCut_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MenuCut.Click
         M_Cut()
     End Sub
