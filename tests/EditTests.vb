@@ -200,8 +200,13 @@ Public Class EditTests
                Frm.RTxtPhotoTitleR1.SelectedText = "写真 "
                Frm.MenuTan1.PerformClick()
                Frm.MenuAll.PerformClick()
-               Frm.cmbSize.SelectedItem = "16"
            End Sub)
+        ' The size is chosen with the mouse: the box and then its item 16; the editor stays open meanwhile.
+        Dim pt As Point = Ui(Function() Frm.cmbSize.ComboBox.PointToScreen(New Point(10, 5)))
+        Dim h As Integer = Ui(Function() Frm.cmbSize.ComboBox.Height + Frm.cmbSize.ComboBox.ItemHeight * 7 + 4)
+        Process.Start("xdotool", "mousemove " & pt.X & " " & pt.Y & " click 1 sleep 1 mousemove " & pt.X & " " & (pt.Y + h) & " click 1").WaitForExit()
+        Threading.Thread.Sleep(500)
+        Assert.Equal("16", Ui(Function() Frm.cmbSize.Text))
         Raise(Frm.RTxtPhotoTitleR1, "OnLostFocus", EventArgs.Empty)
         Assert.False(Ui(Function() Frm.RTxtPhotoTitleR1.Visible))
         Assert.Equal("写真 掘削", Plain(M.PhotoTitle(0, 1)))
@@ -221,6 +226,8 @@ Public Class EditTests
         App.Start()
         NewAlbum()
         M.D_Text1 = "定型文"
+        M.D_SText(0) = "掘削"
+        [Call]("MenuTanReload")
         Raise(Rows(0)(0), "OnClick", EventArgs.Empty)
         Dim box As Main.RtfBox = Frm.RTxtBoxR1
         Ui(Sub()
@@ -232,14 +239,20 @@ Public Class EditTests
         Ui(Sub()
                box.Select(0, 0)
                Frm.MenuPaste.PerformClick()
+               ' 元に戻す takes the paste back; a word then a fixed text stand one after the other.
+               Frm.MenuUndo.PerformClick()
+               Assert.Equal("工種 ", box.Text)
+               box.Select(0, 0)
+               Frm.MenuPaste.PerformClick()
                box.Select(box.TextLength, 0)
                box.SelectedText = vbLf
+               Frm.MenuTan1.PerformClick()
                Frm.MenuText1.PerformClick()
                Frm.MenuG5.PerformClick()
            End Sub)
         Raise(box, "OnLostFocus", EventArgs.Empty)
-        Assert.Equal("土工工種 " & vbLf & "定型文", Plain(M.TextData(0, 1)))
-        Assert.Equal({"土工工種", "定型文"}, Ui(Function() Rows(0).Take(2).Select(Function(r) r.Text.Trim()).ToArray()))
+        Assert.Equal("土工工種 " & vbLf & "掘削定型文", Plain(M.TextData(0, 1)))
+        Assert.Equal({"土工工種", "掘削定型文"}, Ui(Function() Rows(0).Take(2).Select(Function(r) r.Text.Trim()).ToArray()))
         Assert.Equal(5, M.TextLine(0, 1))
         Assert.False(Ui(Function() Rows(0)(5).Visible))
     End Sub

@@ -6,7 +6,9 @@
 ''' The hex run alone is ambiguous ("°C" gives \'B0C, "Φ300" gives \'3A6300), so each escape is paired,
 ''' in order, with the next character above 127 of Text or SelectedText.
 ''' Cut and Copy put Mono's RTF on the clipboard, so Paste (and Ctrl+V, Shift+Insert) mends it the same
-''' way with the clipboard's own text before pasting.
+''' way with the clipboard's own text before pasting. Mono's Undo cannot take back those RTF inserts
+''' (it takes back the edit before them, at its old place), so Undo right after a Paste puts back the
+''' Rtf from before it.
 ''' Mono's reader also turns the closing \par of a document into one more line break, so text grows
 ''' a line at each round trip; the setters drop that last \par, as Windows does not add the line.
 ''' A selection that ends in a line break gets that closing \par on top of its own, so SelectedRtf
@@ -17,6 +19,8 @@
 ''' setter create it first.
 ''' Once wrapped text is selected past its end, Mono loses a shorter SelectionLength (it selects
 ''' nothing), so the setter empties the selection first.
+''' After SelectedRtf's insert at a line's end Mono leaves the caret one character short of its end;
+''' the setter puts it at the end, as Windows does.
 ''' Setting Rtf or SelectedRtf to Nothing empties it, as on Windows, where Mono throws.
 ''' </summary>
 Public Class RtfBox
@@ -38,7 +42,9 @@ Public Class RtfBox
             Return Mend(MyBase.SelectedRtf, SelectedText)
         End Get
         Set(ByVal value As String)
+            Dim after As Integer = TextLength - SelectionStart - SelectionLength
             MyBase.SelectedRtf = LastPar(value)
+            Me.Select(TextLength - after, 0)
         End Set
     End Property
 
@@ -88,13 +94,22 @@ Public Class RtfBox
         Return System.Text.RegularExpressions.Regex.Replace(rtf, "\\par\s*}\s*$", "}")
     End Function
 
+    ''' <summary>The Rtf before and after the last Paste, for Undo.</summary>
+    Private pasted() As String
+
     Public Shadows Sub Paste()
         Dim d As IDataObject = Clipboard.GetDataObject()
         If d IsNot Nothing AndAlso d.GetDataPresent(DataFormats.Rtf) AndAlso d.GetDataPresent(DataFormats.UnicodeText) Then
+            Dim before As String = Rtf
             SelectedRtf = Mend(CStr(d.GetData(DataFormats.Rtf)), CStr(d.GetData(DataFormats.UnicodeText)))
+            pasted = {before, Rtf}
         Else
             MyBase.Paste()
         End If
+    End Sub
+
+    Public Shadows Sub Undo()
+        If pasted Is Nothing OrElse pasted(1) <> Rtf Then MyBase.Undo() Else Rtf = pasted(0) : pasted = Nothing
     End Sub
 
     Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
