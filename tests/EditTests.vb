@@ -171,19 +171,38 @@ Public Class EditTests
     Public Sub TextEditorPutsJapaneseTitleAndTextOnThePage()
         App.Start()
         NewAlbum()
+        M.D_Text1 = "定型"
         Post(Sub() Frm.BtnText1.PerformClick())
         Dim f As Main.FrmTextEdit = CType(Find(Function(x) TypeOf x Is Main.FrmTextEdit), Main.FrmTextEdit)
         Ui(Sub()
                f.RTxtPhotoTitle.Text = "写真1 掘削°C"
+               f.RTxtWord.Focus()
                f.RTxtWord.Text = "工種 土工" & vbLf & "種別 Φ300 掘削"
+               ' 掘削 to 16 point bold: the form sets it one character at a time.
+               f.RTxtWord.Select(14, 2)
+               f.cmbSize.SelectedItem = "16"
+               f.cmbStyle.SelectedIndex = 2
+               ' A fixed text after red text (土工) keeps its own colour.
+               f.RTxtWord.Select(3, 2)
+               f.RTxtWord.SelectionColor = Color.Red
+               f.RTxtWord.Select(5, 0)
+               f.Button1.PerformClick()
            End Sub)
         Press(f, "OK")
         Gone(f)
+        Dim saved As String = Ui(Function()
+                                     Using r As New Main.RtfBox
+                                         r.Rtf = M.TextData(0, 1)
+                                         Return r.Rtf
+                                     End Using
+                                 End Function)
+        Assert.Contains("300 \fs32\b \u25496?\u21066?", saved)
+        Assert.Contains("\cf1 \u22303?\u24037?\cf0 \u23450?\u22411?", saved)
         Assert.Equal("写真1 掘削°C", Plain(M.PhotoTitle(0, 1)))
         Assert.Equal("写真1 掘削°C", Ui(Function() CType(Field("RTxtPhotoTitle1"), Main.RtfBox).Text))
-        Assert.Equal("工種 土工" & vbLf & "種別 Φ300 掘削", Plain(M.TextData(0, 1)))
-        Assert.Equal("工種 土工", Plain(M.TextTmp(0, 0, 1)).TrimEnd(vbLf))
-        Assert.Equal({"工種 土工", "種別 Φ300 掘削", ""}, Ui(Function() Rows(0).Take(3).Select(Function(r) r.Text.TrimEnd(vbLf)).ToArray()))
+        Assert.Equal("工種 土工定型" & vbLf & "種別 Φ300 掘削", Plain(M.TextData(0, 1)))
+        Assert.Equal("工種 土工定型", Plain(M.TextTmp(0, 0, 1)).TrimEnd(vbLf))
+        Assert.Equal({"工種 土工定型", "種別 Φ300 掘削", ""}, Ui(Function() Rows(0).Take(3).Select(Function(r) r.Text.TrimEnd(vbLf)).ToArray()))
         Assert.EndsWith("*", Ui(Function() Frm.Text))
     End Sub
 

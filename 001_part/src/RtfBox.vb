@@ -21,6 +21,11 @@
 ''' nothing), so the setter empties the selection first.
 ''' After SelectedRtf's insert at a line's end Mono leaves the caret one character short of its end;
 ''' the setter puts it at the end, as Windows does.
+''' Mono's reader makes each \uN character a run of its own, and adds each run at the line's end to the
+''' tag before a one-character run there, which so takes that tag's format: a format set on Japanese
+''' text, or set one character at a time, is read back on its last character only. The setters end
+''' each run of the body with a mark (U+0001, written \'01) so that no run has one character, and take
+''' the marks out after reading.
 ''' Setting Rtf or SelectedRtf to Nothing empties it, as on Windows, where Mono throws.
 ''' </summary>
 Public Class RtfBox
@@ -32,7 +37,8 @@ Public Class RtfBox
         End Get
         Set(ByVal value As String)
             If Not IsHandleCreated Then CreateHandle()
-            MyBase.Rtf = LastPar(value)
+            MyBase.Rtf = Marked(LastPar(value))
+            Unmark()
         End Set
     End Property
 
@@ -43,7 +49,8 @@ Public Class RtfBox
         End Get
         Set(ByVal value As String)
             Dim after As Integer = TextLength - SelectionStart - SelectionLength
-            MyBase.SelectedRtf = LastPar(value)
+            MyBase.SelectedRtf = Marked(LastPar(value))
+            Unmark()
             Me.Select(TextLength - after, 0)
         End Set
     End Property
@@ -93,6 +100,19 @@ Public Class RtfBox
         If rtf Is Nothing Then Return ""
         Return System.Text.RegularExpressions.Regex.Replace(rtf, "\\par\s*}\s*$", "}")
     End Function
+
+    Private Shared Function Marked(ByVal rtf As String) As String
+        Dim body As Integer = Math.Max(rtf.IndexOf("\pard"), 0)
+        Return rtf.Substring(0, body) & System.Text.RegularExpressions.Regex.Replace(rtf.Substring(body), "(?<=[^\\{}\r\n])(?<!\\[a-zA-Z]+-?\d* ?)(?=\\[a-zA-Z]|[{}])", "\'01")
+    End Function
+
+    Private Sub Unmark()
+        Do While Text.Contains(ChrW(1))
+            MyBase.Select(Text.IndexOf(ChrW(1)), 1)
+            MyBase.SelectedText = ""
+        Loop
+        ClearUndo()
+    End Sub
 
     ''' <summary>The Rtf before and after the last Paste, for Undo.</summary>
     Private pasted() As String
