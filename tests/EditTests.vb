@@ -189,19 +189,38 @@ Public Class EditTests
     Public Sub TextEditorPutsJapaneseTitleAndTextOnThePage()
         App.Start()
         NewAlbum()
+        M.D_Text1 = "定型"
         Post(Sub() Frm.BtnText1.PerformClick())
         Dim f As Main.FrmTextEdit = CType(Find(Function(x) TypeOf x Is Main.FrmTextEdit), Main.FrmTextEdit)
         Ui(Sub()
                f.RTxtPhotoTitle.Text = "写真1 掘削°C"
+               f.RTxtWord.Focus()
                f.RTxtWord.Text = "工種 土工" & vbLf & "種別 Φ300 掘削"
+               ' 掘削 to 16 point bold: the form sets it one character at a time.
+               f.RTxtWord.Select(14, 2)
+               f.cmbSize.SelectedItem = "16"
+               f.cmbStyle.SelectedIndex = 2
+               ' A fixed text after red text (土工) keeps its own colour.
+               f.RTxtWord.Select(3, 2)
+               f.RTxtWord.SelectionColor = Color.Red
+               f.RTxtWord.Select(5, 0)
+               f.Button1.PerformClick()
            End Sub)
         Press(f, "OK")
         Gone(f)
+        Dim saved As String = Ui(Function()
+                                     Using r As New Main.RtfBox
+                                         r.Rtf = M.TextData(0, 1)
+                                         Return r.Rtf
+                                     End Using
+                                 End Function)
+        Assert.Contains("300 \fs32\b \u25496?\u21066?", saved)
+        Assert.Contains("\cf1 \u22303?\u24037?\cf0 \u23450?\u22411?", saved)
         Assert.Equal("写真1 掘削°C", Plain(M.PhotoTitle(0, 1)))
         Assert.Equal("写真1 掘削°C", Ui(Function() CType(Field("RTxtPhotoTitle1"), Main.RtfBox).Text))
-        Assert.Equal("工種 土工" & vbLf & "種別 Φ300 掘削", Plain(M.TextData(0, 1)))
-        Assert.Equal("工種 土工", Plain(M.TextTmp(0, 0, 1)).TrimEnd(vbLf))
-        Assert.Equal({"工種 土工", "種別 Φ300 掘削", ""}, Ui(Function() Rows(0).Take(3).Select(Function(r) r.Text.TrimEnd(vbLf)).ToArray()))
+        Assert.Equal("工種 土工定型" & vbLf & "種別 Φ300 掘削", Plain(M.TextData(0, 1)))
+        Assert.Equal("工種 土工定型", Plain(M.TextTmp(0, 0, 1)).TrimEnd(vbLf))
+        Assert.Equal({"工種 土工定型", "種別 Φ300 掘削", ""}, Ui(Function() Rows(0).Take(3).Select(Function(r) r.Text.TrimEnd(vbLf)).ToArray()))
         Assert.EndsWith("*", Ui(Function() Frm.Text))
     End Sub
 
@@ -218,8 +237,13 @@ Public Class EditTests
                Frm.RTxtPhotoTitleR1.SelectedText = "写真 "
                Frm.MenuTan1.PerformClick()
                Frm.MenuAll.PerformClick()
-               Frm.cmbSize.SelectedItem = "16"
            End Sub)
+        ' The size is chosen with the mouse: the box and then its item 16; the editor stays open meanwhile.
+        Dim pt As Point = Ui(Function() Frm.cmbSize.ComboBox.PointToScreen(New Point(10, 5)))
+        Dim h As Integer = Ui(Function() Frm.cmbSize.ComboBox.Height + Frm.cmbSize.ComboBox.ItemHeight * 7 + 4)
+        Process.Start("xdotool", "mousemove " & pt.X & " " & pt.Y & " click 1 sleep 1 mousemove " & pt.X & " " & (pt.Y + h) & " click 1").WaitForExit()
+        Threading.Thread.Sleep(500)
+        Assert.Equal("16", Ui(Function() Frm.cmbSize.Text))
         Raise(Frm.RTxtPhotoTitleR1, "OnLostFocus", EventArgs.Empty)
         Assert.False(Ui(Function() Frm.RTxtPhotoTitleR1.Visible))
         Assert.Equal("写真 掘削", Plain(M.PhotoTitle(0, 1)))
@@ -239,6 +263,8 @@ Public Class EditTests
         App.Start()
         NewAlbum()
         M.D_Text1 = "定型文"
+        M.D_SText(0) = "掘削"
+        [Call]("MenuTanReload")
         Raise(Rows(0)(0), "OnClick", EventArgs.Empty)
         Dim box As Main.RtfBox = Frm.RTxtBoxR1
         Ui(Sub()
@@ -250,14 +276,20 @@ Public Class EditTests
         Ui(Sub()
                box.Select(0, 0)
                Frm.MenuPaste.PerformClick()
+               ' 元に戻す takes the paste back; a word then a fixed text stand one after the other.
+               Frm.MenuUndo.PerformClick()
+               Assert.Equal("工種 ", box.Text)
+               box.Select(0, 0)
+               Frm.MenuPaste.PerformClick()
                box.Select(box.TextLength, 0)
                box.SelectedText = vbLf
+               Frm.MenuTan1.PerformClick()
                Frm.MenuText1.PerformClick()
                Frm.MenuG5.PerformClick()
            End Sub)
         Raise(box, "OnLostFocus", EventArgs.Empty)
-        Assert.Equal("土工工種 " & vbLf & "定型文", Plain(M.TextData(0, 1)))
-        Assert.Equal({"土工工種", "定型文"}, Ui(Function() Rows(0).Take(2).Select(Function(r) r.Text.Trim()).ToArray()))
+        Assert.Equal("土工工種 " & vbLf & "掘削定型文", Plain(M.TextData(0, 1)))
+        Assert.Equal({"土工工種", "掘削定型文"}, Ui(Function() Rows(0).Take(2).Select(Function(r) r.Text.Trim()).ToArray()))
         Assert.Equal(5, M.TextLine(0, 1))
         Assert.False(Ui(Function() Rows(0)(5).Visible))
     End Sub

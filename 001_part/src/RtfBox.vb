@@ -6,7 +6,9 @@
 ''' The hex run alone is ambiguous ("°C" gives \'B0C, "Φ300" gives \'3A6300), so each escape is paired,
 ''' in order, with the next character above 127 of Text or SelectedText.
 ''' Cut and Copy put Mono's RTF on the clipboard, so Paste (and Ctrl+V, Shift+Insert) mends it the same
-''' way with the clipboard's own text before pasting.
+''' way with the clipboard's own text before pasting. Mono's Undo cannot take back those RTF inserts
+''' (it takes back the edit before them, at its old place), so Undo right after a Paste puts back the
+''' Rtf from before it.
 ''' Mono's reader also turns the closing \par of a document into one more line break, so text grows
 ''' a line at each round trip; the setters drop that last \par, as Windows does not add the line.
 ''' A selection that ends in a line break gets that closing \par on top of its own, so SelectedRtf
@@ -17,6 +19,13 @@
 ''' setter create it first.
 ''' Once wrapped text is selected past its end, Mono loses a shorter SelectionLength (it selects
 ''' nothing), so the setter empties the selection first.
+''' After SelectedRtf's insert at a line's end Mono leaves the caret one character short of its end;
+''' the setter puts it at the end, as Windows does.
+''' Mono's reader makes each \uN character a run of its own, and adds each run at the line's end to the
+''' tag before a one-character run there, which so takes that tag's format: a format set on Japanese
+''' text, or set one character at a time, is read back on its last character only. The setters end
+''' each run of the body with a mark (U+0001, written \'01) so that no run has one character, and take
+''' the marks out after reading.
 ''' Setting Rtf or SelectedRtf to Nothing empties it, as on Windows, where Mono throws.
 ''' Mono moves the focus before it raises MouseDown; where the focus change pumps messages (an in-place
 ''' editor's LostFocus runs PageReflesh, which sets this box's Rtf and calls DoEvents), the button's
@@ -33,7 +42,8 @@ Public Class RtfBox
         End Get
         Set(ByVal value As String)
             If Not IsHandleCreated Then CreateHandle()
-            MyBase.Rtf = LastPar(value)
+            MyBase.Rtf = Marked(LastPar(value))
+            Unmark()
         End Set
     End Property
 
@@ -48,7 +58,10 @@ Public Class RtfBox
             Return Mend(MyBase.SelectedRtf, SelectedText)
         End Get
         Set(ByVal value As String)
-            MyBase.SelectedRtf = LastPar(value)
+            Dim after As Integer = TextLength - SelectionStart - SelectionLength
+            MyBase.SelectedRtf = Marked(LastPar(value))
+            Unmark()
+            Me.Select(TextLength - after, 0)
         End Set
     End Property
 
@@ -98,13 +111,35 @@ Public Class RtfBox
         Return System.Text.RegularExpressions.Regex.Replace(rtf, "\\par\s*}\s*$", "}")
     End Function
 
+    Private Shared Function Marked(ByVal rtf As String) As String
+        Dim body As Integer = Math.Max(rtf.IndexOf("\pard"), 0)
+        Return rtf.Substring(0, body) & System.Text.RegularExpressions.Regex.Replace(rtf.Substring(body), "(?<=[^\\{}\r\n])(?<!\\[a-zA-Z]+-?\d* ?)(?=\\[a-zA-Z]|[{}])", "\'01")
+    End Function
+
+    Private Sub Unmark()
+        Do While Text.Contains(ChrW(1))
+            MyBase.Select(Text.IndexOf(ChrW(1)), 1)
+            MyBase.SelectedText = ""
+        Loop
+        ClearUndo()
+    End Sub
+
+    ''' <summary>The Rtf before and after the last Paste, for Undo.</summary>
+    Private pasted() As String
+
     Public Shadows Sub Paste()
         Dim d As IDataObject = Clipboard.GetDataObject()
         If d IsNot Nothing AndAlso d.GetDataPresent(DataFormats.Rtf) AndAlso d.GetDataPresent(DataFormats.UnicodeText) Then
+            Dim before As String = Rtf
             SelectedRtf = Mend(CStr(d.GetData(DataFormats.Rtf)), CStr(d.GetData(DataFormats.UnicodeText)))
+            pasted = {before, Rtf}
         Else
             MyBase.Paste()
         End If
+    End Sub
+
+    Public Shadows Sub Undo()
+        If pasted Is Nothing OrElse pasted(1) <> Rtf Then MyBase.Undo() Else Rtf = pasted(0) : pasted = Nothing
     End Sub
 
     Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
