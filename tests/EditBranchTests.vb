@@ -188,18 +188,23 @@ Public Class EditBranchTests
                Frm.RTxtBoxR1.Select(0, 3)
                Frm.cmbStyle.SelectedIndex = 2
            End Sub)
-        ' The colour dialog: a click on its red and OK.
-        Post(Sub() GetType(Main.FrmMain).GetMethod("ColorBox_Click_1", Flags).Invoke(Frm, New Object() {Nothing, EventArgs.Empty}))
+        ' The colour box pressed with the mouse, and in its dialog a click on red and OK.
+        Dim pt As Point = Ui(Function() Frm.ColorBox.Owner.PointToScreen(Frm.ColorBox.Bounds.Location + New Size(8, 8)))
+        Process.Start("xdotool", "mousemove " & pt.X & " " & pt.Y & " click 1")
         Dim c As Form = Find(Function(x) x.Text = "Color")
         Dim red As Control = Ui(Function() Controls(c).First(Function(k) k.GetType().Name = "SmallColorControl" AndAlso CType(k.GetType().GetField("internalcolor", Flags).GetValue(k), Color).ToArgb() = Color.FromArgb(255, 0, 0).ToArgb()))
         Threading.Thread.Sleep(500)
-        Dim pt As Point = Ui(Function() red.PointToScreen(New Point(10, 10)))
+        pt = Ui(Function() red.PointToScreen(New Point(10, 10)))
         Process.Start("xdotool", "mousemove " & pt.X & " " & pt.Y & " click 1").WaitForExit()
         Threading.Thread.Sleep(500)
         Press(c, "OK")
         Gone(c)
         Assert.Equal(Color.FromArgb(255, 0, 0).ToArgb(), Ui(Function() Frm.RTxtBoxR1.SelectionColor.ToArgb()))
-        Raise(Frm.RTxtBoxR1, "OnLostFocus")
+        ' A click on slot 1's title leaves the text and commits it.
+        pt = Ui(Function() CType(GetType(Main.FrmMain).GetField("RTxtPhotoTitle1", Flags).GetValue(Frm), Control).PointToScreen(New Point(20, 6)))
+        Process.Start("xdotool", "mousemove " & pt.X & " " & pt.Y & " click 1").WaitForExit()
+        Threading.Thread.Sleep(700)
+        Assert.False(Ui(Function() Frm.RTxtBoxR1.Visible))
         Assert.Contains("\b ABC\b0\cf1  DEF", M.TextData(0, 1))
         Assert.Contains("\colortbl \red255\green0\blue0;", M.TextData(0, 1))
         ' 書式を全ページへ on a text: every text takes the bold.

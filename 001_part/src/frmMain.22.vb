@@ -85,6 +85,9 @@ Partial Public Class FrmMain
             End If
 
         End If
+        ' Windows gives the box its focus back after the dialog, so that a later click elsewhere
+        ' commits it; Mono gives it to no control.
+        ActiveControl.Focus()
 
         TxtFont = False
     End Sub
