@@ -97,6 +97,18 @@ Public Module App
         Loop
     End Sub
 
+    ''' <summary>Saves the album as name.wpf with image copies beside the photos (名前を付けて保存); the file, once written.</summary>
+    Public Function SaveNew(ByVal name As String) As String
+        Post(Sub() Frm.Mnu_NewSave.PerformClick())
+        Press(Find(Function(f) TypeOf f Is Main.FrmSaveType), "OK")
+        Dim dir As String = Photos(0)
+        FileDialog(Path.Combine(dir, name & ".wpf"))
+        Answer("OK")
+        Dim file As String = Path.Combine(dir, name, name & ".wpf")
+        Wait(Function() IO.File.Exists(file) AndAlso Ui(Function() Not Frm.Text.EndsWith("*")))
+        Return file
+    End Function
+
     ''' <summary>Types a path into the open file dialog and presses its Open or Save button.</summary>
     Public Sub FileDialog(ByVal path As String)
         Dim d As Form = Find(Function(f) f.GetType().Name = "DialogForm")

@@ -347,16 +347,6 @@ Public Class ElecTests
         Choose(Of Main.FrmKanriHC)(Frm.btnHC1, "OK", Function(d) {d.dgv_Dai, d.dgv_Chu, d.dgv_Sho, d.dgv_Sai})
         Assert.NotEqual("", Ui(Function() Frm.txtHKiC.Text))
         ' The office's name (the row's 表示名) stands once in the saved album, as in INDEX_D.XML.
-        Post(Sub() Frm.Mnu_NewSave.PerformClick())
-        Press(Find(Function(f) TypeOf f Is Main.FrmSaveType), "OK")
-        Dim dir As String = Photos(0)
-        FileDialog(Path.Combine(dir, "hc.wpf"))
-        Answer("OK")
-        Dim file As String = Path.Combine(dir, "hc", "hc.wpf")
-        Dim until As Date = Now.AddSeconds(30)
-        Do Until IO.File.Exists(file) AndAlso Ui(Function() Not Frm.Text.EndsWith("*")) OrElse Now > until
-            Threading.Thread.Sleep(200)
-        Loop
-        Assert.Contains("関東地方整備局東京国道事務所工務課", IO.File.ReadAllLines(file))
+        Assert.Contains("関東地方整備局東京国道事務所工務課", IO.File.ReadAllLines(SaveNew("hc")))
     End Sub
 End Class

@@ -89,18 +89,7 @@ Public Class KanriTests
         Ui(Sub() Frm.txtN_Do.Focus())
         Assert.Equal("北側境界座標緯度", Ui(Function() Frm.gbKoukan.Text))
         ' Saved with the route block in the file's order (this edition refuses to open e-delivery albums again).
-        Post(Sub() Frm.Mnu_NewSave.PerformClick())
-        Dim t As Main.FrmSaveType = CType(Find(Function(f) TypeOf f Is Main.FrmSaveType), Main.FrmSaveType)
-        Press(t, "OK")
-        Dim dir As String = Photos(0)
-        FileDialog(Path.Combine(dir, "kanri.wpf"))
-        Answer("OK")
-        Dim file As String = Path.Combine(dir, "kanri", "kanri.wpf")
-        Dim until As Date = Now.AddSeconds(30)
-        Do Until IO.File.Exists(file) AndAlso Ui(Function() Not Frm.Text.EndsWith("*")) OrElse Now > until
-            Threading.Thread.Sleep(200)
-        Loop
-        Dim text As String = String.Join("/", IO.File.ReadAllLines(file).Select(Function(l) l.Trim()))
+        Dim text As String = String.Join("/", IO.File.ReadAllLines(SaveNew("kanri")).Select(Function(l) l.Trim()))
         Assert.Contains("/9999/99/99/9999/99/99/9999/99/99/9999/99/99/", text)
         ' Two routes; the first with its name, code, 現道-旧道 index and each list padded by one empty slot.
         Assert.Contains(String.Join("/", {"2", "", "", "0", "1", "1234567890", "", "1", "10　上り線", "", "1", "0012", "345", "0013", "", "", "", "", "",
