@@ -117,10 +117,11 @@ Public Class RtfBox
     End Function
 
     Private Sub Unmark()
-        Do While Text.Contains(ChrW(1))
-            MyBase.Select(Text.IndexOf(ChrW(1)), 1)
-            MyBase.SelectedText = ""
-        Loop
+        ' From the end, so that the places of the marks before each one stay as read.
+        Dim t As String = Text
+        For i As Integer = t.Length - 1 To 0 Step -1
+            If t(i) = ChrW(1) Then MyBase.Select(i, 1) : MyBase.SelectedText = ""
+        Next
         ClearUndo()
     End Sub
 
