@@ -94,10 +94,7 @@ Public Class ElecTests
                                      done = True
                                  End Sub))
         ClickOK = Answer("OK")
-        Dim until As Date = Now.AddSeconds(30)
-        Do Until done OrElse Now > until
-            Threading.Thread.Sleep(100)
-        Loop
+        Wait(Function() done)
     End Function
 
     <Fact>

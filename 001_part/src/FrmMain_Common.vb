@@ -464,10 +464,11 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Sub PrtStr(ByVal g As Graphics, ByVal s As String, ByVal f As System.Drawing.Font, ByVal b As Brush, ByVal x As Single, ByVal y As Single)
         If Type.GetType("Mono.Runtime") IsNot Nothing And g.PageUnit = GraphicsUnit.Millimeter Then
-            Dim k As Single = If(g.DpiX = PreviewDpi, g.DpiX, 72) / 25.4
+            Dim preview As Boolean = g.DpiX = PreviewDpi
+            Dim k As Single = If(preview, g.DpiX, 72) / 25.4
             x = x * k
             y = y * k
-            If g.DpiX <> PreviewDpi Then f = New System.Drawing.Font(f.FontFamily, f.SizeInPoints * 72 / PreviewDpi, f.Style)
+            If Not preview Then f = New System.Drawing.Font(f.FontFamily, f.SizeInPoints * 72 / PreviewDpi, f.Style)
         End If
         g.DrawString(s, f, b, x, y)
     End Sub
