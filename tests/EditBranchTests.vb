@@ -289,5 +289,8 @@ Public Class EditBranchTests
         FileDialog(file)
         Dim want = From p In {1, 2} From s In {1, 2, 3} Select "T" & p & s & " A" & p & s & vbLf & "B" & p & s
         Assert.Equal(want, From p In {1, 2} From s In {0, 1, 2} Select Plain(M.PhotoTitle(s, p)) & " " & Plain(M.TextData(s, p)))
+        ' Each keeps its font: titles ＭＳ ゴシック and texts ＭＳ 明朝, as 初期設定 gives them.
+        Assert.All((From p In {1, 2} From s In {0, 1, 2} Select M.PhotoTitle(s, p) & M.TextData(s, p)),
+                   Sub(r) Assert.Matches("(?s)^(?!.*DejaVu).*ＭＳ ゴシック.*ＭＳ 明朝", r))
     End Sub
 End Class

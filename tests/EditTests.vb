@@ -216,6 +216,7 @@ Public Class EditTests
                                  End Function)
         Assert.Contains("300 \fs32\b \u25496?\u21066?", saved)
         Assert.Contains("\cf1 \u22303?\u24037?\cf0 \u23450?\u22411?", saved)
+        Assert.DoesNotContain("DejaVu", M.PhotoTitle(0, 1) & M.TextData(0, 1))
         Assert.Equal("写真1 掘削°C", Plain(M.PhotoTitle(0, 1)))
         Assert.Equal("写真1 掘削°C", Ui(Function() CType(Field("RTxtPhotoTitle1"), Main.RtfBox).Text))
         Assert.Equal("工種 土工定型" & vbLf & "種別 Φ300 掘削", Plain(M.TextData(0, 1)))
@@ -256,6 +257,15 @@ Public Class EditTests
         Raise(Frm.RTxtPhotoTitleR1, "OnLostFocus", EventArgs.Empty)
         Assert.Contains("\fs32", M.PhotoTitle(2, 1))
         Assert.Equal(16, M.TextTmpF(8, 0, 1))
+        ' ＭＳ 明朝 from the font box stays, and the box shows it when the title is edited again.
+        Raise(title, "OnClick", EventArgs.Empty)
+        Ui(Sub()
+               Frm.RTxtPhotoTitleR1.SelectAll()
+               Frm.cmbFont.SelectedItem = "ＭＳ 明朝"
+           End Sub)
+        Raise(Frm.RTxtPhotoTitleR1, "OnLostFocus", EventArgs.Empty)
+        Raise(title, "OnClick", EventArgs.Empty)
+        Assert.Equal("ＭＳ 明朝", Ui(Function() Frm.cmbFont.Text))
     End Sub
 
     <Fact>
@@ -276,7 +286,12 @@ Public Class EditTests
         Ui(Sub()
                box.Select(0, 0)
                Frm.MenuPaste.PerformClick()
-               ' 元に戻す takes the paste back; a word then a fixed text stand one after the other.
+           End Sub)
+        ' 元に戻す, enabled as the text menu opens, takes the paste back; a word then a fixed text
+        ' stand one after the other.
+        Raise(Frm.MenuText, "OnOpened", EventArgs.Empty)
+        Assert.True(Ui(Function() Frm.MenuUndo.Enabled))
+        Ui(Sub()
                Frm.MenuUndo.PerformClick()
                Assert.Equal("工種 ", box.Text)
                box.Select(0, 0)
@@ -289,6 +304,7 @@ Public Class EditTests
            End Sub)
         Raise(box, "OnLostFocus", EventArgs.Empty)
         Assert.Equal("土工工種 " & vbLf & "掘削定型文", Plain(M.TextData(0, 1)))
+        Assert.DoesNotContain("DejaVu", M.TextData(0, 1))
         Assert.Equal({"土工工種", "掘削定型文"}, Ui(Function() Rows(0).Take(2).Select(Function(r) r.Text.Trim()).ToArray()))
         Assert.Equal(5, M.TextLine(0, 1))
         Assert.False(Ui(Function() Rows(0)(5).Visible))

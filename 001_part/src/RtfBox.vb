@@ -26,6 +26,12 @@
 ''' text, or set one character at a time, is read back on its last character only. The setters end
 ''' each run of the body with a mark (U+0001, written \'01) so that no run has one character, and take
 ''' the marks out after reading.
+''' Mono's reader can't read a font name in Japanese letters and takes DejaVu Sans for it, so the setters
+''' name the three faces the program uses by their English names, which fonts.conf gives them too. Mono's
+''' clipboard keeps only ASCII of the RTF (the names become "??"), so Cut (which the program's copy runs
+''' too) names them so as well.
+''' The marks and the setters' ClearUndo also leave CanUndo False after a Paste, which Undo can take
+''' back, so CanUndo is True then.
 ''' Setting Rtf or SelectedRtf to Nothing empties it, as on Windows, where Mono throws.
 ''' Mono moves the focus before it raises MouseDown; where the focus change pumps messages (an in-place
 ''' editor's LostFocus runs PageReflesh, which sets this box's Rtf and calls DoEvents), the button's
@@ -111,7 +117,19 @@ Public Class RtfBox
         Return System.Text.RegularExpressions.Regex.Replace(rtf, "\\par\s*}\s*$", "}")
     End Function
 
+    Private Shared ReadOnly English As New Dictionary(Of String, String) From {{"ＭＳ ゴシック", "MS Gothic"}, {"ＭＳ 明朝", "MS Mincho"}, {"ＭＳ Ｐゴシック", "MS PGothic"}}
+
+    ''' <summary>The RTF with the three faces named in English; only the font table holds Japanese letters
+    ''' unescaped.</summary>
+    Private Shared Function Named(ByVal rtf As String) As String
+        For Each name As KeyValuePair(Of String, String) In English
+            rtf = rtf.Replace(" " & name.Key & ";", " " & name.Value & ";")
+        Next
+        Return rtf
+    End Function
+
     Private Shared Function Marked(ByVal rtf As String) As String
+        rtf = Named(rtf)
         Dim body As Integer = Math.Max(rtf.IndexOf("\pard"), 0)
         Return rtf.Substring(0, body) & System.Text.RegularExpressions.Regex.Replace(rtf.Substring(body), "(?<=[^\\{}\r\n])(?<!\\[a-zA-Z]+-?\d* ?)(?=\\[a-zA-Z]|[{}])", "\'01")
     End Function
@@ -139,8 +157,21 @@ Public Class RtfBox
         End If
     End Sub
 
+    Public Shadows ReadOnly Property CanUndo() As Boolean
+        Get
+            Return MyBase.CanUndo OrElse pasted IsNot Nothing AndAlso pasted(1) = Rtf
+        End Get
+    End Property
+
     Public Shadows Sub Undo()
         If pasted Is Nothing OrElse pasted(1) <> Rtf Then MyBase.Undo() Else Rtf = pasted(0) : pasted = Nothing
+    End Sub
+
+    Public Shadows Sub Cut()
+        Dim d As New DataObject(DataFormats.Rtf, Named(MyBase.SelectedRtf))
+        d.SetData(DataFormats.UnicodeText, SelectedText)
+        Clipboard.SetDataObject(d)
+        SelectedText = ""
     End Sub
 
     Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
