@@ -157,14 +157,21 @@ Public Class RtfBox
         End If
     End Sub
 
+    ''' <summary>Whether the last edit is a Paste, which Undo takes back itself.</summary>
+    Private ReadOnly Property JustPasted() As Boolean
+        Get
+            Return pasted IsNot Nothing AndAlso pasted(1) = Rtf
+        End Get
+    End Property
+
     Public Shadows ReadOnly Property CanUndo() As Boolean
         Get
-            Return MyBase.CanUndo OrElse pasted IsNot Nothing AndAlso pasted(1) = Rtf
+            Return MyBase.CanUndo OrElse JustPasted
         End Get
     End Property
 
     Public Shadows Sub Undo()
-        If pasted Is Nothing OrElse pasted(1) <> Rtf Then MyBase.Undo() Else Rtf = pasted(0) : pasted = Nothing
+        If JustPasted Then Rtf = pasted(0) : pasted = Nothing Else MyBase.Undo()
     End Sub
 
     Public Shadows Sub Cut()
