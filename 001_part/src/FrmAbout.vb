@@ -29,7 +29,9 @@ Public Class FrmAbout
         Else
             bt = New System.IO.FileStream(Application.StartupPath + "\Title7.pn_", System.IO.FileMode.Open, System.IO.FileAccess.Read)
         End If
-        Me.BackgroundImage = Image.FromStream(bt)
+        Using img As Image = Image.FromStream(bt)
+            Me.BackgroundImage = New Bitmap(img)
+        End Using
         bt.Close()
 
         Text = System.Reflection.Assembly.GetExecutingAssembly.GetName().Name + "のﾊﾞｰｼﾞｮﾝ情報"
