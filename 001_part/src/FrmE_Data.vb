@@ -52,6 +52,7 @@ Public Class FrmE_Data
                 ' existing files.
                 If System.IO.Directory.GetFileSystemEntries(ErrMess).Length <> 0 Then
                     MsgBox("指定したフォルダにはファイルまたはフォルダが保存されています。" & vbCrLf & "出力を続行するには空のフォルダを指定してください。", MsgBoxStyle.OkOnly Or MsgBoxStyle.Information, "電子納品データ出力")
+                    ErrMess = ""
                     Exit Sub
                 End If
                 If System.IO.Directory.Exists(ErrMess & "\PHOTO") Then
@@ -72,6 +73,7 @@ Public Class FrmE_Data
         Catch ex As Exception
             MsgBox("出力先のパスは使用できません。再度パスを設定してください。", MsgBoxStyle.OkOnly Or MsgBoxStyle.Exclamation, "出力パスエラー")
             txtFolderPath.Focus()
+            ErrMess = ""
             Exit Sub
         End Try
         If rdbNo.Checked = True Then
