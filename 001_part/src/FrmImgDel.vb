@@ -283,6 +283,8 @@ Public Class FrmImgDel
             ' The shift may have pushed data onto the page after MaxPage. In that case the page
             ' count grows by one.
             If FilePath(0, MaxPage + 1) <> "" Or _
+               DrawPath(0, MaxPage + 1) <> "" Or _
+               MamePath(0, MaxPage + 1) <> "" Or _
                TextData(0, MaxPage + 1) <> "" Or _
                PhotoTitle(0, MaxPage + 1) <> "" Then MaxPage = MaxPage + 1
             PhotoChange()
