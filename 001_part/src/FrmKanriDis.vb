@@ -16,7 +16,7 @@ Public Class FrmKanriDis
             ' Right(text, n) then Left(…, 1) picks character Len-n+1, so counting n down walks
             ' left to right: for "12a", n=3 gives "1", n=2 gives "2", n=1 gives "a".
             For SU1 = txtStA.Text.Length To 1 Step -1
-                If Not Char.IsDigit(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Right(txtStA.Text, SU1), 1)) Then
+                If Not "0123456789".Contains(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Right(txtStA.Text, SU1), 1)) Then
                     MsgBox("数字以外の文字は入力できません。", MsgBoxStyle.Information, "距離標情報")
                     txtStA.Focus()
                     txtStA.SelectAll()
@@ -36,7 +36,7 @@ Public Class FrmKanriDis
         If txtStB.Text <> "" Then
             Dim SU2 As Short
             For SU2 = txtStB.Text.Length To 1 Step -1
-                If Not Char.IsDigit(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Right(txtStB.Text, SU2), 1)) Then
+                If Not "0123456789".Contains(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Right(txtStB.Text, SU2), 1)) Then
                     MsgBox("数字以外の文字は入力できません。", MsgBoxStyle.Information, "距離標情報")
                     txtStB.Focus()
                     txtStB.SelectAll()
@@ -55,7 +55,7 @@ Public Class FrmKanriDis
         If txtEnA.Text <> "" Then
             Dim SU3 As Short
             For SU3 = txtEnA.Text.Length To 1 Step -1
-                If Not Char.IsDigit(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Right(txtEnA.Text, SU3), 1)) Then
+                If Not "0123456789".Contains(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Right(txtEnA.Text, SU3), 1)) Then
                     MsgBox("数字以外の文字は入力できません。", MsgBoxStyle.Information, "距離標情報")
                     txtEnA.Focus()
                     txtEnA.SelectAll()
@@ -73,7 +73,7 @@ Public Class FrmKanriDis
         If txtEnB.Text <> "" Then
             Dim SU4 As Short
             For SU4 = txtEnB.Text.Length To 1 Step -1
-                If Not Char.IsDigit(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Right(txtEnB.Text, SU4), 1)) Then
+                If Not "0123456789".Contains(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Right(txtEnB.Text, SU4), 1)) Then
                     MsgBox("数字以外の文字は入力できません。", MsgBoxStyle.Information, "距離標情報")
                     txtEnB.Focus()
                     txtEnB.SelectAll()
