@@ -121,4 +121,12 @@ Public Class FrmKanriGC
 
     End Sub
 
+    Private Sub dgv_Upper_CurrentCellChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgv_Code1.CurrentCellChanged, dgv_Code2.CurrentCellChanged, dgv_Code3.CurrentCellChanged, dgv_Code4.CurrentCellChanged
+
+        ' Any move in an upper list, by mouse or keyboard, makes the fifth level stale; a
+        ' fourth-level click turns Add back on.
+        btnADD.Enabled = False
+
+    End Sub
+
 End Class
