@@ -44,7 +44,7 @@ Public Class FrmKanriGK
 
     Private Sub dgv_word_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv_word.CellClick
 
-        txtCode.Text = CType(dgv_word.Item(0, dgv_word.CurrentRow.Index).Value, String)
+        If dgv_word.CurrentRow IsNot Nothing Then txtCode.Text = CType(dgv_word.Item(0, dgv_word.CurrentRow.Index).Value, String)
 
     End Sub
 End Class
