@@ -157,6 +157,7 @@ Partial Public Class FrmMain
 
         ' The order of the PrintLine calls below is the file format. Adding, dropping or moving a
         ' line shifts every value after it for the reader.
+        Try
         FileOpen(fNumb, EnvPath & "\Temp\b_file.wpf", OpenMode.Output)
         ' The first line tells the reader which mode the file was saved in.
         If DN <> " 【工事写真モード】" Then   '工業？
@@ -729,6 +730,13 @@ Partial Public Class FrmMain
         TopMost = True
         Me.Refresh()
         TopMost = False
+        Catch
+            FileClose(fNumb)
+            frmA.Close()
+            Me.Cursor = Cursors.Default
+            Me.Enabled = True
+            Throw
+        End Try
     End Sub
 
 #End Region
