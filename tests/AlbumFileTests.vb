@@ -8,7 +8,10 @@ Public Class AlbumFileTests
     Private Shared Function SaveAlbum(ByVal type As String, ByVal name As String) As String
         App.Start()
         NewAlbum()
+        ' The folder's name holds a plus sign, which must come back as it was when the album opens.
         Dim dir As String = Photos(2)
+        IO.Directory.Move(dir, dir & "+1")
+        dir &= "+1"
         BrowseFolder(dir)
         PutPhoto(0, 0)
         PutPhoto(1, 2)
@@ -19,7 +22,7 @@ Public Class AlbumFileTests
         Press(t, "OK")
         Dim file As String = Path.Combine(dir, name)
         FileDialog(file)
-        Ui(Sub() Frm.Refresh())
+        Wait(Function() IO.File.Exists(file) AndAlso Ui(Function() Not Frm.Text.EndsWith("*")))
         Return file
     End Function
 

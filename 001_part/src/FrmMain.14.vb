@@ -121,7 +121,6 @@ Partial Public Class FrmMain
                         Else
                             Dim Relative As New Uri(BaseUri, tStr)
                             FilePath(k, j) = Relative.LocalPath
-                            FilePath(k, j) = System.Web.HttpUtility.UrlDecode(FilePath(k, j))
                             FilePath(k, j) = FilePath(k, j).Replace("/", "\")
                         End If
                     Else
@@ -319,7 +318,6 @@ Partial Public Class FrmMain
                         Else
                             Dim Relative As New Uri(BaseUri, tStr)
                             MamePath(k, j) = Relative.LocalPath
-                            MamePath(k, j) = System.Web.HttpUtility.UrlDecode(MamePath(k, j))
                             MamePath(k, j) = MamePath(k, j).Replace("/", "\")
                         End If
                     Else
@@ -363,7 +361,6 @@ Partial Public Class FrmMain
                         Else
                             Dim Relative As New Uri(BaseUri, tStr)
                             DrawPath(k, j) = Relative.LocalPath
-                            DrawPath(k, j) = System.Web.HttpUtility.UrlDecode(DrawPath(k, j))
                             DrawPath(k, j) = DrawPath(k, j).Replace("/", "\")
                         End If
                     Else
@@ -402,7 +399,6 @@ Partial Public Class FrmMain
                             Else
                                 Dim Relative As New Uri(BaseUri, tStr)
                                 PhotoCutSave(k, j) = Relative.LocalPath
-                                PhotoCutSave(k, j) = System.Web.HttpUtility.UrlDecode(PhotoCutSave(k, j))
                                 PhotoCutSave(k, j) = PhotoCutSave(k, j).Replace("/", "\")
                             End If
                         Else
@@ -421,7 +417,6 @@ Partial Public Class FrmMain
                             Else
                                 Dim Relative As New Uri(BaseUri, tStr)
                                 MameCutSave(k, j) = Relative.LocalPath
-                                MameCutSave(k, j) = System.Web.HttpUtility.UrlDecode(MameCutSave(k, j))
                                 MameCutSave(k, j) = MameCutSave(k, j).Replace("/", "\")
                             End If
                         Else
