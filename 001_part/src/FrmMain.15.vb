@@ -144,9 +144,8 @@ Partial Public Class FrmMain
             TxtCom.Text = tmpF
 
             ' New Uri(base, name) replaces the file-name part of the base. For example, base
-            ' C:\A\album.wpf and name img/1.jpg give C:\A\img\1.jpg. UrlDecode turns percent
-            ' escapes such as %20 back into characters, and it also turns a literal "+" into a
-            ' space.
+            ' C:\A\album.wpf and name img/1.jpg give C:\A\img\1.jpg. LocalPath turns percent
+            ' escapes such as %20 back into characters.
             Dim uriFp As Uri = New Uri(tmpFp)
             Dim uri1 As Uri
             For j = 1 To MaxPage
@@ -155,7 +154,6 @@ Partial Public Class FrmMain
                     If fName <> "" Then
                         uri1 = New Uri(uriFp, fName)
                         FilePath(i, j) = uri1.LocalPath
-                        FilePath(i, j) = System.Web.HttpUtility.UrlDecode(FilePath(i, j))
                         FilePath(i, j) = FilePath(i, j).Replace("/", "\")
                     Else
                         FilePath(i, j) = ""
@@ -279,7 +277,6 @@ Partial Public Class FrmMain
                         Else
                             uri1 = New Uri(uriFp, fName)
                             MamePath(i, j) = uri1.LocalPath
-                            MamePath(i, j) = System.Web.HttpUtility.UrlDecode(MamePath(i, j))
                             MamePath(i, j) = MamePath(i, j).Replace("/", "\")
                         End If
                     Else
@@ -322,7 +319,6 @@ Partial Public Class FrmMain
                         Else
                             uri1 = New Uri(uriFp, fName)
                             DrawPath(i, j) = uri1.LocalPath
-                            DrawPath(i, j) = System.Web.HttpUtility.UrlDecode(DrawPath(i, j))
                             DrawPath(i, j) = DrawPath(i, j).Replace("/", "\")
                         End If
                     Else
@@ -356,7 +352,6 @@ Partial Public Class FrmMain
                         Else
                             uri1 = New Uri(uriFp, fName)
                             PhotoCutSave(i, j) = uri1.LocalPath
-                            PhotoCutSave(i, j) = System.Web.HttpUtility.UrlDecode(PhotoCutSave(i, j))
                             PhotoCutSave(i, j) = PhotoCutSave(i, j).Replace("/", "\")
                         End If
                     Else
@@ -376,7 +371,6 @@ Partial Public Class FrmMain
                         Else
                             uri1 = New Uri(uriFp, fName)
                             MameCutSave(i, j) = uri1.LocalPath
-                            MameCutSave(i, j) = System.Web.HttpUtility.UrlDecode(MameCutSave(i, j))
                             MameCutSave(i, j) = MameCutSave(i, j).Replace("/", "\")
                         End If
                     Else
@@ -579,9 +573,11 @@ Partial Public Class FrmMain
                     r = CShort(LineInput(ii))
                     ' ReDim Preserve can resize only the last dimension, so the first stays at 50
                     ' and route indices run 0 to 50. A file with more than 51 routes throws and
-                    ' lands in the outer Catch. The second dimension is reset from each route's
-                    ' count in turn.
-                    ReDim Preserve KanriKasen(50, r)
+                    ' lands in the outer Catch. The second dimension grows to the largest route
+                    ' count so far.
+                    If KanriKasen Is Nothing OrElse r > UBound(KanriKasen, 2) Then
+                        ReDim Preserve KanriKasen(50, r)
+                    End If
                     If r <> 0 Then
                         ' A nonzero count r is followed by r + 1 lines, because k runs from 0 to
                         ' r. A zero count is followed by none. For example, r = 2 reads three
@@ -592,7 +588,9 @@ Partial Public Class FrmMain
                     End If
 
                     r = CShort(LineInput(ii))
-                    ReDim Preserve KanriWayC(50, r)
+                    If KanriWayC Is Nothing OrElse r > UBound(KanriWayC, 2) Then
+                        ReDim Preserve KanriWayC(50, r)
+                    End If
                     If r <> 0 Then
                         For k As Short = 0 To r
                             KanriWayC(i, k) = LineInput(ii)
@@ -600,10 +598,12 @@ Partial Public Class FrmMain
                     End If
 
                     r = CShort(LineInput(ii))
-                    ReDim Preserve KanriSo_StA(50, r)
-                    ReDim Preserve KanriSo_StB(50, r)
-                    ReDim Preserve KanriSo_EnA(50, r)
-                    ReDim Preserve KanriSo_EnB(50, r)
+                    If KanriSo_StA Is Nothing OrElse r > UBound(KanriSo_StA, 2) Then
+                        ReDim Preserve KanriSo_StA(50, r)
+                        ReDim Preserve KanriSo_StB(50, r)
+                        ReDim Preserve KanriSo_EnA(50, r)
+                        ReDim Preserve KanriSo_EnB(50, r)
+                    End If
                     If r <> 0 Then
                         For k As Short = 0 To r
                             KanriSo_StA(i, k) = LineInput(ii)
@@ -614,10 +614,12 @@ Partial Public Class FrmMain
                     End If
 
                     r = CShort(LineInput(ii))
-                    ReDim Preserve KanriDi_StA(50, r)
-                    ReDim Preserve KanriDi_StB(50, r)
-                    ReDim Preserve KanriDi_EnA(50, r)
-                    ReDim Preserve KanriDi_EnB(50, r)
+                    If KanriDi_StA Is Nothing OrElse r > UBound(KanriDi_StA, 2) Then
+                        ReDim Preserve KanriDi_StA(50, r)
+                        ReDim Preserve KanriDi_StB(50, r)
+                        ReDim Preserve KanriDi_EnA(50, r)
+                        ReDim Preserve KanriDi_EnB(50, r)
+                    End If
                     If r <> 0 Then
                         For k As Short = 0 To r
                             KanriDi_StA(i, k) = LineInput(ii)
