@@ -257,6 +257,7 @@ Partial Public Class FrmMain
         fn = FreeFile()
         ' The file must be closed with FileClose on fn.
         FileOpen(fn, PathName, OpenMode.Input)  'ファイルを開く
+        Try
         typ = LineInput(fn)                     'SettingファイルDTD情報
         ' The header line picks the layout: files with this header have 15 lines before the
         ' comment block, others have 14.
@@ -287,13 +288,14 @@ Partial Public Class FrmMain
             ' moved together with its photo folder still finds it.
             linkUri = New Uri(dUri, Rns)
             FindPath = linkUri.LocalPath
-            FindPath = System.Web.HttpUtility.UrlDecode(FindPath)
             FindPath = FindPath.Replace("/", "\")
             ' Only the folder is kept, with a trailing backslash, so ImgExist can append a file
             ' name directly.
             FindPath = System.IO.Path.GetDirectoryName(FindPath) & "\"
         End If
+        Finally
         FileClose(fn)
+        End Try
     End Sub
 
     '**********************************************************
