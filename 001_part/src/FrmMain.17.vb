@@ -672,6 +672,7 @@ Partial Public Class FrmMain
                                 ' before the first photo page is drawn.
                                 On Error GoTo Err0
                                 If FilePath(PhotoNo, PrtPage) <> "" Then
+                                    tmpImg(PhotoNo) = Nothing
                                     FS = New System.IO.FileStream(FilePath(PhotoNo, PrtPage), IO.FileMode.Open, IO.FileAccess.Read)
                                     SyaP = Bitmap.FromStream(FS)
                                     FS.Close()
@@ -679,6 +680,7 @@ Partial Public Class FrmMain
                                     ' rotation, keeping its aspect. With PrintImgQ = 1000, a
                                     ' 4000×3000 photo becomes 1000×750.
                                     tmpImg(PhotoNo) = New Bitmap(SyaP, PrintImgQ, PrintImgQ / (SyaP.Width / SyaP.Height))
+                                    If tmpImg(PhotoNo) IsNot Nothing Then
                                     Select Case PhotoTurn(PhotoNo, PrtPage)
                                         Case 0 : tmpImg(PhotoNo).RotateFlip(RotateFlipType.RotateNoneFlipNone)
                                         Case 1 : tmpImg(PhotoNo).RotateFlip(RotateFlipType.Rotate90FlipNone)
@@ -736,6 +738,7 @@ Partial Public Class FrmMain
                                     ' centre as the photo, so it lies exactly over it. It is
                                     ' not rotated with PhotoTurn and is not resampled.
                                     If DrawPath(PhotoNo, PrtPage) <> "" Then
+                                        SyaP.Dispose()
                                         FS = New System.IO.FileStream(DrawPath(PhotoNo, PrtPage), IO.FileMode.Open, IO.FileAccess.Read)
                                         SyaP = Bitmap.FromStream(FS)
                                         FS.Close()
@@ -755,7 +758,7 @@ Partial Public Class FrmMain
                                     ' slot, which is the overlay when one was drawn and the
                                     ' photo otherwise.
                                     SyaP.Dispose()
-                                    PdfDoc.add(PdfPhoto)
+                                    End If
                                 ElseIf D_Blank = True Then
                                     ' With D_Blank set, an empty slot shows D_Yohaku in gray
                                     ' near the frame centre. Without it the slot is left
@@ -777,6 +780,7 @@ Partial Public Class FrmMain
                                     If D_PhotoLine <> 0 Then PdfLine.rectangle(416 + Xx, RowY, 124, 94)
                                 End If
                                 If MamePath(PhotoNo, PrtPage) <> "" And Mamezu(PhotoNo, PrtPage) = 1 Then
+                                    tmpImg(PhotoNo) = Nothing
                                     LT5 = New Bitmap(IoPath(MamePath(PhotoNo, PrtPage)))
                                     ' The reference drawing is resampled to half of PrintImgQ,
                                     ' since its box is much smaller than a photo frame.
@@ -784,6 +788,7 @@ Partial Public Class FrmMain
                                     ' The source bitmap is disposed as soon as it has been
                                     ' copied, so the file opened by path is not kept in use.
                                     LT5.Dispose()
+                                    If tmpImg(PhotoNo) IsNot Nothing Then
                                     Select Case MameTurn(PhotoNo, PrtPage)
                                         Case 0 : tmpImg(PhotoNo).RotateFlip(RotateFlipType.RotateNoneFlipNone)
                                         Case 1 : tmpImg(PhotoNo).RotateFlip(RotateFlipType.Rotate90FlipNone)
@@ -803,6 +808,7 @@ Partial Public Class FrmMain
                                     PdfPhoto.scaleAbsolute(PrtObjY, PrtObjX)
                                     PdfPhoto.setAbsolutePosition(478 - (PrtObjY / 2) + Xx, RowY + 47 - (PrtObjX / 2))
                                     PdfDoc.add(PdfPhoto)
+                                    End If
                                 End If
                                 PdfLine.stroke()
                                 PhotoNo = PhotoNo - 1
@@ -827,10 +833,12 @@ Partial Public Class FrmMain
                                 End If
                                 On Error GoTo Err0
                                 If FilePath(PhotoNo, PrtPage) <> "" Then
+                                    tmpImg(PhotoNo) = Nothing
                                     FS = New System.IO.FileStream(FilePath(PhotoNo, PrtPage), IO.FileMode.Open, IO.FileAccess.Read)
                                     SekoP = Bitmap.FromStream(FS)
                                     FS.Close()
                                     tmpImg(PhotoNo) = New Bitmap(SekoP, PrintImgQ, PrintImgQ / (SekoP.Width / SekoP.Height))
+                                    If tmpImg(PhotoNo) IsNot Nothing Then
                                     Select Case PhotoTurn(PhotoNo, PrtPage)
                                         Case 0 : tmpImg(PhotoNo).RotateFlip(RotateFlipType.RotateNoneFlipNone)
                                         Case 1 : tmpImg(PhotoNo).RotateFlip(RotateFlipType.Rotate90FlipNone)
@@ -874,6 +882,7 @@ Partial Public Class FrmMain
                                     End If
 
                                     If DrawPath(PhotoNo, PrtPage) <> "" Then
+                                        SekoP.Dispose()
                                         FS = New System.IO.FileStream(DrawPath(PhotoNo, PrtPage), IO.FileMode.Open, IO.FileAccess.Read)
                                         SekoP = Bitmap.FromStream(FS)
                                         FS.Close()
@@ -890,6 +899,7 @@ Partial Public Class FrmMain
                                         PdfDoc.add(PdfPhoto)
                                     End If
                                     SekoP.Dispose()
+                                    End If
                                 ElseIf D_Blank = True Then
                                     .setColorFill(Color.Gray)
                                     If D_Yohaku <> "" Then
@@ -921,9 +931,11 @@ Partial Public Class FrmMain
                                 End If
 
                                 If MamePath(PhotoNo, PrtPage) <> "" And Mamezu(PhotoNo, PrtPage) = 1 Then
+                                    tmpImg(PhotoNo) = Nothing
                                     LT4 = New Bitmap(IoPath(MamePath(PhotoNo, PrtPage)))
                                     tmpImg(PhotoNo) = New Bitmap(LT4, PrintImgQ / 2, PrintImgQ / 2 / (LT4.Width / LT4.Height))
                                     LT4.Dispose()
+                                    If tmpImg(PhotoNo) IsNot Nothing Then
                                     Select Case MameTurn(PhotoNo, PrtPage)
                                         Case 0 : tmpImg(PhotoNo).RotateFlip(RotateFlipType.RotateNoneFlipNone)
                                         Case 1 : tmpImg(PhotoNo).RotateFlip(RotateFlipType.Rotate90FlipNone)
@@ -940,6 +952,7 @@ Partial Public Class FrmMain
                                     PdfPhoto.scaleAbsolute(PrtObjY, PrtObjX)
                                     PdfPhoto.setAbsolutePosition(478 - (PrtObjY / 2) + Xx, RowY + 100 - (PrtObjX / 2))
                                     PdfDoc.add(PdfPhoto)
+                                    End If
                                 End If
                                 ' The frames and drawing box of this row are stroked now,
                                 ' before the text-line style is applied below.
@@ -1045,10 +1058,12 @@ Partial Public Class FrmMain
                             Xx = 0
                             If PT_Change(0, PrtPage) Then Xx = 189
                             If FilePath(0, PrtPage) <> "" Then
+                                tmpImg(0) = Nothing
                                 FS = New System.IO.FileStream(FilePath(0, PrtPage), IO.FileMode.Open, IO.FileAccess.Read)
                                 PicP = Bitmap.FromStream(FS)
                                 FS.Close()
                                 tmpImg(0) = New Bitmap(PicP, PrintImgQ, PrintImgQ / (PicP.Width / PicP.Height))
+                                If tmpImg(0) IsNot Nothing Then
                                 Select Case PhotoTurn(0, PrtPage)
                                     Case 0 : tmpImg(0).RotateFlip(RotateFlipType.RotateNoneFlipNone)
                                     Case 1 : tmpImg(0).RotateFlip(RotateFlipType.Rotate90FlipNone)
@@ -1071,6 +1086,7 @@ Partial Public Class FrmMain
                                 PdfDoc.add(PdfPhoto)
 
                                 If DrawPath(0, PrtPage) <> "" Then
+                                    PicP.Dispose()
                                     FS = New System.IO.FileStream(DrawPath(0, PrtPage), IO.FileMode.Open, IO.FileAccess.Read)
                                     PicP = Bitmap.FromStream(FS)
                                     FS.Close()
@@ -1087,6 +1103,7 @@ Partial Public Class FrmMain
                                     PdfDoc.add(PdfPhoto)
                                 End If
                                 PicP.Dispose()
+                                End If
                             ElseIf D_Blank = True Then
                                 .setColorFill(Color.Gray)
                                 If D_Yohaku <> "" Then
@@ -1097,10 +1114,12 @@ Partial Public Class FrmMain
                             Xx = 0
                             If PT_Change(1, PrtPage) Then Xx = 189
                             If FilePath(1, PrtPage) <> "" Then
+                                tmpImg(1) = Nothing
                                 FS = New System.IO.FileStream(FilePath(1, PrtPage), IO.FileMode.Open, IO.FileAccess.Read)
                                 KaisyaP = Bitmap.FromStream(FS)
                                 FS.Close()
                                 tmpImg(1) = New Bitmap(KaisyaP, PrintImgQ, PrintImgQ / (KaisyaP.Width / KaisyaP.Height))
+                                If tmpImg(1) IsNot Nothing Then
                                 Select Case PhotoTurn(1, PrtPage)
                                     Case 0 : tmpImg(1).RotateFlip(RotateFlipType.RotateNoneFlipNone)
                                     Case 1 : tmpImg(1).RotateFlip(RotateFlipType.Rotate90FlipNone)
@@ -1120,6 +1139,7 @@ Partial Public Class FrmMain
                                 PdfDoc.add(PdfPhoto)
 
                                 If DrawPath(1, PrtPage) <> "" Then
+                                    KaisyaP.Dispose()
                                     FS = New System.IO.FileStream(DrawPath(1, PrtPage), IO.FileMode.Open, IO.FileAccess.Read)
                                     KaisyaP = Bitmap.FromStream(FS)
                                     FS.Close()
@@ -1136,6 +1156,7 @@ Partial Public Class FrmMain
                                     PdfDoc.add(PdfPhoto)
                                 End If
                                 KaisyaP.Dispose()
+                                End If
                             ElseIf D_Blank = True Then
                                 .setColorFill(Color.Gray)
                                 If D_Yohaku <> "" Then
@@ -1167,6 +1188,7 @@ Partial Public Class FrmMain
                             If D_DateP = True Then
                                 ' The date for photo 0 sits near the bottom-right of the
                                 ' landscape frame (x 298, y 561).
+                                Xx = 0 : If PT_Change(0, PrtPage) Then Xx = 189
                                 X3 = 298 + Xx : Y3 = 561
                                 .setColorFill(Color.Black)
                                 .setFontAndSize(BaseFt2, 12)
@@ -1184,6 +1206,7 @@ Partial Public Class FrmMain
 
                                 ' The date for photo 1 sits near the bottom-right of its
                                 ' portrait frame (x 258, y 100).
+                                Xx = 0 : If PT_Change(1, PrtPage) Then Xx = 189
                                 X3 = 258 + Xx : Y3 = 100
                                 .setColorFill(Color.Black)
                                 .setFontAndSize(BaseFt2, 12)
@@ -1218,9 +1241,11 @@ Partial Public Class FrmMain
                                 Xx = 0
                                 If PT_Change(PhotoNo, PrtPage) Then Xx = -354
                                 If MamePath(PhotoNo, PrtPage) <> "" And Mamezu(PhotoNo, PrtPage) = 1 Then
+                                    tmpImg(PhotoNo) = Nothing
                                     ManeP = New Bitmap(IoPath(MamePath(PhotoNo, PrtPage)))
                                     tmpImg(PhotoNo) = New Bitmap(ManeP, PrintImgQ / 2, PrintImgQ / 2 / (ManeP.Width / ManeP.Height))
                                     ManeP.Dispose()
+                                    If tmpImg(PhotoNo) IsNot Nothing Then
                                     Select Case MameTurn(PhotoNo, PrtPage)
                                         Case 0 : tmpImg(PhotoNo).RotateFlip(RotateFlipType.RotateNoneFlipNone)
                                         Case 1 : tmpImg(PhotoNo).RotateFlip(RotateFlipType.Rotate90FlipNone)
@@ -1238,6 +1263,7 @@ Partial Public Class FrmMain
                                     PdfPhoto.scaleAbsolute(PrtObjY, PrtObjX)
                                     PdfPhoto.setAbsolutePosition(478 - (PrtObjY / 2) + Xx, RowY + 47 - (PrtObjX / 2))
                                     PdfDoc.add(PdfPhoto)
+                                    End If
                                 End If
                                 ' This strokes the photo and reference frames queued above
                                 ' while the photo style is still active. The text style is set
@@ -1398,10 +1424,12 @@ Partial Public Class FrmMain
                             Xx = 0
                             If PT_Change(1, PrtPage) Then Xx = 189
                             If FilePath(1, PrtPage) <> "" Then
+                                tmpImg(1) = Nothing
                                 FS = New System.IO.FileStream(FilePath(1, PrtPage), IO.FileMode.Open, IO.FileAccess.Read)
                                 P9 = Bitmap.FromStream(FS)
                                 FS.Close()
                                 tmpImg(1) = New Bitmap(P9, PrintImgQ, PrintImgQ / (P9.Width / P9.Height))
+                                If tmpImg(1) IsNot Nothing Then
                                 Select Case PhotoTurn(1, PrtPage)
                                     Case 0 : tmpImg(1).RotateFlip(RotateFlipType.RotateNoneFlipNone)
                                     Case 1 : tmpImg(1).RotateFlip(RotateFlipType.Rotate90FlipNone)
@@ -1420,6 +1448,7 @@ Partial Public Class FrmMain
                                 PdfPhoto.setAbsolutePosition(205.5 - (PrtObjY / 2) + Xx, 203 - (PrtObjX / 2))
                                 PdfDoc.add(PdfPhoto)
                                 If DrawPath(1, PrtPage) <> "" Then
+                                    P9.Dispose()
                                     FS = New System.IO.FileStream(DrawPath(1, PrtPage), IO.FileMode.Open, IO.FileAccess.Read)
                                     P9 = Bitmap.FromStream(FS)
                                     FS.Close()
@@ -1436,6 +1465,7 @@ Partial Public Class FrmMain
                                     PdfDoc.add(PdfPhoto)
                                 End If
                                 P9.Dispose()
+                                End If
                             ElseIf D_Blank = True Then
                                 .setColorFill(Color.Gray)
                                 If D_Yohaku <> "" Then
@@ -1447,10 +1477,12 @@ Partial Public Class FrmMain
                             Xx = 0
                             If PT_Change(0, PrtPage) Then Xx = 189
                             If FilePath(0, PrtPage) <> "" Then
+                                tmpImg(0) = Nothing
                                 FS = New System.IO.FileStream(FilePath(0, PrtPage), IO.FileMode.Open, IO.FileAccess.Read)
                                 P8 = Bitmap.FromStream(FS)
                                 FS.Close()
                                 tmpImg(0) = New Bitmap(P8, PrintImgQ, PrintImgQ / (P8.Width / P8.Height))
+                                If tmpImg(0) IsNot Nothing Then
                                 Select Case PhotoTurn(0, PrtPage)
                                     Case 0 : tmpImg(0).RotateFlip(RotateFlipType.RotateNoneFlipNone)
                                     Case 1 : tmpImg(0).RotateFlip(RotateFlipType.Rotate90FlipNone)
@@ -1470,6 +1502,7 @@ Partial Public Class FrmMain
                                 PdfDoc.add(PdfPhoto)
 
                                 If DrawPath(0, PrtPage) <> "" Then
+                                    P8.Dispose()
                                     FS = New System.IO.FileStream(DrawPath(0, PrtPage), IO.FileMode.Open, IO.FileAccess.Read)
                                     P8 = Bitmap.FromStream(FS)
                                     FS.Close()
@@ -1486,6 +1519,7 @@ Partial Public Class FrmMain
                                     PdfDoc.add(PdfPhoto)
                                 End If
                                 P8.Dispose()
+                                End If
                             ElseIf D_Blank = True Then
                                 .setColorFill(Color.Gray)
                                 If D_Yohaku <> "" Then
@@ -1515,6 +1549,7 @@ Partial Public Class FrmMain
                             If D_PhotoLine <> 0 Then PdfLine.rectangle(39 + Xx, 78, 333, 250)
 
                             If D_DateP = True Then
+                                Xx = 0 : If PT_Change(0, PrtPage) Then Xx = 189
                                 X4 = 258 + Xx : Y4 = 463
                                 .setColorFill(Color.Black)
                                 .setFontAndSize(BaseFt2, 12)
@@ -1530,6 +1565,7 @@ Partial Public Class FrmMain
                                 .setTextMatrix(X4, Y4)
                                 .showText(PhotoDate(0, PrtPage))
 
+                                Xx = 0 : If PT_Change(1, PrtPage) Then Xx = 189
                                 X4 = 298 + Xx : Y4 = 92
                                 .setColorFill(Color.Black)
                                 .setFontAndSize(BaseFt2, 12)
@@ -1564,9 +1600,11 @@ Partial Public Class FrmMain
                                 Xx = 0
                                 If PT_Change(PhotoNo, PrtPage) Then Xx = -354
                                 If MamePath(PhotoNo, PrtPage) <> "" And Mamezu(PhotoNo, PrtPage) = 1 Then
+                                    tmpImg(PhotoNo) = Nothing
                                     Ma = New Bitmap(IoPath(MamePath(PhotoNo, PrtPage)))
                                     tmpImg(PhotoNo) = New Bitmap(Ma, PrintImgQ / 2, PrintImgQ / 2 / (Ma.Width / Ma.Height))
                                     Ma.Dispose()
+                                    If tmpImg(PhotoNo) IsNot Nothing Then
                                     Select Case MameTurn(PhotoNo, PrtPage)
                                         Case 0 : tmpImg(PhotoNo).RotateFlip(RotateFlipType.RotateNoneFlipNone)
                                         Case 1 : tmpImg(PhotoNo).RotateFlip(RotateFlipType.Rotate90FlipNone)
@@ -1584,6 +1622,7 @@ Partial Public Class FrmMain
                                     PdfPhoto.scaleAbsolute(PrtObjY, PrtObjX)
                                     PdfPhoto.setAbsolutePosition(478 - (PrtObjY / 2) + Xx, RowY + 47 - (PrtObjX / 2))
                                     PdfDoc.add(PdfPhoto)
+                                    End If
                                 End If
                                 ' This strokes the photo and reference frames queued above
                                 ' while the photo style is still active. The text style is set
