@@ -194,9 +194,11 @@ L3:     'Limitの設定
         TextLine(Btn1, P1) = TextLine(Btn2, P2)
         TextLine(Btn2, P2) = iTmp
 
-        sPass = MamePath(Btn1, P1)
-        MamePath(Btn1, P1) = MamePath(Btn2, P2)
-        MamePath(Btn2, P2) = sPass
+        If MameCutSave(Btn1, P1) = "" And MameCutSave(Btn2, P2) = "" Then
+            sPass = MamePath(Btn1, P1)
+            MamePath(Btn1, P1) = MamePath(Btn2, P2)
+            MamePath(Btn2, P2) = sPass
+        End If
 
         iTmp = MameTurn(Btn1, P1)
         MameTurn(Btn1, P1) = MameTurn(Btn2, P2)
@@ -281,8 +283,8 @@ L3:     'Limitの設定
 
         '豆図イメージの入れ替え
         If MameCutSave(Btn1, P1) <> "" And MameCutSave(Btn2, P2) <> "" Then
-            ' MamePath was already exchanged earlier in this routine, so these moves act on the
-            ' swapped paths.
+            ' MamePath was not exchanged earlier in this routine, so these moves act on the
+            ' original paths.
             File.Move(MamePath(Btn1, P1), EnvPath & "\CutImageM" & P2 & "-" & Btn2 + 1 & ".jpg")
             File.Move(MamePath(Btn2, P2), EnvPath & "\CutImageM" & P1 & "-" & Btn1 + 1 & ".jpg")
             File.Move(EnvPath & "\CutImageM" & P2 & "-" & Btn2 + 1 & ".jpg", MamePath(Btn2, P2))
