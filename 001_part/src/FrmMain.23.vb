@@ -635,7 +635,7 @@ Partial Public Class FrmMain
 
         ' Rotation codes are 0 for none, 1 for 90 degrees right, 2 for 180 and 3 for 90 degrees
         ' left. The code for 180 is 2, not 3.
-        Select Case MameTurn(0, Page)
+        Select Case MameTurn(If(RTxtBoxR1.Visible, 0, If(RTxtBoxR2.Visible, 1, 2)), Page)
             Case 0
                 MenuM0.Checked = True
             Case 1
@@ -707,7 +707,7 @@ Partial Public Class FrmMain
         MenuM90L.Checked = False
         MenuM180.Checked = False
 
-        Select Case MameTurn(0, Page)
+        Select Case MameTurn(If(RTxtBoxR1.Visible, 0, If(RTxtBoxR2.Visible, 1, 2)), Page)
             Case 0
                 MenuM0.Checked = True
             Case 1
@@ -739,7 +739,7 @@ Partial Public Class FrmMain
         MenuM90L.Checked = False
         MenuM180.Checked = False
 
-        Select Case MameTurn(0, Page)
+        Select Case MameTurn(If(RTxtBoxR1.Visible, 0, If(RTxtBoxR2.Visible, 1, 2)), Page)
             Case 0
                 MenuM0.Checked = True
             Case 1
@@ -771,7 +771,7 @@ Partial Public Class FrmMain
         MenuM90L.Checked = False
         MenuM180.Checked = False
 
-        Select Case MameTurn(0, Page)
+        Select Case MameTurn(If(RTxtBoxR1.Visible, 0, If(RTxtBoxR2.Visible, 1, 2)), Page)
             Case 0
                 MenuM0.Checked = True
             Case 1
@@ -802,7 +802,7 @@ Partial Public Class FrmMain
         MenuM90L.Checked = False
         MenuM180.Checked = False
 
-        Select Case MameTurn(0, Page)
+        Select Case MameTurn(If(RTxtBoxR1.Visible, 0, If(RTxtBoxR2.Visible, 1, 2)), Page)
             Case 0
                 MenuM0.Checked = True
             Case 1
