@@ -22,7 +22,7 @@ Partial Public Class FrmMain
         Select Case FolderHead
             Case "区分", "工種", "種別", "細別", "予備"
                 If MsgBox("このフォルダを削除するとこのフォルダ以下に登録されているサブフォルダ、写真情報なども消去されます。" & vbCr & vbCr & _
-                    "フォルダを削除してもよろしいですか？", MsgBoxStyle.Question + MsgBoxStyle.OkCancel + MsgBoxStyle.Critical, "フォルダ削除") = MsgBoxResult.Ok Then
+                    "フォルダを削除してもよろしいですか？", MsgBoxStyle.Question + MsgBoxStyle.OkCancel, "フォルダ削除") = MsgBoxResult.Ok Then
                     Dim MINC As Integer
                     Dim SMNCode As String
 
@@ -249,6 +249,7 @@ Partial Public Class FrmMain
                     ' The .dta has to be read at its old location before it is moved further down.
                     ' It is closed before any of the files named in it are moved.
                     FileOpen(FileNO2, StrTmp, OpenMode.Input)
+                    Try
                     ' Skips the fixed 8-line header. Each section then runs up to its own end
                     ' marker, so the line order below must match the .dta layout exactly.
                     For i3 = 1 To 8
@@ -306,7 +307,9 @@ Partial Public Class FrmMain
                     Loop Until SmnStr = "施工予備2ここまで"
                     szrk = LineInput(FileNO2)
 
-                    FileClose(FileNO2)
+                    Finally
+                        FileClose(FileNO2)
+                    End Try
 
                     ' An empty name means no attached file. A named file must still exist at the
                     ' source, and the destination photodata folder must already exist, or the move
