@@ -224,6 +224,7 @@ Partial Public Class FrmMain
 
         Dim NDg As New FrmPhotoEdit
         NDg.ShowDialog()                        ' 写真編集
+        NDg.Dispose()
 
 
     End Sub
@@ -303,7 +304,7 @@ Partial Public Class FrmMain
 
             For i = 0 To lstKousyu.Items.Count - 1
                 '同じ工事項目があれば選択して終了
-                If lstKousyu.Items(i).SubItems(1).Text = KanriTMP(1) Then
+                If lstKousyu.Items(i).SubItems(1).Text = WideAlphaNumToNarrow(KanriTMP(1)) Then
                     lstKousyu.Items(i).Selected = True
                     lstKousyu.Focus()
                     ' The buffer is cleared on every exit path, so that the emptiness check above
@@ -444,16 +445,20 @@ Partial Public Class FrmMain
     Private Sub btnADDDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnADDDel.Click, btnADDDel1.Click
         If MainTab3.Text = "工事管理項目" Then
             If lstAdr.SelectedItems.Count <> 0 Then
+                lstAdr1.Items.RemoveAt(lstAdr.SelectedItems(0).Index)
                 lstAdr.SelectedItems(0).Remove()
             End If
             If lstAdr.Items.Count = 0 Then
                 btnADDDel.Enabled = False
+                btnADDDel1.Enabled = False
             End If
         Else
             If lstAdr1.SelectedItems.Count <> 0 Then
+                lstAdr.Items.RemoveAt(lstAdr1.SelectedItems(0).Index)
                 lstAdr1.SelectedItems(0).Remove()
             End If
             If lstAdr1.Items.Count = 0 Then
+                btnADDDel.Enabled = False
                 btnADDDel1.Enabled = False
             End If
         End If
