@@ -93,12 +93,12 @@ Partial Public Class FrmMain
             PrintLine(infnum, "    <業務実績システムバージョン番号>" & cmbVerNo1.Text & "</業務実績システムバージョン番号>")
             PrintLine(infnum, "    <業務実績システム登録番号>" & txtKouGNo.Text & "</業務実績システム登録番号>")
             PrintLine(infnum, "    <設計書コード>" & txtSCode.Text & "</設計書コード>")
-            PrintLine(infnum, "    <業務名称>" & txtGName.Text & "</業務名称>")
+            PrintLine(infnum, "    <業務名称>" & System.Security.SecurityElement.Escape(txtGName.Text) & "</業務名称>")
 
             For d1 = 0 To lstAdr1.Items.Count - 1
                 PrintLine(infnum, "    <住所情報>")
                 PrintLine(infnum, "        <住所コード>" & lstAdr1.Items(d1).SubItems(0).Text & "</住所コード>")
-                PrintLine(infnum, "        <住所>" & lstAdr1.Items(d1).SubItems(1).Text & "</住所>")
+                PrintLine(infnum, "        <住所>" & System.Security.SecurityElement.Escape(lstAdr1.Items(d1).SubItems(1).Text) & "</住所>")
                 PrintLine(infnum, "    </住所情報>")
             Next
 
@@ -115,7 +115,7 @@ Partial Public Class FrmMain
             For d2 = 0 To cmbSuiNo1.Items.Count - 1
                 PrintLine(infnum, "    <水系-路線情報>")
                 PrintLine(infnum, "        <対象水系路線コード>" & KanriRosenC(d2) & "</対象水系路線コード>")
-                PrintLine(infnum, "        <対象水系路線名>" & KanriRosen(d2) & "</対象水系路線名>")
+                PrintLine(infnum, "        <対象水系路線名>" & System.Security.SecurityElement.Escape(KanriRosen(d2)) & "</対象水系路線名>")
                 PrintLine(infnum, "        <現道-旧道区分>" & KanriKendo(d2) & "</現道-旧道区分>")
 
                 ' Empty slots are skipped, so unused columns produce no element.
@@ -165,14 +165,14 @@ Partial Public Class FrmMain
             PrintLine(infnum, "    </境界座標情報>")
             PrintLine(infnum, "</場所情報>")
             PrintLine(infnum, "<施設情報>")
-            PrintLine(infnum, "    <施設名称>" & txtShisetsu1.Text & "</施設名称>")
+            PrintLine(infnum, "    <施設名称>" & System.Security.SecurityElement.Escape(txtShisetsu1.Text) & "</施設名称>")
             PrintLine(infnum, "</施設情報>")
             PrintLine(infnum, "<発注者情報>")
             PrintLine(infnum, "    <発注者機関コード>" & txtHKiC.Text & "</発注者機関コード>")
-            PrintLine(infnum, "    <発注者機関事務所名>" & txtHKiN.Text & "</発注者機関事務所名>")
+            PrintLine(infnum, "    <発注者機関事務所名>" & System.Security.SecurityElement.Escape(txtHKiN.Text) & "</発注者機関事務所名>")
             PrintLine(infnum, "</発注者情報>")
             PrintLine(infnum, "<受注者情報>")
-            PrintLine(infnum, "    <受注者名>" & txtJuN.Text & "</受注者名>")
+            PrintLine(infnum, "    <受注者名>" & System.Security.SecurityElement.Escape(txtJuN.Text) & "</受注者名>")
             PrintLine(infnum, "    <受注者コード>" & txtJuC.Text & "</受注者コード>")
             PrintLine(infnum, "</受注者情報>")
             PrintLine(infnum, "<業務情報>")
@@ -186,21 +186,21 @@ Partial Public Class FrmMain
 
 
             For d8 = 0 To lstGKey.Items.Count - 1
-                PrintLine(infnum, "    <業務キーワード>" & lstGKey.Items(d8).SubItems(0).Text & "</業務キーワード>")
+                PrintLine(infnum, "    <業務キーワード>" & System.Security.SecurityElement.Escape(lstGKey.Items(d8).SubItems(0).Text) & "</業務キーワード>")
             Next
 
-            PrintLine(infnum, "    <業務概要>" & txtGaiyo.Text & "</業務概要>")
+            PrintLine(infnum, "    <業務概要>" & System.Security.SecurityElement.Escape(txtGaiyo.Text) & "</業務概要>")
             PrintLine(infnum, "</業務情報>")
 
             ' Splits the text on line feeds (code 10) into one 予備 element per line. Empty lines
-            ' give no element. Any carriage return (13) is not a split point and stays in the line
-            ' text.
+            ' give no element. Any carriage return (13) is dropped.
             Head = ""
             For d9 = 1 To txtYobi1.Text.Length
                 Select Case Asc(Microsoft.VisualBasic.Left(Mid(txtYobi1.Text, d9), 1))
+                    Case 13
                     Case 10
                         If Head <> "" Then
-                            PrintLine(infnum, "<予備>" & Head & "</予備>")
+                            PrintLine(infnum, "<予備>" & System.Security.SecurityElement.Escape(Head) & "</予備>")
                             Head = ""
                         End If
                     Case Else
@@ -210,7 +210,7 @@ Partial Public Class FrmMain
 
             ' Writes the last line when the text does not end with a line feed.
             If Head <> "" Then
-                PrintLine(infnum, "<予備>" & Head & "</予備>")
+                PrintLine(infnum, "<予備>" & System.Security.SecurityElement.Escape(Head) & "</予備>")
                 Head = ""
             End If
 
@@ -228,6 +228,7 @@ Partial Public Class FrmMain
                                       "ソフトウェアを再インストールしてください。", MsgBoxStyle.Critical, "電子納品データ出力エラー")
             ' Deletes the whole output folder and everything in it, for any exception in the Try,
             ' not only a missing DTD.
+            FileClose(infnum)
             Directory.Delete(OutDir, True)
         End Try
 
