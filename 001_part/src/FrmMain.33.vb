@@ -200,7 +200,7 @@ Partial Public Class FrmMain
             Next
 
         Catch ex As Exception
-
+            MsgBox("写真フォルダの読み込み中にエラーが発生したため、PHOTO.XMLに出力されていない写真があります。" & vbCr & vbCr & ex.Message, MsgBoxStyle.Critical, "電子納品データ出力エラー")
         End Try
 
 
