@@ -40,6 +40,7 @@ Partial Public Class FrmMain
             ' the reserves, then 9, 27, 28, 31, 32, 29, 30, 15 to 26, so reads must keep exactly
             ' this sequence.
             FileOpen(i, PhotoDtaFile, OpenMode.Input)
+            Try
 
             TmpD(1) = LineInput(i)
             TmpD(2) = LineInput(i)
@@ -83,7 +84,7 @@ Partial Public Class FrmMain
             TmpD(28) = LineInput(i)
 
             ' Multi-line fields are joined without line breaks and the marker line is dropped. If
-            ' a marker is missing, LineInput reads past the end and throws, leaving file i open.
+            ' a marker is missing, LineInput reads past the end and throws, and file i is closed.
             Do
                 tmp = LineInput(i)
                 If tmp = "施工管理ここまで" Then Exit Do
@@ -128,7 +129,13 @@ Partial Public Class FrmMain
                 TmpD(26) = TmpD(26) & tmp
             Loop Until tmp = "施工予備3ここまで"
 
-            FileClose(i)
+            Finally
+                FileClose(i)
+            End Try
+
+            For k As Short = 1 To 32
+                If k <> 15 And k <> 19 And k <> 23 Then TmpD(k) = System.Security.SecurityElement.Escape(TmpD(k))
+            Next
 
             PrintLine(Filenum, "<写真情報>")
             PrintLine(Filenum, "    <写真ファイル情報>")
@@ -152,7 +159,7 @@ Partial Public Class FrmMain
             PrintLine(Filenum, "    </撮影工種区分>")
             If TmpD(15) <> "" Then
                 PrintLine(Filenum, "    <付加情報>")
-                PrintLine(Filenum, "        <参考図ファイル名>" & TmpD(15) & "</参考図ファイル名>")
+                PrintLine(Filenum, "        <参考図ファイル名>" & System.Security.SecurityElement.Escape(TmpD(15)) & "</参考図ファイル名>")
                 If TmpD(16) <> "" Then PrintLine(Filenum, "        <参考図ファイル日本語名>" & TmpD(16) & "</参考図ファイル日本語名>")
                 PrintLine(Filenum, "        <参考図タイトル>" & TmpD(17) & "</参考図タイトル>")
                 If TmpD(18) <> "" Then PrintLine(Filenum, "        <付加情報予備>" & TmpD(18) & "</付加情報予備>")
@@ -160,7 +167,7 @@ Partial Public Class FrmMain
             End If
             If TmpD(19) <> "" Then
                 PrintLine(Filenum, "    <付加情報>")
-                PrintLine(Filenum, "        <参考図ファイル名>" & TmpD(19) & "</参考図ファイル名>")
+                PrintLine(Filenum, "        <参考図ファイル名>" & System.Security.SecurityElement.Escape(TmpD(19)) & "</参考図ファイル名>")
                 If TmpD(20) <> "" Then PrintLine(Filenum, "        <参考図ファイル日本語名>" & TmpD(20) & "</参考図ファイル日本語名>")
                 PrintLine(Filenum, "        <参考図タイトル>" & TmpD(21) & "</参考図タイトル>")
                 If TmpD(22) <> "" Then PrintLine(Filenum, "        <付加情報予備>" & TmpD(22) & "</付加情報予備>")
@@ -168,7 +175,7 @@ Partial Public Class FrmMain
             End If
             If TmpD(23) <> "" Then
                 PrintLine(Filenum, "    <付加情報>")
-                PrintLine(Filenum, "        <参考図ファイル名>" & TmpD(23) & "</参考図ファイル名>")
+                PrintLine(Filenum, "        <参考図ファイル名>" & System.Security.SecurityElement.Escape(TmpD(23)) & "</参考図ファイル名>")
                 If TmpD(24) <> "" Then PrintLine(Filenum, "        <参考図ファイル日本語名>" & TmpD(24) & "</参考図ファイル日本語名>")
                 PrintLine(Filenum, "        <参考図タイトル>" & TmpD(25) & "</参考図タイトル>")
                 If TmpD(26) <> "" Then PrintLine(Filenum, "        <付加情報予備>" & TmpD(26) & "</付加情報予備>")
@@ -341,6 +348,7 @@ Partial Public Class FrmMain
                 Next
             Next
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "印刷用データの取り込み")
         End Try
 
         ' The walk left both counters at their reset values, which is taken to mean nothing was
