@@ -562,8 +562,9 @@ Partial Public Class FrmMain
         TxtImage.Visible = False
 
 
-        ' Any error while reading ends the listing early and is ignored. Items gathered so far
-        ' stay, and the status text, GroupBox1 and Cxl are reset below.
+        ' An unreadable image gets a blank thumbnail and the listing goes on; any other error
+        ' ends the listing early and is ignored. Items gathered so far stay, and the status
+        ' text, GroupBox1 and Cxl are reset below.
         Try
 
             Dim fi As IO.FileInfo
@@ -600,14 +601,19 @@ Partial Public Class FrmMain
                     If RdoImageN.Checked = False Then
                         ' The thumbnail is drawn while the stream is still open, since an Image
                         ' read from a stream needs that stream until it has been used.
-                        Using fs As FileStream =
-                        System.IO.File.OpenRead(TxtFilePath.Text + "\" + fi.Name)
-                            Dim img As Image = Image.FromStream(
-                            fs, False, False)
-                            Dim thumb As Image = createThumbnail(
-                            img, intPicW, intPicH)
-                            ImgView.Images.Add(thumb)
-                        End Using
+                        Try
+                            Using fs As FileStream =
+                            System.IO.File.OpenRead(TxtFilePath.Text + "\" + fi.Name)
+                                Using img As Image = Image.FromStream(
+                                fs, False, False)
+                                    Dim thumb As Image = createThumbnail(
+                                    img, intPicW, intPicH)
+                                    ImgView.Images.Add(thumb)
+                                End Using
+                            End Using
+                        Catch ex As System.Exception
+                            ImgView.Images.Add(New Bitmap(intPicW, intPicH))
+                        End Try
                         ' Example: 3 of 12 files gives Int(25) = 25%. lngMax is not zero here,
                         ' because this line runs only after a matching file was counted.
                         lblStatus.Text =
