@@ -23,11 +23,16 @@ Partial Public Class FrmMain
         Dim MSGbutton, String1, String2, String3, String4 As String
         Dim Btn As Short
 
+        RTxtWord.Rtf = TextData(2, Page)
+        String1 = RTxtWord.Text
+        RTxtWord.Rtf = PhotoTitle(2, Page)
+        String2 = RTxtWord.Text
+
         ' Page 300 is only offered deletion of image 3, because the move prompt below targets the
         ' following page.
-        If NowLayout = 0 And PageLayout(Page) <> 0 And FilePath(2, Page) <> "" And Page = 300 Then
+        If NowLayout = 0 And PageLayout(Page) <> 0 And (FilePath(2, Page) <> "" Or String1 <> "" Or String2 <> "") And Page = 300 Then
             MSGbutton = MsgBox("イメージ３に読み込み済みの写真データもしくはテキストデータがあります。" & vbCr & vbCr & _
-                "イメージ３の消去してもよろしいですか？", MsgBoxStyle.Question + MsgBoxStyle.OkCancel + MsgBoxStyle.Critical, "レイアウト変更確認")
+                "イメージ３の消去してもよろしいですか？", MsgBoxStyle.Question + MsgBoxStyle.OkCancel, "レイアウト変更確認")
 
             If MSGbutton = vbCancel Then
                 ' The layout dialog has already written the new value, so cancelling has to
@@ -61,7 +66,7 @@ Partial Public Class FrmMain
             ' Yes, No and Cancel are tested below.
             MSGbutton = MsgBox("イメージ３に読み込み済みの写真データもしくはテキストデータがあります。" & vbCr & vbCr & _
             "イメージ３の情報を次ページのイメージ１へ挿入しますか？" & vbCr & _
-            "（いいえを選択した場合、イメージ３の情報は消去されます）", MsgBoxStyle.Question + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.OkCancel + MsgBoxStyle.Critical, "レイアウト変更確認")
+            "（いいえを選択した場合、イメージ３の情報は消去されます）", MsgBoxStyle.Question + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.OkCancel, "レイアウト変更確認")
 
             If MSGbutton = vbCancel Then
                 PageLayout(Page) = NowLayout
@@ -75,6 +80,10 @@ Partial Public Class FrmMain
                 String4 = RTxtWord.Text
 
                 String1 = FilePath(2, 300) & String3 & String4
+                RTxtWord.Rtf = TextData(1, 300)
+                String3 = RTxtWord.Text
+                RTxtWord.Rtf = PhotoTitle(1, 300)
+                String4 = RTxtWord.Text
                 String2 = FilePath(1, 300) & String3 & String4
 
                 ' This reads as String1 <> "" Or (PageLayout(300) <> 0 And String2 <> ""). The
@@ -292,9 +301,9 @@ Partial Public Class FrmMain
 
         RTxtPhotoTitleR1.Top = 3
         TTxtBox(0).Top = 3
-        RTxtPhotoTitle1.Top = TxtBox(0).Top - 3 - RTxtPhotoTitle1.Height
 
         TxtBox(0).Top = 30
+        RTxtPhotoTitle1.Top = TxtBox(0).Top - 3 - RTxtPhotoTitle1.Height
         RTxtBoxR1.Top = 30
 
         ' With PT_Change False the photo sits at 90 and the text column at 361. True swaps the two
@@ -331,9 +340,9 @@ Partial Public Class FrmMain
 
         RTxtPhotoTitleR2.Top = 203
         TTxtBox(1).Top = 203
-        RTxtPhotoTitle2.Top = TxtBox(1).Top - 3 - RTxtPhotoTitle2.Height
 
         TxtBox(1).Top = 230
+        RTxtPhotoTitle2.Top = TxtBox(1).Top - 3 - RTxtPhotoTitle2.Height
         RTxtBoxR2.Top = 230
 
         If PT_Change(1, Page) = False Then
@@ -414,9 +423,9 @@ Partial Public Class FrmMain
         RTxtPhotoTitleR1.Top = 35
         TTxtBox(0).Top = 35
 
-        RTxtPhotoTitle1.Top = TxtBox(0).Top - 3 - RTxtPhotoTitle1.Height
 
         TxtBox(0).Top = 62
+        RTxtPhotoTitle1.Top = TxtBox(0).Top - 3 - RTxtPhotoTitle1.Height
         RTxtBoxR1.Top = 62
 
 
@@ -452,9 +461,9 @@ Partial Public Class FrmMain
         RTxtPhotoTitleR2.Top = 327
         TTxtBox(1).Top = 327
 
-        RTxtPhotoTitle2.Top = TxtBox(1).Top - 3 - RTxtPhotoTitle2.Height
 
         TxtBox(1).Top = 354
+        RTxtPhotoTitle2.Top = TxtBox(1).Top - 3 - RTxtPhotoTitle2.Height
         RTxtBoxR2.Top = 354
 
         If PT_Change(1, Page) = False Then
@@ -515,9 +524,9 @@ Partial Public Class FrmMain
         RTxtPhotoTitleR1.Top = 42
         TTxtBox(0).Top = 42
 
-        RTxtPhotoTitle1.Top = TxtBox(0).Top - 3 - RTxtPhotoTitle1.Height
 
         TxtBox(0).Top = 69
+        RTxtPhotoTitle1.Top = TxtBox(0).Top - 3 - RTxtPhotoTitle1.Height
         RTxtBoxR1.Top = 69
 
         If PT_Change(0, Page) = False Then
@@ -551,8 +560,8 @@ Partial Public Class FrmMain
 
         RTxtPhotoTitleR2.Top = 327
         TTxtBox(1).Top = 327
-        RTxtPhotoTitle2.Top = TxtBox(1).Top - 3 - RTxtPhotoTitle2.Height
         TxtBox(1).Top = 354
+        RTxtPhotoTitle2.Top = TxtBox(1).Top - 3 - RTxtPhotoTitle2.Height
         RTxtBoxR2.Top = 354
 
         If PT_Change(1, Page) = False Then
@@ -611,8 +620,8 @@ Partial Public Class FrmMain
 
         RTxtPhotoTitleR1.Top = 35
         TTxtBox(0).Top = 35
-        RTxtPhotoTitle1.Top = TxtBox(0).Top - 3 - RTxtPhotoTitle1.Height
         TxtBox(0).Top = 62
+        RTxtPhotoTitle1.Top = TxtBox(0).Top - 3 - RTxtPhotoTitle1.Height
         RTxtBoxR1.Top = 62
 
 
@@ -647,8 +656,8 @@ Partial Public Class FrmMain
 
         RTxtPhotoTitleR2.Top = 345
         TTxtBox(1).Top = 345
-        RTxtPhotoTitle2.Top = TxtBox(1).Top - 3 - RTxtPhotoTitle2.Height
         TxtBox(1).Top = 372
+        RTxtPhotoTitle2.Top = TxtBox(1).Top - 3 - RTxtPhotoTitle2.Height
         RTxtBoxR2.Top = 372
 
         If PT_Change(1, Page) = False Then
