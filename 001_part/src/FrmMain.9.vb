@@ -27,8 +27,10 @@ Partial Public Class FrmMain
 	Private Sub PctMame2_DragEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles PctMame2.DragEnter
 		If e.Data.GetDataPresent(DataFormats.FileDrop) Then
 			e.Effect = DragDropEffects.Copy
-		Else
+		ElseIf Dragpath <> "" Then
 			e.Effect = DragDropEffects.Copy
+		Else
+			e.Effect = DragDropEffects.None
 		End If
 	End Sub
 
@@ -46,8 +48,10 @@ Partial Public Class FrmMain
 	Private Sub PctMame3_DragEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles PctMame3.DragEnter
 		If e.Data.GetDataPresent(DataFormats.FileDrop) Then
 			e.Effect = DragDropEffects.Copy
-		Else
+		ElseIf Dragpath <> "" Then
 			e.Effect = DragDropEffects.Copy
+		Else
+			e.Effect = DragDropEffects.None
 		End If
 	End Sub
 
@@ -159,9 +163,9 @@ Partial Public Class FrmMain
         PhotoDataClear(2, Page)
 
 		'ページの最大値を１プラス
-        If (FilePath(0, MaxPage + 1) <> "" Or TextData(0, MaxPage + 1) <> "" Or PhotoTitle(0, MaxPage + 1) <> "") Then
+        If (FilePath(0, MaxPage + 1) <> "" Or DrawPath(0, MaxPage + 1) <> "" Or MamePath(0, MaxPage + 1) <> "" Or TextData(0, MaxPage + 1) <> "" Or PhotoTitle(0, MaxPage + 1) <> "") Then
             ' The album grows by one page only when slot 0 of the page after MaxPage received a
-            ' file, blackboard text or title. Shifting empty slots leaves MaxPage unchanged.
+            ' file, drawing, blackboard text or title. Shifting empty slots leaves MaxPage unchanged.
             MaxPage = MaxPage + 1
         End If
 
@@ -667,7 +671,12 @@ Partial Public Class FrmMain
 
         ' CShort rounds to the nearest even whole number, so "2.5" gives a start page of 2 and
         ' "3.5" gives 4.
-        D_CountStart = CShort(txtStartPage.Text)
+        Try
+            D_CountStart = CShort(txtStartPage.Text)
+        Catch ex As Exception
+            MsgBox("開始ページ番号が正しくありません。", MsgBoxStyle.Information, "印刷データ確認")
+            Exit Sub
+        End Try
 
         Dim FPrint As New FrmPrint
         FPrint.ShowDialog()
