@@ -259,6 +259,14 @@ Partial Public Class FrmMain
 
     Private Sub Indexpreview()
         Dim i As Short, pkIndex As PaperKind, szIndex As PaperSize, tStrip As ToolStrip, FL As String
+        Dim startNo As Short
+
+        Try
+            startNo = CShort(txtStartPage.Text)
+        Catch ex As Exception
+            MsgBox("開始ページ番号が正しくありません。", MsgBoxStyle.Information, "プレビューデータ確認")
+            Exit Sub
+        End Try
 
         TabMain.Focus()
 
@@ -299,8 +307,7 @@ Partial Public Class FrmMain
         Else
             D_PagePrint = True
         End If
-        ' CShort raises an exception if the start page box is empty, non-numeric or outside -32768
-        ' to 32767.
+        ' The text was already checked at the start, before the captions were padded.
         D_CountStart = CShort(txtStartPage.Text)
 
         'A4を指定
@@ -332,6 +339,14 @@ Partial Public Class FrmMain
     Private Sub Printpreview()
         Dim pkMain As PaperKind, szMain As PaperSize, i As Short, FL As String
         Dim tStrip As ToolStrip
+        Dim startNo As Short
+
+        Try
+            startNo = CShort(txtStartPage.Text)
+        Catch ex As Exception
+            MsgBox("開始ページ番号が正しくありません。", MsgBoxStyle.Information, "プレビューデータ確認")
+            Exit Sub
+        End Try
 
         TabMain.Focus()
 
@@ -370,8 +385,8 @@ Partial Public Class FrmMain
         Else
             D_PagePrint = True
         End If
-        ' Same conversion; invalid text ends the preview with an exception after the captions have
-        ' already been padded.
+        ' Same conversion; the text was already checked at the start, before the captions were
+        ' padded.
         D_CountStart = CShort(txtStartPage.Text)
 
         'A4/A3を指定
