@@ -96,7 +96,7 @@ Public Class FrmPhotoADD
                         ' In overwrite mode, moving onto the next page resets its layout, and
                         ' MaxPage grows when writing goes past the last page.
                         PageLayout(Page) = 0
-                        If Page > MaxPage Then MaxPage = Page
+                        If Page > MaxPage AndAlso idx <> FrmMain.DragList.Items.Count - 1 Then MaxPage = Page
 
                         ' MaxPage can only reach 301 through the Page > MaxPage step above. It is
                         ' set back to 300 and the remaining photos are skipped.
@@ -149,7 +149,7 @@ Public Class FrmPhotoADD
                         Btn_No = 0
                         Page += 1
                         PageLayout(Page) = 0
-                        If Page > MaxPage Then MaxPage = Page
+                        If Page > MaxPage AndAlso idx <> 0 Then MaxPage = Page
 
                         If MaxPage = 301 Then
                             MsgBox("ページ数が上限の" & 300 & "ページを超えてしまうため、最後までデータを取り込むことができませんでした。", vbCritical, "写真データ一括取り込み")
@@ -200,12 +200,13 @@ Public Class FrmPhotoADD
                 Dim dateTaken As DateTime
                 strTemp = ASCII.GetString(myProperty.Value)
                 strTemp = strTemp.Trim(vbNullChar)
-                ' A date that does not match this pattern throws, and the exception is not caught
-                ' here. A photo without the tag keeps an empty PhotoDate.
-                dateTaken = DateTime.ParseExact(strTemp, _
+                ' A date that does not match this pattern is skipped. A photo without a readable
+                ' date keeps an empty PhotoDate.
+                If DateTime.TryParseExact(strTemp, _
                             "yyyy:MM:dd HH:mm:ss", _
-                            Nothing)
-                PhotoDate(Btn_No, Page) = dateTaken.ToString("yyyy/MM/dd")
+                            Nothing, Globalization.DateTimeStyles.None, dateTaken) Then
+                    PhotoDate(Btn_No, Page) = dateTaken.ToString("yyyy/MM/dd")
+                End If
             End If
         Next
         ' Disposing the Bitmap frees the file it holds open before FileLen reads it.
@@ -511,7 +512,7 @@ Public Class FrmPhotoADD
             Next
 
             For i As Short = 0 To Me.cmbSize.Items.Count - 1
-                If Me.cmbSize.Items(i) = Int(FcS.SizeInPoints) Then Me.cmbSize.SelectedIndex = i
+                If Me.cmbSize.Items(i) = FcS.SizeInPoints Then Me.cmbSize.SelectedIndex = i
             Next
 
             Select Case FcS.Style
