@@ -136,15 +136,16 @@ Public Class FrmPhotoEdit
 
         For Each p In bmp2.PropertyItems
             ' Tag 0x9003 is the Exif DateTimeOriginal and type 2 is ASCII; the trailing null is
-            ' trimmed before parsing. A value starting with "0000" leaves the picker unchanged. A
-            ' value in any other form than "yyyy:MM:dd HH:mm:ss" makes ParseExact throw. If
-            ' several items match, the last one wins.
+            ' trimmed before parsing. A value starting with "0000" leaves the picker unchanged, as
+            ' does a value in any other form than "yyyy:MM:dd HH:mm:ss". If several items match,
+            ' the last one wins.
             If p.Id = &H9003 And p.Type = 2 Then
                 strDate = System.Text.Encoding.ASCII.GetString(p.Value)
                 strDate = strDate.Trim(vbNullChar)
                 If (Microsoft.VisualBasic.Strings.Left(strDate.ToString, 4) = "0000") = False Then
-                    shortDate = Date.ParseExact(strDate, "yyyy:MM:dd HH:mm:ss", Nothing)
-                    dtpDate.Value = shortDate
+                    If Date.TryParseExact(strDate, "yyyy:MM:dd HH:mm:ss", Nothing, Globalization.DateTimeStyles.None, shortDate) Then
+                        dtpDate.Value = shortDate
+                    End If
                 End If
             End If
         Next
@@ -180,6 +181,7 @@ Public Class FrmPhotoEdit
             intNo = FreeFile()
             'dtaファイルオープン
             FileOpen(intNo, dtaPath, OpenMode.Input)
+            Try
             'シリアル
             strDelete = LineInput(intNo)
             'ファイル名
@@ -276,7 +278,9 @@ Public Class FrmPhotoEdit
             txtSankoYobi3.Text = Temp
             Temp = ""
             'ファイルクローズ
-            FileClose(intNo)
+            Finally
+                FileClose(intNo)
+            End Try
             ' Slots are kept packed: a slot's open button is enabled only once the slot before it
             ' holds a drawing.
             If txtSanko1.Text <> "" Then
@@ -560,9 +564,10 @@ Public Class FrmPhotoEdit
                 strDate = System.Text.Encoding.ASCII.GetString(p.Value)
                 strDate = strDate.Trim(vbNullChar)
                 If (Microsoft.VisualBasic.Strings.Left(strDate.ToString, 4) = "0000") = False Then
-                    Flg_emptyDate = 1
-                    shortDate = Date.ParseExact(strDate, "yyyy:MM:dd HH:mm:ss", Nothing)
-                    dtpDate.Value = shortDate
+                    If Date.TryParseExact(strDate, "yyyy:MM:dd HH:mm:ss", Nothing, Globalization.DateTimeStyles.None, shortDate) Then
+                        Flg_emptyDate = 1
+                        dtpDate.Value = shortDate
+                    End If
                 End If
             End If
         Next
@@ -584,10 +589,9 @@ Public Class FrmPhotoEdit
 
         '既にセットされていたら
         If SankoPath(intSanko) <> "" Then
-            ' Overwriting deletes the old copy at once and reuses its number, read from characters
-            ' 2–8 of its file name (D0000003.JPG gives 3).
+            ' Overwriting deletes the old copy once a new file is chosen and reuses its number, read
+            ' from characters 2–8 of its file name (D0000003.JPG gives 3).
             If MsgBox("参考図がすでに登録されています。上書きしてもよろしいですか？", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkCancel, "参考図データ消去") = vbOK Then
-                IO.File.Delete(SankoPath(intSanko))
                 NewPictureNo = Int32.Parse(Microsoft.VisualBasic.Mid(Microsoft.VisualBasic.Left(IO.Path.GetFileName(SankoPath(intSanko)), 8), 2))
             Else
                 Exit Sub
@@ -602,6 +606,10 @@ Public Class FrmPhotoEdit
             result = .ShowDialog()
             If result = System.Windows.Forms.DialogResult.Cancel Then
                 Exit Sub
+            End If
+
+            If NewPictureNo <> 0 Then
+                IO.File.Delete(SankoPath(intSanko))
             End If
 
             SankoPath(intSanko) = .FileName
@@ -636,12 +644,17 @@ Public Class FrmPhotoEdit
             If strEx = ".JPG" Or strEx = ".TIF" Then
                 '画像の読込み
                 Dim fs As New IO.FileStream(SankoPath(intSanko), IO.FileMode.Open, IO.FileAccess.Read)
+                If bmp IsNot Nothing Then bmp.Dispose()
                 bmp = Image.FromStream(fs)
                 fs.Close()
+                Dim oldImage As Image = ImgPhoto.Image
                 ImgPhoto.Image = New Bitmap(bmp)
+                If oldImage IsNot Nothing Then oldImage.Dispose()
                 lblSanko.Visible = False
             Else
+                Dim oldImage As Image = ImgPhoto.Image
                 ImgPhoto.Image = Nothing
+                If oldImage IsNot Nothing Then oldImage.Dispose()
                 lblSanko.Text = "JPEG、TIFF以外のデータはプレビューできません。"
                 lblSanko.Visible = True
             End If
@@ -694,7 +707,9 @@ Public Class FrmPhotoEdit
 
         ' The preview is cleared first, so a tab with nothing to show never keeps the previous
         ' image.
+        Dim oldImage As Image = ImgPhoto.Image
         ImgPhoto.Image = Nothing
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         Select Case TabControl1.SelectedIndex
             Case 0
                 lblSanko.Visible = False
@@ -730,6 +745,7 @@ Public Class FrmPhotoEdit
             ' exactly those extensions.
             If IO.Path.GetExtension(strOpenPath) = ".JPG" Or IO.Path.GetExtension(strOpenPath) = ".TIF" Then
                 Dim fs As New IO.FileStream(strOpenPath, IO.FileMode.Open, IO.FileAccess.Read)
+                If bmp IsNot Nothing Then bmp.Dispose()
                 bmp = Image.FromStream(fs)
                 fs.Close()
                 ImgPhoto.Image = New Bitmap(bmp)
@@ -792,9 +808,12 @@ Public Class FrmPhotoEdit
                         SankoBox3.Enabled = False
                         If IO.Path.GetExtension(SankoPath(0)) = ".JPG" Or IO.Path.GetExtension(SankoPath(0)) = ".TIF" Then
                             fs = New IO.FileStream(SankoPath(0), IO.FileMode.Open, IO.FileAccess.Read)
+                            If bmp IsNot Nothing Then bmp.Dispose()
                             bmp = Image.FromStream(fs)
                             fs.Close()
+                            Dim oldImage As Image = ImgPhoto.Image
                             ImgPhoto.Image = New Bitmap(bmp)
+                            If oldImage IsNot Nothing Then oldImage.Dispose()
                         Else
                             lblSanko.Text = "JPEG、TIFF以外のデータはプレビューできません。"
                             lblSanko.Visible = True
@@ -819,9 +838,12 @@ Public Class FrmPhotoEdit
                         btnSanko3.Enabled = False
                         If IO.Path.GetExtension(SankoPath(0)) = ".JPG" Or IO.Path.GetExtension(SankoPath(0)) = ".TIF" Then
                             fs = New IO.FileStream(SankoPath(0), IO.FileMode.Open, IO.FileAccess.Read)
+                            If bmp IsNot Nothing Then bmp.Dispose()
                             bmp = Image.FromStream(fs)
                             fs.Close()
+                            Dim oldImage As Image = ImgPhoto.Image
                             ImgPhoto.Image = New Bitmap(bmp)
+                            If oldImage IsNot Nothing Then oldImage.Dispose()
                         Else
                             lblSanko.Text = "JPEG、TIFF以外のデータはプレビューできません。"
                             lblSanko.Visible = True
@@ -830,7 +852,9 @@ Public Class FrmPhotoEdit
                         SankoPath(0) = ""
                         lblSanko.Text = "参考図1は登録されていません。"
                         lblSanko.Visible = True
+                        Dim oldImage As Image = ImgPhoto.Image
                         ImgPhoto.Image = Nothing
+                        If oldImage IsNot Nothing Then oldImage.Dispose()
                         txtSanko1.Text = ""
                         txtSankoJ1.Text = ""
                         txtSankoTitle1.Text = ""
@@ -860,9 +884,12 @@ Public Class FrmPhotoEdit
                         SankoBox3.Enabled = False
                         If IO.Path.GetExtension(SankoPath(1)) = ".JPG" Or IO.Path.GetExtension(SankoPath(1)) = ".TIF" Then
                             fs = New IO.FileStream(SankoPath(1), IO.FileMode.Open, IO.FileAccess.Read)
+                            If bmp IsNot Nothing Then bmp.Dispose()
                             bmp = Image.FromStream(fs)
                             fs.Close()
+                            Dim oldImage As Image = ImgPhoto.Image
                             ImgPhoto.Image = New Bitmap(bmp)
+                            If oldImage IsNot Nothing Then oldImage.Dispose()
                         Else
                             lblSanko.Text = "JPEG、TIFF以外のデータはプレビューできません。"
                             lblSanko.Visible = True
@@ -871,7 +898,9 @@ Public Class FrmPhotoEdit
                         SankoPath(1) = ""
                         lblSanko.Text = "参考図2は登録されていません。"
                         lblSanko.Visible = True
+                        Dim oldImage As Image = ImgPhoto.Image
                         ImgPhoto.Image = Nothing
+                        If oldImage IsNot Nothing Then oldImage.Dispose()
                         txtSanko2.Text = ""
                         txtSankoJ2.Text = ""
                         txtSankoTitle2.Text = ""
@@ -886,7 +915,9 @@ Public Class FrmPhotoEdit
                     SankoPath(2) = ""
                     lblSanko.Text = "参考図3は登録されていません。"
                     lblSanko.Visible = True
+                    Dim oldImage As Image = ImgPhoto.Image
                     ImgPhoto.Image = Nothing
+                    If oldImage IsNot Nothing Then oldImage.Dispose()
                     txtSanko3.Text = ""
                     txtSankoJ3.Text = ""
                     txtSankoTitle3.Text = ""
