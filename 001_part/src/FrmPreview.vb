@@ -98,9 +98,9 @@ Public Class FrmPreview
         If MamePreview = False Then
             ' The extension test is case sensitive, so only a lower-case ".wpb" counts.
             If System.IO.Path.GetExtension(PathName) = ".wpb" And PhotoCutSave(Btn_No, Page) <> "" Then
-                lblFilePath.Text = System.IO.Path.GetDirectoryName(PathName) & System.IO.Path.GetFileName(PathName) & " に格納されている画像のトリミングデータです。"
+                lblFilePath.Text = System.IO.Path.GetDirectoryName(PathName) & System.IO.Path.DirectorySeparatorChar & System.IO.Path.GetFileName(PathName) & " に格納されている画像のトリミングデータです。"
             ElseIf System.IO.Path.GetExtension(PathName) = ".wpb" Then
-                lblFilePath.Text = System.IO.Path.GetDirectoryName(PathName) & System.IO.Path.GetFileName(PathName) & " に格納されている画像です。"
+                lblFilePath.Text = System.IO.Path.GetDirectoryName(PathName) & System.IO.Path.DirectorySeparatorChar & System.IO.Path.GetFileName(PathName) & " に格納されている画像です。"
             ElseIf PhotoCutSave(Btn_No, Page) <> "" Then
                 lblFilePath.Text = "この画像は「 " & PhotoCutSave(Btn_No, Page) & " 」のトリミングデータです。"
             Else
@@ -108,9 +108,9 @@ Public Class FrmPreview
             End If
         Else
             If System.IO.Path.GetExtension(PathName) = ".wpb" And MameCutSave(Btn_No, Page) <> "" Then
-                lblFilePath.Text = System.IO.Path.GetDirectoryName(PathName) & System.IO.Path.GetFileName(PathName) & " に格納されている画像のトリミングデータです。"
+                lblFilePath.Text = System.IO.Path.GetDirectoryName(PathName) & System.IO.Path.DirectorySeparatorChar & System.IO.Path.GetFileName(PathName) & " に格納されている画像のトリミングデータです。"
             ElseIf System.IO.Path.GetExtension(PathName) = ".wpb" Then
-                lblFilePath.Text = System.IO.Path.GetDirectoryName(PathName) & System.IO.Path.GetFileName(PathName) & " に格納されている画像です。"
+                lblFilePath.Text = System.IO.Path.GetDirectoryName(PathName) & System.IO.Path.DirectorySeparatorChar & System.IO.Path.GetFileName(PathName) & " に格納されている画像です。"
             ElseIf MameCutSave(Btn_No, Page) <> "" Then
                 lblFilePath.Text = "この画像は「 " & MameCutSave(Btn_No, Page) & " 」のトリミングデータです。"
             Else
@@ -228,11 +228,12 @@ Public Class FrmPreview
 
             For i = 0 To cmbFont.Items.Count - 1
 
-                ' If that family is not installed, no font is selected.
+                ' If that family is not installed, the first listed font is selected below.
                 If cmbFont.Items(i) = "ＭＳ ゴシック" Then
                     cmbFont.SelectedIndex = i
                 End If
             Next
+            If cmbFont.SelectedIndex < 0 And cmbFont.Items.Count > 0 Then cmbFont.SelectedIndex = 0
             ' Index 4 is size "12" and index 0 is style "標準".
             cmbSize.SelectedIndex = 4
             cmbStyle.SelectedIndex = 0
@@ -557,6 +558,7 @@ Public Class FrmPreview
                 Dim Rect As Rectangle = New Rectangle(MyX, MyY, W, H)
 
                 g3.DrawImage(Copy, 0, 0, Rect, GraphicsUnit.Pixel)
+                Copy.Dispose()
 
                 Dim Setst As Short
 
@@ -583,9 +585,9 @@ Public Class FrmPreview
                 End If
 
                 If MamePreview = False Then
-                    ' The current path is kept in PhotoCutSave before FilePath is pointed at the
-                    ' crop, so btnCutClear can restore it later.
-                    PhotoCutSave(Btn_No, Page) = FilePath(Btn_No, Page)
+                    ' Unless FilePath is already a crop, its path is kept in PhotoCutSave before it is
+                    ' pointed at the crop, so btnCutClear can restore it later.
+                    If PhotoCutSave(Btn_No, Page) = "" Or Not FilePath(Btn_No, Page).Contains("CutImageP") Then PhotoCutSave(Btn_No, Page) = FilePath(Btn_No, Page)
 
                     If Not System.IO.Directory.Exists(EnvPath & "\DrawTemp") Then
                         System.IO.Directory.CreateDirectory(EnvPath & "\DrawTemp")
@@ -601,7 +603,7 @@ Public Class FrmPreview
 
                 Else
                     ' Same bookkeeping as above, using the Mame arrays and the M prefix.
-                    MameCutSave(Btn_No, Page) = MamePath(Btn_No, Page)
+                    If MameCutSave(Btn_No, Page) = "" Or Not MamePath(Btn_No, Page).Contains("CutImageM") Then MameCutSave(Btn_No, Page) = MamePath(Btn_No, Page)
 
                     If Not System.IO.Directory.Exists(EnvPath & "\DrawTemp") Then
                         System.IO.Directory.CreateDirectory(EnvPath & "\DrawTemp")
@@ -668,9 +670,9 @@ Public Class FrmPreview
 
                 If MamePreview = False Then
                     If System.IO.Path.GetExtension(PathName) = ".wpb" And PhotoCutSave(Btn_No, Page) <> "" Then
-                        lblFilePath.Text = System.IO.Path.GetDirectoryName(PathName) & System.IO.Path.GetFileName(PathName) & " に格納されている画像のトリミングデータです。"
+                        lblFilePath.Text = System.IO.Path.GetDirectoryName(PathName) & System.IO.Path.DirectorySeparatorChar & System.IO.Path.GetFileName(PathName) & " に格納されている画像のトリミングデータです。"
                     ElseIf System.IO.Path.GetExtension(PathName) = ".wpb" Then
-                        lblFilePath.Text = System.IO.Path.GetDirectoryName(PathName) & System.IO.Path.GetFileName(PathName) & " に格納されている画像です。"
+                        lblFilePath.Text = System.IO.Path.GetDirectoryName(PathName) & System.IO.Path.DirectorySeparatorChar & System.IO.Path.GetFileName(PathName) & " に格納されている画像です。"
                     ElseIf PhotoCutSave(Btn_No, Page) <> "" Then
                         lblFilePath.Text = "この画像は「 " & PhotoCutSave(Btn_No, Page) & " 」のトリミングデータです。"
                     Else
@@ -678,9 +680,9 @@ Public Class FrmPreview
                     End If
                 Else
                     If System.IO.Path.GetExtension(PathName) = ".wpb" And MameCutSave(Btn_No, Page) <> "" Then
-                        lblFilePath.Text = System.IO.Path.GetDirectoryName(PathName) & System.IO.Path.GetFileName(PathName) & " に格納されている画像のトリミングデータです。"
+                        lblFilePath.Text = System.IO.Path.GetDirectoryName(PathName) & System.IO.Path.DirectorySeparatorChar & System.IO.Path.GetFileName(PathName) & " に格納されている画像のトリミングデータです。"
                     ElseIf System.IO.Path.GetExtension(PathName) = ".wpb" Then
-                        lblFilePath.Text = System.IO.Path.GetDirectoryName(PathName) & System.IO.Path.GetFileName(PathName) & " に格納されている画像です。"
+                        lblFilePath.Text = System.IO.Path.GetDirectoryName(PathName) & System.IO.Path.DirectorySeparatorChar & System.IO.Path.GetFileName(PathName) & " に格納されている画像です。"
                     ElseIf MameCutSave(Btn_No, Page) <> "" Then
                         lblFilePath.Text = "この画像は「 " & MameCutSave(Btn_No, Page) & " 」のトリミングデータです。"
                     Else
@@ -1274,7 +1276,7 @@ Public Class FrmPreview
 
         ' The warning is shown only when no crop exists yet. Once a crop has been made, the
         ' overlay has already been discarded.
-        If rdbDrawON.Checked = True And PhotoCutSave(Btn_No, Page) = "" Then
+        If rdbDrawON.Checked = True And (MamePreview = False And PhotoCutSave(Btn_No, Page) = "" Or MamePreview = True And MameCutSave(Btn_No, Page) = "") Then
             If MsgBox("トリミングを行うと描画データが消去されます。よろしいですか？", vbOKCancel + vbQuestion, "トリミング") = vbCancel Then
                 btnCut.Checked = False
                 Exit Sub
@@ -1308,7 +1310,7 @@ Public Class FrmPreview
 
 
     Private Sub btnCutW_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCutW.Click
-        If rdbDrawON.Checked = True And PhotoCutSave(Btn_No, Page) = "" Then
+        If rdbDrawON.Checked = True And (MamePreview = False And PhotoCutSave(Btn_No, Page) = "" Or MamePreview = True And MameCutSave(Btn_No, Page) = "") Then
             If MsgBox("トリミングを行うと描画データが消去されます。よろしいですか？", vbOKCancel + vbQuestion, "トリミング") = vbCancel Then
                 btnCutW.Checked = False
                 Exit Sub
@@ -1343,7 +1345,7 @@ Public Class FrmPreview
     End Sub
 
     Private Sub btnCutH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCutH.Click
-        If rdbDrawON.Checked = True And PhotoCutSave(Btn_No, Page) = "" Then
+        If rdbDrawON.Checked = True And (MamePreview = False And PhotoCutSave(Btn_No, Page) = "" Or MamePreview = True And MameCutSave(Btn_No, Page) = "") Then
             If MsgBox("トリミングを行うと描画データが消去されます。よろしいですか？", vbOKCancel + vbQuestion, "トリミング") = vbCancel Then
                 btnCutH.Checked = False
                 Exit Sub
@@ -1428,6 +1430,7 @@ Public Class FrmPreview
                 PreviewBool = True
 
                 Me.Close()
+                Exit Sub
 
             End Try
 
@@ -1482,9 +1485,9 @@ Public Class FrmPreview
 
             If MamePreview = False Then
                 If System.IO.Path.GetExtension(PathName) = ".wpb" And PhotoCutSave(Btn_No, Page) <> "" Then
-                    lblFilePath.Text = System.IO.Path.GetDirectoryName(PathName) & System.IO.Path.GetFileName(PathName) & " に格納されている画像のトリミングデータです。"
+                    lblFilePath.Text = System.IO.Path.GetDirectoryName(PathName) & System.IO.Path.DirectorySeparatorChar & System.IO.Path.GetFileName(PathName) & " に格納されている画像のトリミングデータです。"
                 ElseIf System.IO.Path.GetExtension(PathName) = ".wpb" Then
-                    lblFilePath.Text = System.IO.Path.GetDirectoryName(PathName) & System.IO.Path.GetFileName(PathName) & " に格納されている画像です。"
+                    lblFilePath.Text = System.IO.Path.GetDirectoryName(PathName) & System.IO.Path.DirectorySeparatorChar & System.IO.Path.GetFileName(PathName) & " に格納されている画像です。"
                 ElseIf PhotoCutSave(Btn_No, Page) <> "" Then
                     lblFilePath.Text = "この画像は「 " & PhotoCutSave(Btn_No, Page) & " 」のトリミングデータです。"
                 Else
@@ -1492,9 +1495,9 @@ Public Class FrmPreview
                 End If
             Else
                 If System.IO.Path.GetExtension(PathName) = ".wpb" And MameCutSave(Btn_No, Page) <> "" Then
-                    lblFilePath.Text = System.IO.Path.GetDirectoryName(PathName) & System.IO.Path.GetFileName(PathName) & " に格納されている画像のトリミングデータです。"
+                    lblFilePath.Text = System.IO.Path.GetDirectoryName(PathName) & System.IO.Path.DirectorySeparatorChar & System.IO.Path.GetFileName(PathName) & " に格納されている画像のトリミングデータです。"
                 ElseIf System.IO.Path.GetExtension(PathName) = ".wpb" Then
-                    lblFilePath.Text = System.IO.Path.GetDirectoryName(PathName) & System.IO.Path.GetFileName(PathName) & " に格納されている画像です。"
+                    lblFilePath.Text = System.IO.Path.GetDirectoryName(PathName) & System.IO.Path.DirectorySeparatorChar & System.IO.Path.GetFileName(PathName) & " に格納されている画像です。"
                 ElseIf MameCutSave(Btn_No, Page) <> "" Then
                     lblFilePath.Text = "この画像は「 " & MameCutSave(Btn_No, Page) & " 」のトリミングデータです。"
                 Else
