@@ -48,13 +48,13 @@ Public Class FrmPrint
             RdbRyomenY.Checked = True
         End If
 
-        If D_PrintSize = "A4" Then
+        If D_PrintSize = "A4" Or Not rdbA3.Enabled Then
             RdbA4.Checked = True
         Else
             rdbA3.Checked = True
         End If
 
-        If D_PrintSizeC = "A4" Then
+        If D_PrintSizeC = "A4" Or Not rdbHA3.Enabled Then
             rdbHA4.Checked = True
         Else
             rdbHA3.Checked = True
@@ -306,8 +306,13 @@ Public Class FrmPrint
         End If
 
         ' The text has already been reduced to a positive number by txtStartPage_TextChanged, at
-        ' most 4 characters long.
-        D_CountStart = txtStartPage.Text
+        ' most 4 characters long; one such as "9e99" is still outside the Short range.
+        Try
+            D_CountStart = txtStartPage.Text
+        Catch ex As Exception
+            MsgBox("開始ページ番号が正しくありません。", MsgBoxStyle.Information, "印刷データ確認")
+            Exit Sub
+        End Try
 
         If RdbImgL.Checked Then
             PrintImgQ = 1
@@ -372,8 +377,8 @@ Public Class FrmPrint
     End Sub
 
     Private Sub RdbCover_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RdbCover.CheckedChanged
-        ' This runs on both check and uncheck. Forcing rdbIndexN can in turn check RdbAll through
-        ' rdbIndexN_CheckedChanged, which then unchecks RdbCover.
+        ' This runs on both check and uncheck. rdbIndexN_CheckedChanged leaves RdbCover checked
+        ' when rdbIndexN is forced here.
         rdbIndexN.Checked = True
         If RdbCover.Checked Then
             GroupBox7.Enabled = False
@@ -383,7 +388,7 @@ Public Class FrmPrint
     End Sub
 
     Private Sub rdbIndexN_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdbIndexN.CheckedChanged
-        If rdbIndexN.Checked Then
+        If rdbIndexN.Checked And Not RdbCover.Checked Then
             ' Checking RdbAll clears whichever page-range button was set, including RdbSitei and
             ' RdbNow.
             RdbAll.Checked = True
