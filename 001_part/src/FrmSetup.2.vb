@@ -357,10 +357,9 @@ Partial Public Class FrmSetup
             D_PhotoStyle = 4
         End If
 
-        ' CShort throws if the text is blank, not a number or outside the Short range. The
-        ' settings write at the end is then never reached, although the globals set above already
-        ' hold the new values.
-        D_PhotoLine = CShort(Me.cmbP_L.Text)
+        ' Text that is blank or not a number leaves the previous value in place, and the
+        ' settings write at the end is still reached.
+        If IsNumeric(Me.cmbP_L.Text) Then D_PhotoLine = CShort(Me.cmbP_L.Text)
 
         '説明文関連
         If Me.rdbT_J.Checked = True Then
@@ -421,7 +420,7 @@ Partial Public Class FrmSetup
         End If
 
         ' The same conversion rule applies to the start page field.
-        D_CountStart = CShort(Me.txtStartPage.Text)
+        If IsNumeric(Me.txtStartPage.Text) Then D_CountStart = CShort(Me.txtStartPage.Text)
 
         D_Yohaku = Me.txtYohaku.Text
 
