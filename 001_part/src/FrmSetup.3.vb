@@ -90,6 +90,7 @@ Partial Public Class FrmSetup
 
         ' Assigning Text here raises TextChanged again, but the new value is in range, so the
         ' second pass changes nothing. For example, "7" becomes 4 and "-2" becomes 0.
+        If Not IsNumeric(cmbP_L.Text) Then Exit Sub
         If CDbl(cmbP_L.Text) < 0 Then cmbP_L.Text = 0
         If CDbl(cmbP_L.Text) > 4 Then cmbP_L.Text = 4
 
@@ -100,6 +101,7 @@ Partial Public Class FrmSetup
         If cmbT_L.Text = "" Then cmbT_L.Text = 1
         ' Same clamp as the other size box: keep the value within 0 to 4, with empty text falling
         ' back to 1.
+        If Not IsNumeric(cmbT_L.Text) Then Exit Sub
         If CDbl(cmbT_L.Text) < 0 Then cmbT_L.Text = 0
         If CDbl(cmbT_L.Text) > 4 Then cmbT_L.Text = 4
 
