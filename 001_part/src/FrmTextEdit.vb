@@ -24,6 +24,7 @@ Public Class FrmTextEdit
     Dim CashTextLine(2, 300) As Short           '印刷行数固定データ保存
     Dim CashMamezu(2, MaxPage) As Short         '豆図挿入データ保存
     Dim CashMameTurn(2, MaxPage) As Short       '豆図回転データ保存
+    Dim CashTitleSize(2, MaxPage) As Short      '表題フォントサイズ保存
 
     ''' <summary>
     ''' "W" or "T" marks which box last got focus, and is "" before either has. While a combo
@@ -89,6 +90,7 @@ Public Class FrmTextEdit
                 CashMamezu(short1, short2) = Mamezu(short1, short2)
                 'MameTurnデータ保存
                 CashMameTurn(short1, short2) = MameTurn(short1, short2)
+                CashTitleSize(short1, short2) = CShort(TextTmpF(8, short1, short2))
             Next
         Next
         'Page更新
@@ -174,8 +176,11 @@ Public Class FrmTextEdit
             Fs = New FileStream(FilePath(Btn_No, Page), FileMode.Open, FileAccess.Read)
             ' The photo is decoded from a FileStream that is closed right after. Image.FromFile
             ' would keep the file open until the image was disposed.
-            BmpFile = CType(Image.FromStream(Fs), Bitmap)
-            Fs.Close()
+            Try
+                BmpFile = CType(Image.FromStream(Fs), Bitmap)
+            Finally
+                Fs.Close()
+            End Try
             ' 1–3 are quarter turns clockwise (90, 180, 270). Any other value leaves the photo
             ' unrotated.
             Select Case PhotoTurn(Btn_No, Page)
@@ -191,7 +196,9 @@ Public Class FrmTextEdit
 
             ' The picture box gets a new Bitmap made from the rotated image, not the decoded image
             ' itself.
+            If PctPhoto.BackgroundImage IsNot Nothing Then PctPhoto.BackgroundImage.Dispose()
             PctPhoto.BackgroundImage = New Bitmap(BmpFile)
+            BmpFile.Dispose()
             lblPhotoName.Text = Path.GetFileName(FilePath(Btn_No, Page))
 
             '手描き写真が存在するならば
@@ -199,13 +206,20 @@ Public Class FrmTextEdit
                 ' The hand-drawn layer goes in Image over the photo in BackgroundImage. Both are
                 ' set to Zoom in the designer.
                 Fs = New FileStream(DrawPath(Btn_No, Page), FileMode.Open, FileAccess.Read)
-                BmpFile = CType(Image.FromStream(Fs), Bitmap)
-                Fs.Close()
+                Try
+                    BmpFile = CType(Image.FromStream(Fs), Bitmap)
+                Finally
+                    Fs.Close()
+                End Try
+                If PctPhoto.Image IsNot Nothing Then PctPhoto.Image.Dispose()
                 PctPhoto.Image = New Bitmap(BmpFile)
+                BmpFile.Dispose()
             Else
+                If PctPhoto.Image IsNot Nothing Then PctPhoto.Image.Dispose()
                 PctPhoto.Image = Nothing
             End If
         Else
+            If PctPhoto.BackgroundImage IsNot Nothing Then PctPhoto.BackgroundImage.Dispose()
             PctPhoto.BackgroundImage = Nothing
             lblPhotoName.Text = ""
             LblNoImage.Visible = True
@@ -296,6 +310,7 @@ Public Class FrmTextEdit
 
         'PhotoTitleキャッシュ保存
         ''RTxtPhotoTitle用
+        CashPhotoTitle(Btn_No, Page) = RTxtPhotoTitle.Rtf
         RTxtPhotoTitle.Multiline = True
         RTxtPhotoTitle.Refresh()
         RTxtPhotoTitle.Select(RTxtPhotoTitle.TextLength, 0)
@@ -319,10 +334,8 @@ Public Class FrmTextEdit
                             TextTmpF(8, Btn_No, Page) = CShort(RTxtTemp.SelectionFont.Size)
                         End If
                     Next
-                    ' The cached title is replaced by the extracted first line in RTxtTemp, and
-                    ' that line is then removed from the box. The box is refilled only by
-                    ' PhotoChange.
-                    CashPhotoTitle(Btn_No, Page) = RTxtTemp.Rtf
+                    ' The extracted first line is then removed from the box. The box is refilled
+                    ' only by PhotoChange.
                     RTxtPhotoTitle.SelectedText = ""
                     Exit For
             End Select
@@ -484,6 +497,7 @@ Public Class FrmTextEdit
                         TextTmp(LineNo, Btn_No, Page) = ""
                         TextTmpF(LineNo, Btn_No, Page) = 8
                     Next
+                    TextTmpF(8, Btn_No, Page) = CashTitleSize(Btn_No, Page)
 
                     RTxtWord.Rtf = TextData(Btn_No, Page)
                     RTxtWord.Select(RTxtWord.TextLength, 0)
@@ -853,10 +867,9 @@ Public Class FrmTextEdit
                 If cmbFont.Items(short1) = TextFont.Name Then cmbFont.SelectedIndex = short1
             Next
             For short1 = 0 To cmbSize.Items.Count - 1
-                ' Int truncates, so a 10.5-point run selects "10". The title handler compares
-                ' without Int, so there 10.5 matches no item and the size combo keeps its old
-                ' index.
-                If cmbSize.Items(short1) = Int(TextFont.SizeInPoints) Then cmbSize.SelectedIndex = short1
+                ' As in the title handler, 10.5 points matches no item and the size combo keeps
+                ' its old index.
+                If cmbSize.Items(short1) = TextFont.SizeInPoints Then cmbSize.SelectedIndex = short1
             Next
 
             ' Styles with underline or strikeout match no case, and the style combo keeps its old
