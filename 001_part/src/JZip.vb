@@ -34,11 +34,12 @@ Public Class JZip
 
         Dim fileOut As New java.io.FileOutputStream(zipFile)
         Dim zipOut As New java.util.zip.ZipOutputStream(fileOut)
+        Try
         Dim src As String
         For Each src In file
             Dim entryName As String
 
-            If "".Equals(src) Then
+            If String.IsNullOrEmpty(src) Then
                 Continue For
             End If
 
@@ -68,6 +69,7 @@ Public Class JZip
                 Dim b() As SByte
                 ReDim b(8192 - 1)
                 Dim fileIn As New java.io.FileInputStream(src)
+                Try
                 Do
                     Dim rb As Integer = fileIn.read(b, 0, b.Length)
                     If rb <= 0 Then
@@ -75,7 +77,9 @@ Public Class JZip
                     End If
                     zipOut.write(b, 0, rb)
                 Loop
+                Finally
                 fileIn.close()
+                End Try
             End If
 
             zipOut.closeEntry()
@@ -93,9 +97,11 @@ Public Class JZip
             prog.Refresh()
         Next
         zipOut.close()
+        Finally
         fileOut.close()
 
         prog.Close()
+        End Try
 
     End Sub
 
@@ -120,6 +126,7 @@ Public Class JZip
         End If
 
         Dim fileIn As New java.io.FileInputStream(zipFile)
+        Try
         Dim zipIn As New java.util.zip.ZipInputStream(fileIn)
         Do
             Dim e As java.util.zip.ZipEntry = zipIn.getNextEntry()
@@ -145,6 +152,7 @@ Public Class JZip
                 Dim b() As SByte
                 ReDim b(8192 - 1)
                 Dim fileOut As New java.io.FileOutputStream(outFile)
+                Try
                 Do
                     Dim readBytes As Integer = zipIn.read(b, 0, b.Length)
                     If readBytes <= 0 Then
@@ -152,7 +160,9 @@ Public Class JZip
                     End If
                     fileOut.write(b, 0, readBytes)
                 Loop
+                Finally
                 fileOut.close()
+                End Try
 
                 ' Set after close, because writing the file updates its time.
                 System.IO.File.SetLastWriteTime(outFile, JZip.fromEpochTime(e.getTime()))
@@ -169,9 +179,11 @@ Public Class JZip
         Loop
 
         zipIn.close()
+        Finally
         fileIn.close()
 
         prog.Close()
+        End Try
     End Sub
 
     ''' <summary>
