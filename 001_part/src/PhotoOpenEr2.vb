@@ -9,6 +9,7 @@ Public Class PhotoOpenEr2
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
+        If PctPhoto1.Image IsNot Nothing Then PctPhoto1.Image.Dispose()
         PctPhoto1.Image = Nothing
 
         Refresh()
@@ -51,6 +52,7 @@ Public Class PhotoOpenEr2
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
+        If PctPhoto1.Image IsNot Nothing Then PctPhoto1.Image.Dispose()
         PctPhoto1.Image = Nothing
 
         Refresh()
