@@ -559,9 +559,10 @@ Partial Public Class FrmMain
 
 
             For i = 0 To cmbSize.Items.Count - 1
-                ' Int truncates the point size, so 10.5 points selects the item 10. Under Option
-                ' Strict Off the item and the size are compared through late binding as numbers.
-                If cmbSize.Items.Item(i) = Int(FON1.SizeInPoints) Then
+                ' Only an exact size is selected, so 10.5 points selects no item and the previous
+                ' selection stays. Under Option Strict Off the item and the size are compared
+                ' through late binding as numbers.
+                If cmbSize.Items.Item(i) = FON1.SizeInPoints Then
                     cmbSize.SelectedIndex = i
                 End If
             Next i
