@@ -19,7 +19,8 @@ Public Class SetExtensionTests
         For Each k As String In {"wpf_file", "wpb_file"}
             Dim cmd As String = RegValue(home, k & "/shell/open/command")
             Assert.Contains(Path.Combine(BuildDir, MainTitle & ".exe").Replace("/", "\"), cmd.Replace("/", "\"))
-            Assert.Contains("%1", cmd)
+            ' The file's path is quoted, so a folder name with a space stays one argument.
+            Assert.Contains("""%1""", Net.WebUtility.HtmlDecode(cmd))
             Assert.Contains("fileicon.ico,0", RegValue(home, k & "/DefaultIcon"))
         Next
         Assert.True(File.Exists(Path.Combine(BuildDir, "fileicon.ico")))

@@ -16,7 +16,7 @@ Public Class Form1
             Dim ExtName As String = ".wpb"
             Dim ExtName2 As String = ".wpf"
             '実行コマンド
-            Dim Command As String = """" & Application.StartupPath & "\" & SoftName & ".exe"" %1"
+            Dim Command As String = """" & Application.StartupPath & "\" & SoftName & ".exe"" ""%1"""
             'レジストリキー
             Dim RegKey As String = "wpb_file"
             'レジストリキー2
@@ -52,19 +52,27 @@ Public Class Form1
             regSubKey2 = Registry.ClassesRoot.CreateSubKey(RegKey2)
             regSubKey2.SetValue("", FileType2)
             '
-            regSubKey = regSubKey.CreateSubKey("shell\" & Verb)
+            Dim regParent As RegistryKey = regSubKey
+            regSubKey = regParent.CreateSubKey("shell\" & Verb)
+            regParent.Close()
             regSubKey.SetValue("", VerbName)
 
-            regSubKey2 = regSubKey2.CreateSubKey("shell\" & Verb)
+            regParent = regSubKey2
+            regSubKey2 = regParent.CreateSubKey("shell\" & Verb)
+            regParent.Close()
             regSubKey2.SetValue("", VerbName)
             '
-            regSubKey = regSubKey.CreateSubKey("command")
+            regParent = regSubKey
+            regSubKey = regParent.CreateSubKey("command")
+            regParent.Close()
             ' The exe path is quoted so a folder with spaces stays one argument; the shell
             ' replaces %1 with the opened file's path.
             regSubKey.SetValue("", Command)
             regSubKey.Close()
 
-            regSubKey2 = regSubKey2.CreateSubKey("command")
+            regParent = regSubKey2
+            regSubKey2 = regParent.CreateSubKey("command")
+            regParent.Close()
             regSubKey2.SetValue("", Command)
             regSubKey2.Close()
             '
