@@ -89,7 +89,7 @@ Partial Public Class FrmMain
         PrintLine(FNm, "<工事件名等>")
         PrintLine(FNm, "    <発注年度>" & txtHaNo.Text & "</発注年度>")
         PrintLine(FNm, "    <工事番号>" & txtKoujiNo.Text & "</工事番号>")
-        PrintLine(FNm, "    <工事名称>" & txtKoujiName.Text & "</工事名称>")
+        PrintLine(FNm, "    <工事名称>" & System.Security.SecurityElement.Escape(txtKoujiName.Text) & "</工事名称>")
         ' The machinery version writes the registration-number box under the amount tag.
         If DN_G = "工事完成18.3機" Then
             PrintLine(FNm, "    <施工金額>" & txtKouTNo.Text & "</施工金額>")
@@ -110,20 +110,20 @@ Partial Public Class FrmMain
         For I = 0 To lstKousyu.Items.Count - 1
             PrintLine(FNm, "    <工種-工法型式>")
             PrintLine(FNm, "        <工種>" & lstKousyu.Items(I).SubItems(0).Text & "</工種>")
-            PrintLine(FNm, "        <工法型式>" & lstKousyu.Items(I).SubItems(1).Text & "</工法型式>")
+            PrintLine(FNm, "        <工法型式>" & System.Security.SecurityElement.Escape(lstKousyu.Items(I).SubItems(1).Text) & "</工法型式>")
             PrintLine(FNm, "    </工種-工法型式>")
         Next I
         Dim II As Short '2009/11/09
         For II = 0 To lstAdr.Items.Count - 1
             PrintLine(FNm, "    <住所情報>")
             PrintLine(FNm, "        <住所コード>" & lstAdr.Items(II).SubItems(0).Text & "</住所コード>")
-            PrintLine(FNm, "        <住所>" & lstAdr.Items(II).SubItems(1).Text & "</住所>")
+            PrintLine(FNm, "        <住所>" & System.Security.SecurityElement.Escape(lstAdr.Items(II).SubItems(1).Text) & "</住所>")
             PrintLine(FNm, "    </住所情報>")
         Next II
         ' Mid(…, 2) drops the first character of the date picker text.
         PrintLine(FNm, "    <工期開始日>" & Mid(dtpStDate.Text, 2) & "</工期開始日>")
         PrintLine(FNm, "    <工期終了日>" & Mid(dtpEdDate.Text, 2) & "</工期終了日>")
-        PrintLine(FNm, "    <工事内容>" & txtKounai.Text & "</工事内容>")
+        PrintLine(FNm, "    <工事内容>" & System.Security.SecurityElement.Escape(txtKounai.Text) & "</工事内容>")
         PrintLine(FNm, "</工事件名等>")
 
         PrintLine(FNm, "<場所情報>")
@@ -133,7 +133,7 @@ Partial Public Class FrmMain
         ' read by the same index, so they need at least that many rows.
         For III = 0 To Me.cmbSuiNo.Items.Count - 1
             PrintLine(FNm, "    <水系-路線情報>")
-            PrintLine(FNm, "        <対象水系路線名>" & KanriRosen(III) & "</対象水系路線名>")
+            PrintLine(FNm, "        <対象水系路線名>" & System.Security.SecurityElement.Escape(KanriRosen(III)) & "</対象水系路線名>")
             '2009/07/04
             PrintLine(FNm, "        <現道-旧道区分>" & KanriKendo(III) & "</現道-旧道区分>")
             Dim Yi As Short '2009/11/09
@@ -193,14 +193,14 @@ Partial Public Class FrmMain
         If DN_G = "工事完成18.3機" Then
             PrintLine(FNm, "    <台帳フォルダ>" & VB.Left(cbDF.Text, 1) & "</台帳フォルダ>")
         Else
-            PrintLine(FNm, "    <施設名称>" & txtShisetsu.Text & "</施設名称>")
+            PrintLine(FNm, "    <施設名称>" & System.Security.SecurityElement.Escape(txtShisetsu.Text) & "</施設名称>")
         End If
         PrintLine(FNm, "</施設情報>")
 
         PrintLine(FNm, "<発注者情報>")
-        PrintLine(FNm, "    <発注者-大分類>" & txtHDai.Text & "</発注者-大分類>")
-        PrintLine(FNm, "    <発注者-中分類>" & txtHChu.Text & "</発注者-中分類>")
-        PrintLine(FNm, "    <発注者-小分類>" & txtHSho.Text & "</発注者-小分類>")
+        PrintLine(FNm, "    <発注者-大分類>" & System.Security.SecurityElement.Escape(txtHDai.Text) & "</発注者-大分類>")
+        PrintLine(FNm, "    <発注者-中分類>" & System.Security.SecurityElement.Escape(txtHChu.Text) & "</発注者-中分類>")
+        PrintLine(FNm, "    <発注者-小分類>" & System.Security.SecurityElement.Escape(txtHSho.Text) & "</発注者-小分類>")
         PrintLine(FNm, "    <発注者コード>" & txtHNo.Text & "</発注者コード>")
         PrintLine(FNm, "</発注者情報>")
 
@@ -208,12 +208,12 @@ Partial Public Class FrmMain
         ' fields.
         If (DN_G = "工事完成22.9") Or (DN_G = "工事完成22.9電") Then
             PrintLine(FNm, "<受注者情報>")
-            PrintLine(FNm, "    <受注者名>" & txtUkeName.Text & "</受注者名>")
+            PrintLine(FNm, "    <受注者名>" & System.Security.SecurityElement.Escape(txtUkeName.Text) & "</受注者名>")
             PrintLine(FNm, "    <受注者コード>" & txtUkeC.Text & "</受注者コード>")
             PrintLine(FNm, "</受注者情報>")
         Else
             PrintLine(FNm, "<請負者情報>")
-            PrintLine(FNm, "    <請負者名>" & txtUkeName.Text & "</請負者名>")
+            PrintLine(FNm, "    <請負者名>" & System.Security.SecurityElement.Escape(txtUkeName.Text) & "</請負者名>")
             PrintLine(FNm, "    <請負者コード>" & txtUkeC.Text & "</請負者コード>")
             PrintLine(FNm, "</請負者情報>")
         End If
@@ -226,16 +226,16 @@ Partial Public Class FrmMain
             ' VB.Left(Mid(s, j), 1) is the single character at position j.
             If Asc(VB.Left(Mid(Me.txtYobi.Text, j), 1)) = 10 Then
                 If sYobi <> "" Then
-                    PrintLine(FNm, "<予備>" & sYobi & "</予備>")
+                    PrintLine(FNm, "<予備>" & System.Security.SecurityElement.Escape(sYobi) & "</予備>")
                     sYobi = ""
                 End If
-            Else
+            ElseIf Asc(VB.Left(Mid(Me.txtYobi.Text, j), 1)) <> 13 Then
                 sYobi = sYobi & VB.Left(Mid(Me.txtYobi.Text, j), 1)
             End If
         Next
         ' Flushes the text after the last line feed.
         If sYobi <> "" Then
-            PrintLine(FNm, "<予備>" & sYobi & "</予備>")
+            PrintLine(FNm, "<予備>" & System.Security.SecurityElement.Escape(sYobi) & "</予備>")
             sYobi = ""
         End If
 
