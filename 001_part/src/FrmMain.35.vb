@@ -92,8 +92,9 @@ Partial Public Class FrmMain
                     Pdate_S = Pdate_S.Trim(Chr(0))
                     ' A Nothing provider means the current culture. In ToString, "/" is also the
                     ' culture's date separator, so the stored text follows that culture.
-                    PDate = Date.ParseExact(Pdate_S, "yyyy:MM:dd HH:mm:ss", Nothing)
-                    PhotoDate(Btn_No, Page) = PDate.ToString("yyyy/MM/dd")
+                    If Date.TryParseExact(Pdate_S, "yyyy:MM:dd HH:mm:ss", Nothing, Globalization.DateTimeStyles.None, PDate) Then
+                        PhotoDate(Btn_No, Page) = PDate.ToString("yyyy/MM/dd")
+                    End If
                 End If
             Next
             ' Disposing releases the file handle GDI+ keeps open on the image.
@@ -106,6 +107,7 @@ Partial Public Class FrmMain
             strBox = ""
 
             FileOpen(FNum, DTAFileName, OpenMode.Input)
+            Try
 
             ' The .dta layout is fixed: key, file name, separator line, five classification lines,
             ' up to five reserve lines closed by "予備ここまで", then the TMPStr(13) line, location and
@@ -172,7 +174,9 @@ Partial Public Class FrmMain
                 TMPStr(11) = "撮影年月日：" & Microsoft.VisualBasic.Left(strBox, 4) & "年 " & Mid(Microsoft.VisualBasic.Left(strBox, 7), 6) & "月 " & Microsoft.VisualBasic.Right(strBox, 2) & "日"
             End If
 
-            FileClose(FNum)
+            Finally
+                FileClose(FNum)
+            End Try
             ' DenText maps display positions to TMPStr indexes. Entry 0 picks the title and 1-8
             ' pick the eight text lines, so every value must be 0-14. TMPStr(0) is never filled.
             PhotoTitle(Btn_No, Page) = TMPStr(DenText(0))
