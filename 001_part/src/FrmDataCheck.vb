@@ -225,6 +225,7 @@ Public Class FrmDataCheck
             Dim buf As String = ""
             Dim ff As Short = FreeFile()
             FileOpen(ff, PhotoOp, OpenMode.Input)
+            Try
             ' The .dta file is read by line position. The first eight lines are skipped, then a
             ' block runs up to the "予備ここまで" marker. Moving or inserting a line in that format
             ' shifts every check that follows.
@@ -380,8 +381,10 @@ Public Class FrmDataCheck
             buf = Microsoft.VisualBasic.Left(buf, Len(buf) - 2)
             sr = buf
             buf = ""
-            ' The file handle from FreeFile is released only here, after all fields are read.
-            FileClose(ff)
+            ' The file handle from FreeFile is released here, even when a read fails.
+            Finally
+                FileClose(ff)
+            End Try
         End If
 
     End Sub
