@@ -347,15 +347,18 @@ Partial Public Class FrmMain
 
                         If RdoImageN2.Checked = False Then
 
-                            LoadFile = File.OpenRead(tv_Folder.SelectedNode.Name & "\" & fi.Name)
                             Try
-                                Dim img As System.Drawing.Image = System.Drawing.Image.FromStream(LoadFile, False, False)
-                                Dim Thumb As Image
-                                ' The thumbnail is built before the stream is disposed, because an
-                                ' Image from FromStream needs its stream.
-                                Thumb = createThumbnail(img, Width, Height)
-                                'createThumbnailで作成した画像を登録する
-                                ImgView2.Images.Add(Thumb)
+                                LoadFile = File.OpenRead(tv_Folder.SelectedNode.Name & "\" & fi.Name)
+                                Using img As System.Drawing.Image = System.Drawing.Image.FromStream(LoadFile, False, False)
+                                    Dim Thumb As Image
+                                    ' The thumbnail is built before the stream is disposed, because an
+                                    ' Image from FromStream needs its stream.
+                                    Thumb = createThumbnail(img, Width, Height)
+                                    'createThumbnailで作成した画像を登録する
+                                    ImgView2.Images.Add(Thumb)
+                                End Using
+                            Catch ex As Exception
+                                ImgView2.Images.Add(New Bitmap(Width, Height))
                             Finally
                                 If LoadFile IsNot Nothing Then
                                     CType(LoadFile, System.IDisposable).Dispose()
@@ -374,7 +377,7 @@ Partial Public Class FrmMain
             End Try
 
             ' This is also reached after the inner Catch swallows a failure, so the list may hold
-            ' only the files read before it.
+            ' only the files read before it. An unreadable image only gets a blank thumbnail.
             lblStatus.Text = ""
 
             GroupBox4.Enabled = True
