@@ -343,7 +343,6 @@ GetNext:
                         'ファイルパス取り込み　シグマ８　URI対応（フォルダ保存不可)
                         tempUri2 = New Uri(tempUri, PathData)
                         FilePath(i, j) = tempUri2.LocalPath
-                        FilePath(i, j) = System.Web.HttpUtility.UrlDecode(FilePath(i, j))
                         FilePath(i, j) = FilePath(i, j).Replace("/", "\")
                     Else
 
@@ -472,7 +471,6 @@ LoadEnd:
                             'シグマ８　URI対応（フォルダ保存不可)
                             tempUri2 = New Uri(tempUri, PathData)
                             MamePath(i, j) = tempUri2.LocalPath
-                            MamePath(i, j) = System.Web.HttpUtility.UrlDecode(MamePath(i, j))
                             MamePath(i, j) = MamePath(i, j).Replace("/", "\")
                         Else
                             MamePath(i, j) = ""
