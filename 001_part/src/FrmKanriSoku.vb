@@ -9,7 +9,7 @@ Public Class FrmKanriSoku
             For i As Int16 = txtStA.Text.Length To 1 Step -1
                 ' Digits are tested before length, so a non-digit first character is reported
                 ' ahead of a wrong length.
-                If Char.IsDigit(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Right(txtStA.Text, i), 1)) = False Then
+                If Not "0123456789".Contains(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Right(txtStA.Text, i), 1)) Then
                     MsgBox("数字以外の文字は入力できません。", MsgBoxStyle.Information, "測点情報")
                     txtStA.Focus() : txtStA.SelectAll() : Return
                 ElseIf txtStA.Text.Length <> 4 Then
@@ -20,7 +20,7 @@ Public Class FrmKanriSoku
         End If
         If txtStB.Text <> "" Then
             For i As Int16 = txtStB.Text.Length To 1 Step -1
-                If Char.IsDigit(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Right(txtStB.Text, i), 1)) = False Then
+                If Not "0123456789".Contains(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Right(txtStB.Text, i), 1)) Then
                     MsgBox("数字以外の文字は入力できません。", MsgBoxStyle.Information, "測点情報")
                     txtStB.Focus() : txtStB.SelectAll() : Return
                 ElseIf txtStB.Text.Length <> 3 Then
@@ -31,7 +31,7 @@ Public Class FrmKanriSoku
         End If
         If txtEnA.Text <> "" Then
             For i As Int16 = txtEnA.Text.Length To 1 Step -1
-                If Char.IsDigit(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Right(txtEnA.Text, i), 1)) = False Then
+                If Not "0123456789".Contains(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Right(txtEnA.Text, i), 1)) Then
                     MsgBox("数字以外の文字は入力できません。", MsgBoxStyle.Information, "測点情報")
                     txtEnA.Focus() : txtEnA.SelectAll() : Return
                 ElseIf txtEnA.Text.Length <> 4 Then
@@ -42,7 +42,7 @@ Public Class FrmKanriSoku
         End If
         If txtEnB.Text <> "" Then
             For i As Int16 = txtEnB.Text.Length To 1 Step -1
-                If Char.IsDigit(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Right(txtEnB.Text, i), 1)) = False Then
+                If Not "0123456789".Contains(Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Right(txtEnB.Text, i), 1)) Then
                     MsgBox("数字以外の文字は入力できません。", MsgBoxStyle.Information, "測点情報")
                     txtEnB.Focus() : txtEnB.SelectAll() : Return
                 ElseIf txtEnB.Text.Length <> 3 Then
