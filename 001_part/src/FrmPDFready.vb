@@ -7,7 +7,12 @@ Public Class FrmPDFready
 			D_PagePrint = False
 		End If
 		'デフォルトカウント開始ページ
-		D_CountStart = txtStartPage.Text
+		Try
+			D_CountStart = txtStartPage.Text
+		Catch ex As Exception
+			MsgBox("開始ページ番号が正しくありません。", MsgBoxStyle.Information, "印刷データ確認")
+			Exit Sub
+		End Try
 
 		If RdbAll.Checked = True Then	'すべてPDF出力
 			CoverPrint = True
