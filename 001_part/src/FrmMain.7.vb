@@ -290,15 +290,16 @@ Partial Public Class FrmMain
 
                             ' A date beginning with "0000" is a zero-filled placeholder and is
                             ' skipped, which keeps the "99" fallback. Any other text that does not
-                            ' match yyyy:MM:dd HH:mm:ss makes ParseExact throw, and nothing here
-                            ' catches it.
+                            ' match yyyy:MM:dd HH:mm:ss is skipped the same way.
                             If Microsoft.VisualBasic.Left(strExifDate.ToString(), 4) <> "0000" Then
-                                Dim exifDT As DateTime = DateTime.ParseExact( _
-                               strExifDate, "yyyy:MM:dd HH:mm:ss", Nothing)
-                                ' The date part is formatted by the current culture. The time is
-                                ' always two-digit hours, minutes and seconds.
-                                xPath = exifDT.Date & " " & exifDT.Hour.ToString("00") & ":" & exifDT.Minute.ToString("00") _
-                                    & ":" & exifDT.Second.ToString("00")
+                                Dim exifDT As DateTime
+                                If DateTime.TryParseExact( _
+                               strExifDate, "yyyy:MM:dd HH:mm:ss", Nothing, Globalization.DateTimeStyles.None, exifDT) Then
+                                    ' The date part is formatted by the current culture. The time is
+                                    ' always two-digit hours, minutes and seconds.
+                                    xPath = exifDT.Date & " " & exifDT.Hour.ToString("00") & ":" & exifDT.Minute.ToString("00") _
+                                        & ":" & exifDT.Second.ToString("00")
+                                End If
                             End If
                         End If
                     Next
@@ -367,10 +368,12 @@ Partial Public Class FrmMain
                     strExifDate = strExifDate.Trim(Chr(0))
 
                     If Microsoft.VisualBasic.Left(strExifDate.ToString(), 4) <> "0000" Then
-                        Dim exifDT As DateTime = DateTime.ParseExact( _
-                       strExifDate, "yyyy:MM:dd HH:mm:ss", Nothing)
-                        xPath = exifDT.Date & " " & exifDT.Hour.ToString("00") & ":" & exifDT.Minute.ToString("00") _
-                            & ":" & exifDT.Second.ToString("00")
+                        Dim exifDT As DateTime
+                        If DateTime.TryParseExact( _
+                       strExifDate, "yyyy:MM:dd HH:mm:ss", Nothing, Globalization.DateTimeStyles.None, exifDT) Then
+                            xPath = exifDT.Date & " " & exifDT.Hour.ToString("00") & ":" & exifDT.Minute.ToString("00") _
+                                & ":" & exifDT.Second.ToString("00")
+                        End If
                     End If
                 End If
             Next
@@ -463,10 +466,12 @@ Partial Public Class FrmMain
                             strExifDate = strExifDate.Trim(Chr(0))
 
                             If Microsoft.VisualBasic.Left(strExifDate.ToString(), 4) <> "0000" Then
-                                Dim exifDT As DateTime = DateTime.ParseExact( _
-                               strExifDate, "yyyy:MM:dd HH:mm:ss", Nothing)
-                                xPath = exifDT.Date & " " & exifDT.Hour.ToString("00") & ":" & exifDT.Minute.ToString("00") _
-                                    & ":" & exifDT.Second.ToString("00")
+                                Dim exifDT As DateTime
+                                If DateTime.TryParseExact( _
+                               strExifDate, "yyyy:MM:dd HH:mm:ss", Nothing, Globalization.DateTimeStyles.None, exifDT) Then
+                                    xPath = exifDT.Date & " " & exifDT.Hour.ToString("00") & ":" & exifDT.Minute.ToString("00") _
+                                        & ":" & exifDT.Second.ToString("00")
+                                End If
                             End If
                         End If
                     Next
@@ -559,10 +564,12 @@ Partial Public Class FrmMain
                             strExifDate = strExifDate.Trim(Chr(0))
 
                             If Microsoft.VisualBasic.Left(strExifDate.ToString(), 4) <> "0000" Then
-                                Dim exifDT As DateTime = DateTime.ParseExact( _
-                               strExifDate, "yyyy:MM:dd HH:mm:ss", Nothing)
-                                xPath = exifDT.Date & " " & exifDT.Hour.ToString("00") & ":" & exifDT.Minute.ToString("00") _
-                                    & ":" & exifDT.Second.ToString("00")
+                                Dim exifDT As DateTime
+                                If DateTime.TryParseExact( _
+                               strExifDate, "yyyy:MM:dd HH:mm:ss", Nothing, Globalization.DateTimeStyles.None, exifDT) Then
+                                    xPath = exifDT.Date & " " & exifDT.Hour.ToString("00") & ":" & exifDT.Minute.ToString("00") _
+                                        & ":" & exifDT.Second.ToString("00")
+                                End If
                             End If
                         End If
                     Next
