@@ -1900,7 +1900,8 @@ Public Class FrmFolderADD
                     DateStr = Encoding.ASCII.GetString(Prop.Value)
                     DateStr = DateStr.Trim(New Char() {Chr(0)})
                     If Microsoft.VisualBasic.Left(DateStr.ToString, 4) <> "0000" Then
-                        ShotDate = DateTime.ParseExact(DateStr, "yyyy:MM:dd HH:mm:ss", Nothing)
+                        Dim exifDate As DateTime
+                        If DateTime.TryParseExact(DateStr, "yyyy:MM:dd HH:mm:ss", Nothing, Globalization.DateTimeStyles.None, exifDate) Then ShotDate = exifDate
                     End If
                 End If
             Next
