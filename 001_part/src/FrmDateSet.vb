@@ -31,10 +31,11 @@ Public Class FrmDateSet
                 ' A year of "0000" marks an unset date and is skipped. If several items match, the
                 ' last one wins.
                 If Microsoft.VisualBasic.Left(imgD.ToString, 4) <> "0000" Then
-                    Exif_Flag = 1
                     ' Example: "2012:05:03 14:22:10" gives 2012-05-03 14:22:10.
-                    Exif_Date = DateTime.ParseExact(imgD, "yyyy:MM:dd HH:mm:ss", Nothing)
-                    dtpDate.Value = Exif_Date
+                    If DateTime.TryParseExact(imgD, "yyyy:MM:dd HH:mm:ss", Nothing, Globalization.DateTimeStyles.None, Exif_Date) Then
+                        Exif_Flag = 1
+                        dtpDate.Value = Exif_Date
+                    End If
                 End If
             End If
         Next pitm
