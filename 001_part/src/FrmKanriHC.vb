@@ -80,4 +80,10 @@ Public Class FrmKanriHC
         Me.btnADD.Enabled = True
 
     End Sub
+
+    Private Sub dgv_Upper_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_Dai.CurrentCellChanged, dgv_Chu.CurrentCellChanged, dgv_Sho.CurrentCellChanged
+        ' Any move in an upper list, by mouse or keyboard, makes the last list stale; a
+        ' third-level click turns OK back on.
+        Me.btnADD.Enabled = False
+    End Sub
 End Class
