@@ -58,4 +58,10 @@ Public Class FrmKanriSuikei
         ' OK is usable only after a type is picked.
         btnADD.Enabled = True
     End Sub
+
+    Private Sub dgv_Upper_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_kubun.CurrentCellChanged, dgv_syubetu.CurrentCellChanged
+        ' Any move in an upper list, by mouse or keyboard, makes the names stale; a type click
+        ' turns OK back on.
+        btnADD.Enabled = False
+    End Sub
 End Class
