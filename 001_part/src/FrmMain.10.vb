@@ -219,6 +219,7 @@ Partial Public Class FrmMain
 		' FreeFile gives an unused file number. OpenMode.Output replaces any existing file.
 		FileNum = FreeFile()
 		
+		Try
 		FileOpen(FileNum, tmpPathName, OpenMode.Output)
 		If DN <> " 【工事写真モード】" Then
 			' The first line records which mode the file was saved in.
@@ -624,6 +625,13 @@ Partial Public Class FrmMain
         TopMost = True
         Refresh()
         TopMost = False
+        Catch
+            FileClose(FileNum)
+            Fr.Close()
+            Cursor = System.Windows.Forms.Cursors.Default
+            Enabled = True
+            Throw
+        End Try
 
     End Sub
 
