@@ -23,8 +23,8 @@ Public Class ElecOutputTests
         Ui(Sub() Frm.Refresh())
     End Sub
 
-    ''' <summary>Adds the 区分 folder 道路改良 under a top folder, drops n JPEGs on it as from a file manager and, unless told not to, titles each in its editor.</summary>
-    Private Shared Sub PhotosIn(ByVal top As String, ByVal n As Integer, Optional ByVal titled As Boolean = True, Optional ByVal padMB As Integer = 0)
+    ''' <summary>Adds the 区分 folder 道路改良 under a top folder, drops n JPEGs on it as from a file manager and, unless told not to, titles each in its editor (title and its number).</summary>
+    Private Shared Sub PhotosIn(ByVal top As String, ByVal n As Integer, Optional ByVal titled As Boolean = True, Optional ByVal padMB As Integer = 0, Optional ByVal title As String = "写真の題")
         Dim files As String() = Directory.GetFiles(Photos(n))
         ' Zeros after a JPEG's end make its file padMB bigger and leave the picture as it is.
         For Each f As String In files
@@ -60,7 +60,7 @@ Public Class ElecOutputTests
                End Sub)
             Post(Sub() Frm.btnPhotoEdit.PerformClick())
             Dim ed As Main.FrmPhotoEdit = CType(Find(Function(f) TypeOf f Is Main.FrmPhotoEdit), Main.FrmPhotoEdit)
-            Ui(Sub() ed.txtTitle.Text = "写真の題" & k)
+            Ui(Sub() ed.txtTitle.Text = title & k)
             Ui(Sub() ed.Close())
             Gone(ed)
         Next
@@ -144,18 +144,43 @@ Public Class ElecOutputTests
         For Each album In {New With {.Bunrui = 0, .An1 = 0, .Top = "工事", .Index = "INDEX_C.XML", .Dtd = "INDE_C05.DTD"},
                            New With {.Bunrui = 0, .An1 = 2, .Top = "測量", .Index = "INDEX_D.XML", .Dtd = "INDE_D04.DTD"}}
             NewElec(album.Bunrui, album.An1)
-            PhotosIn(album.Top, 2)
+            ' A photo title and the 工事/業務 name with "&" go into the XML escaped.
+            PhotosIn(album.Top, 2, title:="写真&題")
             If album.Index = "INDEX_C.XML" Then KoujiItems() Else GyoumuItems()
+            Ui(Sub() If album.Index = "INDEX_C.XML" Then Frm.txtKoujiName.Text = "県道&改良工事" Else Frm.txtGName.Text = "県道&測量業務")
             Dim dir As String = Output()
             Assert.Equal(2, Directory.GetFiles(Path.Combine(dir, "PHOTO", "PIC"), "*.JPG").Length)
             Assert.True(File.Exists(Path.Combine(dir, "PHOTO", "PHOTO05.DTD")))
             Assert.True(File.Exists(Path.Combine(dir, album.Dtd)))
             Dim photo As String = Path.Combine(dir, "PHOTO", "PHOTO.XML")
-            Assert.Contains("<写真タイトル>写真の題0</写真タイトル>", File.ReadAllText(photo, Text.Encoding.GetEncoding(932)))
             Assert.Equal("", XmlLint(photo))
+            Assert.Contains("<写真タイトル>写真&amp;題0</写真タイトル>", File.ReadAllText(photo, Text.Encoding.GetEncoding(932)))
             Assert.Equal("", XmlLint(Path.Combine(dir, album.Index)))
         Next
     End Sub
+
+    <Fact>
+    Public Sub ClosingTheOutputDialogAfterAFolderWithFilesIsRefusedExportsNothing()
+        App.Start()
+        NewAlbum(elec:=True)
+        PhotosIn("工事", 1)
+        KoujiItems()
+        Dim dir As String = Photos(1)
+        Post(Sub() Frm.Mnu_DenS.PerformClick())
+        Answer("OK")
+        Assert.Equal("情報に不備はありません。データ出力を続行します。", Answer("OK"))
+        ' A folder holding a file is refused; the dialog is then closed with its close box.
+        Dim d As Main.FrmE_Data = CType(Find(Function(f) TypeOf f Is Main.FrmE_Data), Main.FrmE_Data)
+        Ui(Sub() d.txtFolderPath.Text = dir)
+        Press(d, "OK")
+        Assert.StartsWith("指定したフォルダにはファイルまたはフォルダが保存されています。", Answer("OK"))
+        Ui(Sub() d.Close())
+        Gone(d)
+        ' The menu's click has ended: no export was started (its 処理中 window) and the folder is as it was.
+        Assert.False(Ui(Function() Application.OpenForms.OfType(Of Main.FrmAccess)().Any()), "the export went on into the refused folder")
+        Assert.Equal({"p1.jpg"}, Directory.GetFileSystemEntries(dir).Select(Function(f) Path.GetFileName(f)).ToArray())
+    End Sub
+
     ''' <summary>Raises a double-click on the list's selected row as the user's mouse does.</summary>
     Private Shared Sub DoubleClickRow(ByVal list As ListView, ByVal text As String)
         Ui(Sub() list.Items.Cast(Of ListViewItem)().First(Function(r) r.Text = text).Selected = True)
