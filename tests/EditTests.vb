@@ -377,4 +377,35 @@ Public Class EditTests
         Assert.True(M.PT_Change(2, 1))
         Assert.False(M.PT_Change(2, 2))
     End Sub
+
+    <Fact>
+    Public Sub SwapWithOneCroppedInsetKeepsTheOtherInsetsFile()
+        App.Start()
+        NewAlbum()
+        Dim dir As String = Photos(4)
+        PutPhoto0(dir)
+        PutPhoto(1, 1)
+        ' Slot 1's inset, cropped in its preview.
+        Raise(Rows(0)(0), "OnClick", EventArgs.Empty)
+        Ui(Sub() Frm.MenuMameYes.PerformClick())
+        Drop(Frm.PctMame1, Path.Combine(dir, "p3.jpg"))
+        Raise(Frm.PctMame1, "OnDoubleClick", EventArgs.Empty, True)
+        Dim f As Main.FrmPreview = CType(Find(Function(x) TypeOf x Is Main.FrmPreview), Main.FrmPreview)
+        Ui(Sub() f.btnCut.PerformClick())
+        Drag(f, 0.25, 0.25, 0.75, 0.75)
+        Press(f, "閉じる")
+        Gone(f)
+        ' Slot 2's inset, not cropped; then swap slots 1 and 2.
+        Raise(Rows(1)(0), "OnClick", EventArgs.Empty)
+        Ui(Sub() Frm.MenuMameYes.PerformClick())
+        Drop(Frm.PctMame2, Path.Combine(dir, "p4.jpg"))
+        Ui(Sub() Frm.btnDown1.PerformClick())
+        Assert.True(IO.File.Exists(Path.Combine(dir, "p4.jpg")), "slot 2's inset file was moved away")
+        Assert.Equal(Path.Combine(dir, "p4.jpg"), M.IoPath(M.MamePath(0, 1)))
+        Assert.Equal(Path.Combine(dir, "p3.jpg"), M.IoPath(M.MameCutSave(1, 1)))
+        Assert.EndsWith("CutImageM1-2.jpg", M.MamePath(1, 1))
+        Using b As New Bitmap(M.IoPath(M.MamePath(1, 1)))
+            Assert.InRange(b.Width, 300, 500)
+        End Using
+    End Sub
 End Class
