@@ -44,4 +44,32 @@ Public Class PhotoTests
         Assert.Equal(0, M.PhotoTurn(0, 1))
         Assert.Equal(New Drawing.Size(276, 207), Ui(Function() Frm.PctPhoto1.BackgroundImage.Size))
     End Sub
+
+    ''' <summary>A photo whose file is gone leaves its slot empty in the PDF: the previous page's photo is not placed there.</summary>
+    <Fact>
+    Public Sub PdfLeavesTheSlotOfAMissingPhotoEmpty()
+        App.Start()
+        NewAlbum()
+        Dim dir As String = Photos(2)
+        BrowseFolder(dir)
+        PutPhoto(0, 0)
+        Ui(Sub() Frm.BtnNextpage.PerformClick())
+        PutPhoto(1, 0)
+        ' From page 1, the reload after the export does not read the missing file.
+        Ui(Sub() Frm.BtnToppage.PerformClick())
+        File.Delete(Path.Combine(dir, "p2.jpg"))
+        Dim pdf As String = Path.Combine(Path.GetTempPath(), "gone-" & Guid.NewGuid.ToString("N") & ".pdf")
+        Post(Sub() Frm.Mnu_PDFSave.PerformClick())
+        Answer("OK")
+        Dim r As Main.FrmPDFready = CType(Find(Function(f) TypeOf f Is Main.FrmPDFready), Main.FrmPDFready)
+        Ui(Sub() r.RdbAll2.Checked = True)
+        Press(r, "実行")
+        Gone(r)
+        FileDialog(pdf)
+        Assert.Equal("正常に出力されました。", Answer("OK"))
+        ' pdfimages lists one row per image, its page number first.
+        Dim pages As String() = Run("pdfimages", "-list """ & pdf & """").Split(ChrW(10)).Skip(2).Select(Function(l) l.Trim().Split(" "c)(0)).ToArray()
+        Assert.Contains("1", pages)
+        Assert.DoesNotContain("2", pages)
+    End Sub
 End Class
