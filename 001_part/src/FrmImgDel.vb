@@ -166,24 +166,24 @@ Public Class FrmImgDel
             Next I
             PhotoChange()
         ElseIf RdbIns.Checked = True Then
-            Dim sp2 As String = MdlMain.FilePath(2, 300) & MdlMain.TextData(2, 300) & MdlMain.PhotoTitle(2, 300)
-            Dim sp1 As String = MdlMain.FilePath(1, 300) & MdlMain.TextData(1, 300) & MdlMain.PhotoTitle(1, 300)
+            Dim sp2 As String = MdlMain.FilePath(2, ConstMaxP) & MdlMain.TextData(2, ConstMaxP) & MdlMain.PhotoTitle(2, ConstMaxP)
+            Dim sp1 As String = MdlMain.FilePath(1, ConstMaxP) & MdlMain.TextData(1, ConstMaxP) & MdlMain.PhotoTitle(1, ConstMaxP)
             ' Inserting pushes the last slot of page 300 off the end. If it holds an image, text
             ' or title, the user must agree, and it is cleared first.
-            If (MdlMain.PageLayout(300) = 0 And sp2 <> "") Or _
-               (MdlMain.PageLayout(300) <> 0 And sp1 <> "") Then
-                I = MsgBox(300 & "ページ目最後のイメージにデータが存在する為、" & _
-                           "イメージを挿入すると" & 300 & "ページ目最後のイメージが消去されます。" & vbCr & vbCr & _
-                           300 & "ページ目最後のイメージを消去して挿入を続けてもよろしいですか？", MsgBoxStyle.Question Or MsgBoxStyle.OkCancel, "イメージ挿入確認")
+            If (MdlMain.PageLayout(ConstMaxP) = 0 And sp2 <> "") Or _
+               (MdlMain.PageLayout(ConstMaxP) <> 0 And sp1 <> "") Then
+                I = MsgBox(ConstMaxP & "ページ目最後のイメージにデータが存在する為、" & _
+                           "イメージを挿入すると" & ConstMaxP & "ページ目最後のイメージが消去されます。" & vbCr & vbCr & _
+                           ConstMaxP & "ページ目最後のイメージを消去して挿入を続けてもよろしいですか？", MsgBoxStyle.Question Or MsgBoxStyle.OkCancel, "イメージ挿入確認")
                 If I <> MsgBoxResult.Ok Then Exit Sub
                 ' The last slot of page 300 is 2 on a three-slot layout and 1 otherwise.
-                If PageLayout(300) = 0 Then
+                If PageLayout(ConstMaxP) = 0 Then
                     I = 2
                 Else
                     I = 1
                 End If
                 A_BtnNo = I
-                A_Page = 300
+                A_Page = ConstMaxP
                 DataClr()
             End If
             ' Slots are shifted from the last page down to the one after the current page, so no

@@ -408,7 +408,7 @@ Partial Public Class FrmMain
             Page = Page - 1 : MaxPage = Page    '写真保存なしでデータを書き込む場合の調整
         End If
         ' Page 301 means the walk ran past page 300, so MaxPage is held at 300.
-        If Page = 301 Then MaxPage = 300
+        If Page = 301 Then MaxPage = ConstMaxP
 
         'お膳立て
         Btn_No = 0 : Page = 1 : Cxl = False

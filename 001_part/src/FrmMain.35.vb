@@ -56,10 +56,10 @@ Partial Public Class FrmMain
             ' calls exit quietly.
             If Page = 301 Then
                 If Cxl = False Then
-                    MsgBox("印刷用データの最大ページ数は" & 300 & _
-                            "ページまでです。" & 300 & "ページ以降のデータは取り込まれません。", MsgBoxStyle.Information, "プレビューデータ取り込み")
+                    MsgBox("印刷用データの最大ページ数は" & ConstMaxP & _
+                            "ページまでです。" & ConstMaxP & "ページ以降のデータは取り込まれません。", MsgBoxStyle.Information, "プレビューデータ取り込み")
                 End If
-                MaxPage = 300
+                MaxPage = ConstMaxP
                 Cxl = True
                 Exit Sub    '取込み終了
             End If

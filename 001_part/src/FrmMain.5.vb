@@ -30,7 +30,7 @@ Partial Public Class FrmMain
 
         ' Page 300 is only offered deletion of image 3, because the move prompt below targets the
         ' following page.
-        If NowLayout = 0 And PageLayout(Page) <> 0 And (FilePath(2, Page) <> "" Or String1 <> "" Or String2 <> "") And Page = 300 Then
+        If NowLayout = 0 And PageLayout(Page) <> 0 And (FilePath(2, Page) <> "" Or String1 <> "" Or String2 <> "") And Page = ConstMaxP Then
             MSGbutton = MsgBox("イメージ３に読み込み済みの写真データもしくはテキストデータがあります。" & vbCr & vbCr & _
                 "イメージ３の消去してもよろしいですか？", MsgBoxStyle.Question + MsgBoxStyle.OkCancel, "レイアウト変更確認")
 
@@ -74,33 +74,33 @@ Partial Public Class FrmMain
             End If
 
             If MSGbutton = vbYes Then
-                RTxtWord.Rtf = TextData(2, 300)
+                RTxtWord.Rtf = TextData(2, ConstMaxP)
                 String3 = RTxtWord.Text
-                RTxtWord.Rtf = PhotoTitle(2, 300)
+                RTxtWord.Rtf = PhotoTitle(2, ConstMaxP)
                 String4 = RTxtWord.Text
 
-                String1 = FilePath(2, 300) & String3 & String4
-                RTxtWord.Rtf = TextData(1, 300)
+                String1 = FilePath(2, ConstMaxP) & String3 & String4
+                RTxtWord.Rtf = TextData(1, ConstMaxP)
                 String3 = RTxtWord.Text
-                RTxtWord.Rtf = PhotoTitle(1, 300)
+                RTxtWord.Rtf = PhotoTitle(1, ConstMaxP)
                 String4 = RTxtWord.Text
-                String2 = FilePath(1, 300) & String3 & String4
+                String2 = FilePath(1, ConstMaxP) & String3 & String4
 
                 ' This reads as String1 <> "" Or (PageLayout(300) <> 0 And String2 <> ""). The
                 ' last image of page 300 is slot 2 in the three-image layout and slot 1 otherwise.
-                If String1 <> "" Or PageLayout(300) <> 0 And String2 <> "" Then
+                If String1 <> "" Or PageLayout(ConstMaxP) <> 0 And String2 <> "" Then
 
-                    If MsgBox(300 & "ページ目最後のイメージにデータが存在する為、イメージを挿入すると" & _
-                    300 & "ページ目最後のイメージが消去されます。" & vbCr & vbCr & _
-                    300 & "ページ目最後のイメージを消去して挿入を続けてもよろしいですか？", MsgBoxStyle.Question + MsgBoxStyle.OkCancel, "イメージ挿入確認") = vbOK Then
+                    If MsgBox(ConstMaxP & "ページ目最後のイメージにデータが存在する為、イメージを挿入すると" & _
+                    ConstMaxP & "ページ目最後のイメージが消去されます。" & vbCr & vbCr & _
+                    ConstMaxP & "ページ目最後のイメージを消去して挿入を続けてもよろしいですか？", MsgBoxStyle.Question + MsgBoxStyle.OkCancel, "イメージ挿入確認") = vbOK Then
                         ' Clear only the last slot of page 300: index 2 in the three-image layout,
                         ' index 1 in the two-image layouts.
-                        If PageLayout(300) = 0 Then
+                        If PageLayout(ConstMaxP) = 0 Then
                             Btn = 2
                         Else
                             Btn = 1
                         End If
-                        PhotoDataClear(Btn, 300)
+                        PhotoDataClear(Btn, ConstMaxP)
                     Else
                         PageLayout(Page) = NowLayout
                         Exit Sub

@@ -403,7 +403,7 @@ Partial Public Class FrmMain
         End If
 
         ' 300 is the highest page. Nothing moves forward from it.
-        If Page = 300 Then
+        If Page = ConstMaxP Then
             BtnLast.Enabled = False
             BtnNext.Enabled = False
             BtnNextpage.Enabled = False

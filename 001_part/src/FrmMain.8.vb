@@ -528,7 +528,7 @@ Partial Public Class FrmMain
         End If
 
         '次のページへ
-        If Page <> 300 Then
+        If Page <> ConstMaxP Then
 
             Page = Page + 1
 

@@ -99,7 +99,7 @@ Partial Public Class FrmMain
 
         ' Pages run from 1 to 300 with three photo slots (0 to 2) on each page. Every slot also
         ' has nine TextTmp entries whose font size is reset to 12.
-        For I = 1 To 300
+        For I = 1 To ConstMaxP
             For il = 0 To 2
                 DrawPath(il, I) = ""
                 DrawSize(il, I) = ""

@@ -141,8 +141,8 @@ Public Class FrmPageDel
         ElseIf RdbIns.Checked = True Then
             ' At 300 pages, lowering MaxPage to 299 makes the shift copy page 299 over slot 300,
             ' so the old page 300 is dropped. MaxPage then returns to 300.
-            If MaxPage = 300 Then
-                If MsgBox("作成済みのページが最大数に達している為、ページを挿入すると" & 300 & "ページ目のデータが消去されます。" & vbCr & vbCr & 300 & "ページ目を消去してページを挿入してもよろしいですか？", MsgBoxStyle.Question + MsgBoxStyle.OkCancel, "ページ挿入確認") <> MsgBoxResult.Ok Then
+            If MaxPage = ConstMaxP Then
+                If MsgBox("作成済みのページが最大数に達している為、ページを挿入すると" & ConstMaxP & "ページ目のデータが消去されます。" & vbCr & vbCr & ConstMaxP & "ページ目を消去してページを挿入してもよろしいですか？", MsgBoxStyle.Question + MsgBoxStyle.OkCancel, "ページ挿入確認") <> MsgBoxResult.Ok Then
                     Me.Enabled = True
                     Exit Sub
                 Else

@@ -58,8 +58,8 @@ Public Class FrmPhotoADD
             FrmMain.DragList.ListViewItemSorter = New ListViewItemComparer(2)
         End If
         If rbIns.Checked = True Then
-            If MaxPage = 300 Then
-                MsgBox("作成済みページ数が上限の" & 300 & "ページに達しているため、写真の挿入はできません。", vbCritical, "写真データ一括取り込み")
+            If MaxPage = ConstMaxP Then
+                MsgBox("作成済みページ数が上限の" & ConstMaxP & "ページに達しているため、写真の挿入はできません。", vbCritical, "写真データ一括取り込み")
                 Me.Enabled = True
                 Me.Close()
                 Exit Sub
@@ -76,8 +76,8 @@ Public Class FrmPhotoADD
                 '1ページ目に写真を３枚入ったら
                 If Btn_No = 3 Then
                     If Me.rbIns.Checked = True Then
-                        If MaxPage = 300 Then
-                            MsgBox("ページ数が上限の" & 300 & "ページを超えてしまうため、最後までデータを取り込むことができませんでした。", vbCritical, "写真データ一括取り込み")
+                        If MaxPage = ConstMaxP Then
+                            MsgBox("ページ数が上限の" & ConstMaxP & "ページを超えてしまうため、最後までデータを取り込むことができませんでした。", vbCritical, "写真データ一括取り込み")
                             Me.Enabled = True
                             Me.Close()
                             Exit Sub
@@ -101,10 +101,10 @@ Public Class FrmPhotoADD
                         ' MaxPage can only reach 301 through the Page > MaxPage step above. It is
                         ' set back to 300 and the remaining photos are skipped.
                         If MaxPage = 301 Then
-                            MsgBox("ページ数が上限の" & 300 & "ページを超えてしまうため、最後までデータを取り込むことができませんでした。", vbCritical, "写真データ一括取り込み")
+                            MsgBox("ページ数が上限の" & ConstMaxP & "ページを超えてしまうため、最後までデータを取り込むことができませんでした。", vbCritical, "写真データ一括取り込み")
                             Me.Enabled = True
                             Me.Close()
-                            MaxPage = 300
+                            MaxPage = ConstMaxP
                             Exit For
                         End If
                     End If
@@ -131,8 +131,8 @@ Public Class FrmPhotoADD
                 '1ページ目に写真を３枚入ったら
                 If Btn_No = 3 Then
                     If Me.rbIns.Checked = True Then
-                        If MaxPage = 300 Then
-                            MsgBox("ページ数が上限の" & 300 & "ページを超えてしまうため、最後までデータを取り込むことができませんでした。", vbCritical, "写真データ一括取り込み")
+                        If MaxPage = ConstMaxP Then
+                            MsgBox("ページ数が上限の" & ConstMaxP & "ページを超えてしまうため、最後までデータを取り込むことができませんでした。", vbCritical, "写真データ一括取り込み")
                             Me.Enabled = True
                             Me.Close()
                             Exit Sub
@@ -152,8 +152,8 @@ Public Class FrmPhotoADD
                         If Page > MaxPage AndAlso idx <> 0 Then MaxPage = Page
 
                         If MaxPage = 301 Then
-                            MsgBox("ページ数が上限の" & 300 & "ページを超えてしまうため、最後までデータを取り込むことができませんでした。", vbCritical, "写真データ一括取り込み")
-                            MaxPage = 300
+                            MsgBox("ページ数が上限の" & ConstMaxP & "ページを超えてしまうため、最後までデータを取り込むことができませんでした。", vbCritical, "写真データ一括取り込み")
+                            MaxPage = ConstMaxP
                             Exit For
                         End If
                     End If
