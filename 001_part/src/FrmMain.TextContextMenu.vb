@@ -274,8 +274,7 @@ Partial Public Class FrmMain
     ' The temporary box takes the font at the target's caret, so the inserted RTF matches the
     ' surrounding text and not the temporary box's own font.
     If RTxtPhotoTitleR1.Visible = True Then
-            ' SelectionFont is Nothing when the selection mixes fonts, and reading FontFamily from
-            ' it would then throw.
+            ' Where the selection mixes fonts, RtfBox's SelectionFont gives the box's own font.
             RTxtTemp.Font = New Font(RTxtPhotoTitleR1.SelectionFont.FontFamily, RTxtPhotoTitleR1.SelectionFont.Size, RTxtPhotoTitleR1.SelectionFont.Style)
             ' Assigning SelectedRtf replaces the target's selection, or inserts at the caret when
             ' nothing is selected.
