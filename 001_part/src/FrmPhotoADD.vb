@@ -58,8 +58,8 @@ Public Class FrmPhotoADD
             FrmMain.DragList.ListViewItemSorter = New ListViewItemComparer(2)
         End If
         If rbIns.Checked = True Then
-            If MaxPage = 300 Then
-                MsgBox("作成済みページ数が上限の" & 300 & "ページに達しているため、写真の挿入はできません。", vbCritical, "写真データ一括取り込み")
+            If MaxPage = ConstMaxP Then
+                MsgBox("作成済みページ数が上限の" & ConstMaxP & "ページに達しているため、写真の挿入はできません。", vbCritical, "写真データ一括取り込み")
                 Me.Enabled = True
                 Me.Close()
                 Exit Sub
@@ -76,8 +76,8 @@ Public Class FrmPhotoADD
                 '1ページ目に写真を３枚入ったら
                 If Btn_No = 3 Then
                     If Me.rbIns.Checked = True Then
-                        If MaxPage = 300 Then
-                            MsgBox("ページ数が上限の" & 300 & "ページを超えてしまうため、最後までデータを取り込むことができませんでした。", vbCritical, "写真データ一括取り込み")
+                        If MaxPage = ConstMaxP Then
+                            MsgBox("ページ数が上限の" & ConstMaxP & "ページを超えてしまうため、最後までデータを取り込むことができませんでした。", vbCritical, "写真データ一括取り込み")
                             Me.Enabled = True
                             Me.Close()
                             Exit Sub
@@ -96,15 +96,15 @@ Public Class FrmPhotoADD
                         ' In overwrite mode, moving onto the next page resets its layout, and
                         ' MaxPage grows when writing goes past the last page.
                         PageLayout(Page) = 0
-                        If Page > MaxPage Then MaxPage = Page
+                        If Page > MaxPage AndAlso idx <> FrmMain.DragList.Items.Count - 1 Then MaxPage = Page
 
                         ' MaxPage can only reach 301 through the Page > MaxPage step above. It is
                         ' set back to 300 and the remaining photos are skipped.
                         If MaxPage = 301 Then
-                            MsgBox("ページ数が上限の" & 300 & "ページを超えてしまうため、最後までデータを取り込むことができませんでした。", vbCritical, "写真データ一括取り込み")
+                            MsgBox("ページ数が上限の" & ConstMaxP & "ページを超えてしまうため、最後までデータを取り込むことができませんでした。", vbCritical, "写真データ一括取り込み")
                             Me.Enabled = True
                             Me.Close()
-                            MaxPage = 300
+                            MaxPage = ConstMaxP
                             Exit For
                         End If
                     End If
@@ -131,8 +131,8 @@ Public Class FrmPhotoADD
                 '1ページ目に写真を３枚入ったら
                 If Btn_No = 3 Then
                     If Me.rbIns.Checked = True Then
-                        If MaxPage = 300 Then
-                            MsgBox("ページ数が上限の" & 300 & "ページを超えてしまうため、最後までデータを取り込むことができませんでした。", vbCritical, "写真データ一括取り込み")
+                        If MaxPage = ConstMaxP Then
+                            MsgBox("ページ数が上限の" & ConstMaxP & "ページを超えてしまうため、最後までデータを取り込むことができませんでした。", vbCritical, "写真データ一括取り込み")
                             Me.Enabled = True
                             Me.Close()
                             Exit Sub
@@ -149,11 +149,11 @@ Public Class FrmPhotoADD
                         Btn_No = 0
                         Page += 1
                         PageLayout(Page) = 0
-                        If Page > MaxPage Then MaxPage = Page
+                        If Page > MaxPage AndAlso idx <> 0 Then MaxPage = Page
 
                         If MaxPage = 301 Then
-                            MsgBox("ページ数が上限の" & 300 & "ページを超えてしまうため、最後までデータを取り込むことができませんでした。", vbCritical, "写真データ一括取り込み")
-                            MaxPage = 300
+                            MsgBox("ページ数が上限の" & ConstMaxP & "ページを超えてしまうため、最後までデータを取り込むことができませんでした。", vbCritical, "写真データ一括取り込み")
+                            MaxPage = ConstMaxP
                             Exit For
                         End If
                     End If
@@ -200,12 +200,13 @@ Public Class FrmPhotoADD
                 Dim dateTaken As DateTime
                 strTemp = ASCII.GetString(myProperty.Value)
                 strTemp = strTemp.Trim(vbNullChar)
-                ' A date that does not match this pattern throws, and the exception is not caught
-                ' here. A photo without the tag keeps an empty PhotoDate.
-                dateTaken = DateTime.ParseExact(strTemp, _
+                ' A date that does not match this pattern is skipped. A photo without a readable
+                ' date keeps an empty PhotoDate.
+                If DateTime.TryParseExact(strTemp, _
                             "yyyy:MM:dd HH:mm:ss", _
-                            Nothing)
-                PhotoDate(Btn_No, Page) = dateTaken.ToString("yyyy/MM/dd")
+                            Nothing, Globalization.DateTimeStyles.None, dateTaken) Then
+                    PhotoDate(Btn_No, Page) = dateTaken.ToString("yyyy/MM/dd")
+                End If
             End If
         Next
         ' Disposing the Bitmap frees the file it holds open before FileLen reads it.
@@ -511,7 +512,7 @@ Public Class FrmPhotoADD
             Next
 
             For i As Short = 0 To Me.cmbSize.Items.Count - 1
-                If Me.cmbSize.Items(i) = Int(FcS.SizeInPoints) Then Me.cmbSize.SelectedIndex = i
+                If Me.cmbSize.Items(i) = FcS.SizeInPoints Then Me.cmbSize.SelectedIndex = i
             Next
 
             Select Case FcS.Style

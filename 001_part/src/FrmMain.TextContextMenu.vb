@@ -274,8 +274,7 @@ Partial Public Class FrmMain
     ' The temporary box takes the font at the target's caret, so the inserted RTF matches the
     ' surrounding text and not the temporary box's own font.
     If RTxtPhotoTitleR1.Visible = True Then
-            ' SelectionFont is Nothing when the selection mixes fonts, and reading FontFamily from
-            ' it would then throw.
+            ' Where the selection mixes fonts, RtfBox's SelectionFont gives the box's own font.
             RTxtTemp.Font = New Font(RTxtPhotoTitleR1.SelectionFont.FontFamily, RTxtPhotoTitleR1.SelectionFont.Size, RTxtPhotoTitleR1.SelectionFont.Style)
             ' Assigning SelectedRtf replaces the target's selection, or inserts at the caret when
             ' nothing is selected.
@@ -635,7 +634,7 @@ Partial Public Class FrmMain
 
         ' Rotation codes are 0 for none, 1 for 90 degrees right, 2 for 180 and 3 for 90 degrees
         ' left. The code for 180 is 2, not 3.
-        Select Case MameTurn(0, Page)
+        Select Case MameTurn(If(RTxtBoxR1.Visible, 0, If(RTxtBoxR2.Visible, 1, 2)), Page)
             Case 0
                 MenuM0.Checked = True
             Case 1
@@ -707,7 +706,7 @@ Partial Public Class FrmMain
         MenuM90L.Checked = False
         MenuM180.Checked = False
 
-        Select Case MameTurn(0, Page)
+        Select Case MameTurn(If(RTxtBoxR1.Visible, 0, If(RTxtBoxR2.Visible, 1, 2)), Page)
             Case 0
                 MenuM0.Checked = True
             Case 1
@@ -739,7 +738,7 @@ Partial Public Class FrmMain
         MenuM90L.Checked = False
         MenuM180.Checked = False
 
-        Select Case MameTurn(0, Page)
+        Select Case MameTurn(If(RTxtBoxR1.Visible, 0, If(RTxtBoxR2.Visible, 1, 2)), Page)
             Case 0
                 MenuM0.Checked = True
             Case 1
@@ -771,7 +770,7 @@ Partial Public Class FrmMain
         MenuM90L.Checked = False
         MenuM180.Checked = False
 
-        Select Case MameTurn(0, Page)
+        Select Case MameTurn(If(RTxtBoxR1.Visible, 0, If(RTxtBoxR2.Visible, 1, 2)), Page)
             Case 0
                 MenuM0.Checked = True
             Case 1
@@ -802,7 +801,7 @@ Partial Public Class FrmMain
         MenuM90L.Checked = False
         MenuM180.Checked = False
 
-        Select Case MameTurn(0, Page)
+        Select Case MameTurn(If(RTxtBoxR1.Visible, 0, If(RTxtBoxR2.Visible, 1, 2)), Page)
             Case 0
                 MenuM0.Checked = True
             Case 1

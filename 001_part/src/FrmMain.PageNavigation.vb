@@ -528,7 +528,7 @@ Partial Public Class FrmMain
         End If
 
         '次のページへ
-        If Page <> 300 Then
+        If Page <> ConstMaxP Then
 
             Page = Page + 1
 
@@ -854,8 +854,10 @@ Partial Public Class FrmMain
         'そうであればドロップ可とする
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             e.Effect = DragDropEffects.Copy
-        Else
+        ElseIf Dragpath <> "" Then
             e.Effect = DragDropEffects.Copy
+        Else
+            e.Effect = DragDropEffects.None
         End If
     End Sub
 
