@@ -22,7 +22,8 @@ Public Class AlbumFileTests
         Press(t, "OK")
         Dim file As String = Path.Combine(dir, name)
         FileDialog(file)
-        Wait(Function() IO.File.Exists(file) AndAlso Ui(Function() Not Frm.Text.EndsWith("*")))
+        ' The save is done when the form is enabled again; a .wpb is packed after the title loses its "*".
+        Wait(Function() IO.File.Exists(file) AndAlso Ui(Function() Frm.Enabled AndAlso Not Frm.Text.EndsWith("*")))
         Return file
     End Function
 
