@@ -22,8 +22,7 @@ Public Class AlbumFileTests
         Press(t, "OK")
         Dim file As String = Path.Combine(dir, name)
         FileDialog(file)
-        ' The save is done when the form is enabled again; a .wpb is packed after the title loses its "*".
-        Wait(Function() IO.File.Exists(file) AndAlso Ui(Function() Frm.Enabled AndAlso Not Frm.Text.EndsWith("*")))
+        Saved()
         Return file
     End Function
 

@@ -97,6 +97,11 @@ Public Module App
         Loop
     End Sub
 
+    ''' <summary>Waits until a save is done: the form is enabled again and its title has lost its "*". A .wpb is packed after the "*" goes, with DoEvents, so a step posted before this could run inside the packing.</summary>
+    Public Sub Saved()
+        Wait(Function() Ui(Function() Frm.Enabled AndAlso Not Frm.Text.EndsWith("*")))
+    End Sub
+
     ''' <summary>Saves the album as name.wpf with image copies beside the photos (名前を付けて保存); the file, once written.</summary>
     Public Function SaveNew(ByVal name As String) As String
         Post(Sub() Frm.Mnu_NewSave.PerformClick())

@@ -151,8 +151,7 @@ Public Class EditTests
         Press(t, "OK")
         Dim file As String = Path.Combine(dir, "drawn.wpb")
         FileDialog(file)
-        ' The save is done when the form is enabled again; a .wpb is packed after the title loses its "*".
-        Wait(Function() Ui(Function() Frm.Enabled AndAlso Not Frm.Text.EndsWith("*")))
+        Saved()
         NewAlbum()
         Post(Sub() Frm.Mnu_Open.PerformClick())
         FileDialog(file)

@@ -117,8 +117,7 @@ Public Class FileTypeTests
         Ui(Sub() Frm.BtnTurn1.PerformClick())
         Dim file As String = Path.Combine(dir, "over.wpb")
         SaveAs("画像データを含めて", file)
-        ' The save is done when the form is enabled again; a .wpb is packed after the title loses its "*".
-        Wait(Function() Ui(Function() Frm.Enabled AndAlso Not Frm.Text.EndsWith("*")))
+        Saved()
         NewAlbum()
         OpenFile(file)
         ' 上書き保存 of the opened .wpb packs it again from the unpacked photos.

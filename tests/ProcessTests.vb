@@ -19,8 +19,7 @@ Public Class ProcessTests
         Ui(Sub() Controls(t).OfType(Of RadioButton)().First(Function(r) r.Text.StartsWith(type)).Checked = True)
         Press(t, "OK")
         FileDialog(Path.Combine(dir, name))
-        ' The save is done when the form is enabled again; a .wpb is packed after the title loses its "*".
-        Wait(Function() Ui(Function() Frm.Enabled AndAlso Not Frm.Text.EndsWith("*")))
+        Saved()
         ' The test's own window leaves the album, so its title names it no more.
         NewAlbum()
         Return Path.Combine(dir, name)

@@ -671,12 +671,7 @@ Partial Public Class FrmMain
 
         ' CShort rounds to the nearest even whole number, so "2.5" gives a start page of 2 and
         ' "3.5" gives 4.
-        Try
-            D_CountStart = CShort(txtStartPage.Text)
-        Catch ex As Exception
-            MsgBox("開始ページ番号が正しくありません。", MsgBoxStyle.Information, "印刷データ確認")
-            Exit Sub
-        End Try
+        If Not CountStartRead(txtStartPage.Text, "印刷データ確認") Then Exit Sub
 
         Dim FPrint As New FrmPrint
         FPrint.ShowDialog()

@@ -259,14 +259,8 @@ Partial Public Class FrmMain
 
     Private Sub Indexpreview()
         Dim i As Short, pkIndex As PaperKind, szIndex As PaperSize, tStrip As ToolStrip, FL As String
-        Dim startNo As Short
 
-        Try
-            startNo = CShort(txtStartPage.Text)
-        Catch ex As Exception
-            MsgBox("開始ページ番号が正しくありません。", MsgBoxStyle.Information, "プレビューデータ確認")
-            Exit Sub
-        End Try
+        If Not CountStartRead(txtStartPage.Text, "プレビューデータ確認") Then Exit Sub
 
         TabMain.Focus()
 
@@ -307,8 +301,6 @@ Partial Public Class FrmMain
         Else
             D_PagePrint = True
         End If
-        ' The text was already checked at the start, before the captions were padded.
-        D_CountStart = CShort(txtStartPage.Text)
 
         'A4を指定
         PrtDocPage.DefaultPageSettings.Landscape = False
@@ -339,14 +331,8 @@ Partial Public Class FrmMain
     Private Sub Printpreview()
         Dim pkMain As PaperKind, szMain As PaperSize, i As Short, FL As String
         Dim tStrip As ToolStrip
-        Dim startNo As Short
 
-        Try
-            startNo = CShort(txtStartPage.Text)
-        Catch ex As Exception
-            MsgBox("開始ページ番号が正しくありません。", MsgBoxStyle.Information, "プレビューデータ確認")
-            Exit Sub
-        End Try
+        If Not CountStartRead(txtStartPage.Text, "プレビューデータ確認") Then Exit Sub
 
         TabMain.Focus()
 
@@ -385,9 +371,6 @@ Partial Public Class FrmMain
         Else
             D_PagePrint = True
         End If
-        ' Same conversion; the text was already checked at the start, before the captions were
-        ' padded.
-        D_CountStart = CShort(txtStartPage.Text)
 
         'A4/A3を指定
         If D_PrintSize = "A4" Then

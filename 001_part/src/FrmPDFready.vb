@@ -7,12 +7,7 @@ Public Class FrmPDFready
 			D_PagePrint = False
 		End If
 		'デフォルトカウント開始ページ
-		Try
-			D_CountStart = txtStartPage.Text
-		Catch ex As Exception
-			MsgBox("開始ページ番号が正しくありません。", MsgBoxStyle.Information, "印刷データ確認")
-			Exit Sub
-		End Try
+		If Not CountStartRead(txtStartPage.Text, "印刷データ確認") Then Exit Sub
 
 		If RdbAll.Checked = True Then	'すべてPDF出力
 			CoverPrint = True

@@ -307,12 +307,7 @@ Public Class FrmPrint
 
         ' The text has already been reduced to a positive number by txtStartPage_TextChanged, at
         ' most 4 characters long; one such as "9e99" is still outside the Short range.
-        Try
-            D_CountStart = txtStartPage.Text
-        Catch ex As Exception
-            MsgBox("開始ページ番号が正しくありません。", MsgBoxStyle.Information, "印刷データ確認")
-            Exit Sub
-        End Try
+        If Not CountStartRead(txtStartPage.Text, "印刷データ確認") Then Exit Sub
 
         If RdbImgL.Checked Then
             PrintImgQ = 1

@@ -694,4 +694,18 @@ Module MdlMain
         Return sz.Kind = pk OrElse (sz.Kind = System.Drawing.Printing.PaperKind.Custom AndAlso sz.PaperName = pk.ToString())
     End Function
 
+    ''' <summary>
+    ''' Sets D_CountStart from a start page box. Text the boxes let through that is outside the Short
+    ''' range, such as "9e99", is refused with a message under the caption, and False is returned.
+    ''' </summary>
+    Public Function CountStartRead(ByVal text As String, ByVal caption As String) As Boolean
+        Try
+            D_CountStart = CShort(text)
+            Return True
+        Catch ex As Exception
+            MsgBox("開始ページ番号が正しくありません。", MsgBoxStyle.Information, caption)
+            Return False
+        End Try
+    End Function
+
 End Module
