@@ -102,6 +102,11 @@ Public Module App
         Wait(Function() Ui(Function() Frm.Enabled AndAlso Not Frm.Text.EndsWith("*")))
     End Sub
 
+    ''' <summary>Waits until an album opened from the file dialog has loaded or stopped at a dialog: Mono may run a call from here inside the load, while its progress window opens, before the file is read.</summary>
+    Public Sub Opened()
+        Wait(Function() Ui(Function() Frm.Enabled OrElse Application.OpenForms.Cast(Of Form)().Any(Function(f) f.Modal)))
+    End Sub
+
     ''' <summary>Saves the album as name.wpf with image copies beside the photos (名前を付けて保存); the file, once written.</summary>
     Public Function SaveNew(ByVal name As String) As String
         Post(Sub() Frm.Mnu_NewSave.PerformClick())

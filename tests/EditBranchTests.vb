@@ -284,9 +284,11 @@ Public Class EditBranchTests
         Press(t, "OK")
         Dim file As String = Path.Combine(Path.GetDirectoryName(M.IoPath(M.FilePath(0, 1))), "typed.wpf")
         FileDialog(file)
+        Saved()
         NewAlbum()
         Post(Sub() Frm.Mnu_Open.PerformClick())
         FileDialog(file)
+        Opened()
         Dim want = From p In {1, 2} From s In {1, 2, 3} Select "T" & p & s & " A" & p & s & vbLf & "B" & p & s
         Assert.Equal(want, From p In {1, 2} From s In {0, 1, 2} Select Plain(M.PhotoTitle(s, p)) & " " & Plain(M.TextData(s, p)))
         ' Each keeps its font: titles ＭＳ ゴシック and texts ＭＳ 明朝, as 初期設定 gives them.

@@ -196,8 +196,16 @@ Public Class ElecOutputTests
     Public Sub GuidelineAndPhotoStandardChangeInTheirDialog()
         App.Start()
         NewAlbum(elec:=True)
+        ' Under 工事完成22.9 the 発注者コード takes 127 characters: the dialog kept on it cuts none.
+        Assert.Equal("工事完成22.9", M.DN_G)
+        Ui(Sub() Frm.txtHNo.Text = "1234567890AB")
         Post(Sub() Frm.Mnu_DenH.PerformClick())
         Dim d As Main.frmDenChange = CType(Find(Function(f) TypeOf f Is Main.frmDenChange), Main.frmDenChange)
+        Press(d, "OK")
+        Gone(d)
+        Assert.Equal("1234567890AB", Ui(Function() Frm.txtHNo.Text))
+        Post(Sub() Frm.Mnu_DenH.PerformClick())
+        d = CType(Find(Function(f) TypeOf f Is Main.frmDenChange), Main.frmDenChange)
         ' 電気通信設備編 平成16年6月 brings its own photo standard, 平成16年6月.
         Ui(Sub()
                d.cbBunrui.SelectedIndex = 1

@@ -68,6 +68,8 @@ Public Class ElecPrintTests
         ' The later folder first: the album follows the folders' numbers, not the order of work.
         DropOn("001施工状況写真", {Path.Combine(dir, "p3.jpg")})
         DropOn("000着手前及び完成写真", {Path.Combine(dir, "p1.jpg"), Path.Combine(dir, "p2.jpg")})
+        ' A file that is no photo of the folder (as a file manager leaves one) is not put on a page.
+        File.WriteAllText(Path.Combine(Ui(Function() M.IoPath(Frm.tv_Folder.SelectedNode.Name)), "Thumbs.db"), "")
         Fields()
         Dim pdf As String = Print()
         Assert.Equal("1", Regex.Match(Run("pdfinfo", """" & pdf & """"), "Pages:\s+(\d+)").Groups(1).Value)

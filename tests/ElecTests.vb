@@ -124,15 +124,23 @@ Public Class ElecTests
         Dim n As TreeNode = Node(Frm.tv_Folder, "000工事/001施工状況写真/000" & name)
         Pick("000工事/001施工状況写真/000" & name)
         Drop(Frm.tv_Folder, Ui(Function() New Drawing.Point(n.Bounds.X + 5, n.Bounds.Y + 3)), Directory.GetFiles(Photos(1)))
+        ' A file that is no photo of the folder (as a file manager leaves one) is passed over by the dialog's tree.
+        File.WriteAllText(XmlData() & "/000工事/000着手前及び完成写真/Thumbs.db", "")
         Pick("000工事/001施工状況写真")
         d = FolderDialog(Frm.btnFReName)
-        Ui(Sub() d.txt_FolderName.Text = "新しい区分")
+        ' The new name is the start of the old one.
+        Ui(Sub() d.txt_FolderName.Text = "施工")
         Press(d, "変更")
+        ' The root has no folder of its own to rename.
+        Ui(Sub() d.tv_Folder.SelectedNode = d.tv_Folder.Nodes(0))
+        Ui(Sub() d.txt_FolderName.Text = "新しい名前")
+        Press(d, "変更")
+        Assert.Equal("このフォルダの名前を変更することはできません。", Answer("OK"))
         CloseDialog(d)
         Assert.False(Directory.Exists(XmlData() & "/000工事/001施工状況写真"))
-        Assert.Equal({"工種：" & name & " (1)"}, Children(Node(Frm.tv_Folder, "000工事/001新しい区分")))
-        Dim dta As String = Directory.GetFiles(XmlData() & "/000工事/001新しい区分/000" & name & "/PhotoData", "*.dta").Single()
-        Assert.Equal("新しい区分", File.ReadAllLines(dta)(4))
+        Assert.Equal({"工種：" & name & " (1)"}, Children(Node(Frm.tv_Folder, "000工事/001施工")))
+        Dim dta As String = Directory.GetFiles(XmlData() & "/000工事/001施工/000" & name & "/PhotoData", "*.dta").Single()
+        Assert.Equal("施工", File.ReadAllLines(dta)(4))
     End Sub
 
     <Fact>
@@ -314,6 +322,13 @@ Public Class ElecTests
         Assert.NotEqual("", Ui(Function() Frm.txtRosen.Text))
         Choose(Of Main.FrmKanriHC)(Frm.btnHC, "OK", Function(d) {d.dgv_Dai, d.dgv_Chu, d.dgv_Sho, d.dgv_Sai})
         Assert.NotEqual("", Ui(Function() Frm.txtHNo.Text))
+        ' Closed with its close box, the dialog after a pick leaves the orderer boxes as they were.
+        Dim hc As String() = Ui(Function() {Frm.txtHNo.Text, Frm.txtHDai.Text, Frm.txtHChu.Text, Frm.txtHSho.Text})
+        Post(Sub() Frm.btnHC.PerformClick())
+        Dim h As Form = Find(Function(f) TypeOf f Is Main.FrmKanriHC)
+        Ui(Sub() h.Close())
+        Gone(h)
+        Assert.Equal(hc, Ui(Function() {Frm.txtHNo.Text, Frm.txtHDai.Text, Frm.txtHChu.Text, Frm.txtHSho.Text}))
         ' Cancel after a pick leaves the list as it was.
         Reveal(Frm.btnKouADD)
         Post(Sub() Frm.btnKouADD.PerformClick())

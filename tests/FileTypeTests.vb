@@ -37,6 +37,7 @@ Public Class FileTypeTests
     Private Shared Sub OpenFile(ByVal file As String)
         Post(Sub() Frm.Mnu_Open.PerformClick())
         FileDialog(file)
+        Opened()
         Ui(Sub() Frm.Refresh())
     End Sub
 
@@ -162,7 +163,8 @@ Public Class FileTypeTests
         For Each v As String In {"wpf3", "wpf2"}
             f = New List(Of String) From {"ファイルチェック：" & v, "1", "番号", "工事名"}
             If v = "wpf2" Then f.Add("12")
-            f.AddRange(cover) : f.Add(Path.Combine(dir, v & ".wpf"))
+            ' wpf2's origin line is empty: its relative photo paths resolve against where it is opened.
+            f.AddRange(cover) : f.Add(If(v = "wpf2", "", Path.Combine(dir, v & ".wpf")))
             f.AddRange({"備考", "コメント終了サイン", "p1.jpg", "", "p2.jpg"}) : f.AddRange(Rep(147, ""))
             f.AddRange({"一行目", "二行目"})
             For i As Integer = 1 To 150
@@ -207,6 +209,12 @@ Public Class FileTypeTests
         OpenFile(Path.Combine(dir, "wpf9.wpf"))
         Assert.Contains("ファイル形式が異なる", Answer("OK"))
         Assert.Equal("（無題）", M.PathName)
+        ' An empty file has no version line: refused alike, and the window is usable again.
+        IO.File.WriteAllText(Path.Combine(dir, "empty.wpf"), "")
+        NewAlbum()
+        OpenFile(Path.Combine(dir, "empty.wpf"))
+        Assert.Contains("ファイル形式が異なる", Answer("OK"))
+        Assert.True(Ui(Function() Frm.Enabled))
     End Sub
 
     <Fact>

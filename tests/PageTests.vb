@@ -162,10 +162,12 @@ Public Class PageTests
         Press(t, "OK")
         Dim file As String = Path.Combine(dir, "fields.wpf")
         FileDialog(file)
+        Saved()
         NewAlbum()
         Assert.Equal({"", "1"}, Ui(Function() {Frm.TxtTitle.Text, Frm.txtStartPage.Text}))
         Post(Sub() Frm.Mnu_Open.PerformClick())
         FileDialog(file)
+        Opened()
         Assert.Equal({"工事名の例", "施工者の例", "索引の題", "第12号", "5"},
                      Ui(Function() {Frm.TxtTitle.Text, Frm.TxtCoName.Text, Frm.txtTitle2.Text, Frm.txtKouNo.Text, Frm.txtStartPage.Text}))
         Assert.True(Ui(Function() Frm.RdbPrintNo.Checked AndAlso Not Frm.RdbPrintYes.Checked))

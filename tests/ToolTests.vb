@@ -174,7 +174,7 @@ Public Class ToolTests
         Ui(Sub() Controls(t).OfType(Of RadioButton)().First(Function(r) r.Text.StartsWith("画像データを含めずに")).Checked = True)
         Press(t, "OK")
         FileDialog(file)
-        Ui(Sub() Frm.Refresh())
+        Saved()
         Assert.True(IO.File.Exists(file))
         NewAlbum()
         Dim moved As String = Path.Combine(NewHome(), "写真 帳")
@@ -182,6 +182,7 @@ Public Class ToolTests
         If inPhotoFolder Then file = Path.Combine(moved, "album.wpf")
         Post(Sub() Frm.Mnu_Open.PerformClick())
         FileDialog(file)
+        Opened()
         Return moved
     End Function
 

@@ -383,6 +383,10 @@ Public Class FrmFolderADD
 
                 End If
 
+            ElseIf Me.tv_Folder.SelectedNode.Parent Is Nothing Then
+                ' The root node has no folder of its own to rename.
+                Text = "フォルダの編集"
+                LV0Change()
             Else
 
                 '◆親ノードの場所を指す
@@ -840,10 +844,10 @@ Public Class FrmFolderADD
         Dim k As Short
         Fname = ""
 
-        ' This finds a space in the node text, then drops the level prefix. 予備n： is four
-        ' characters; the other prefixes, such as 工種：, are three. Cutting to the typed length
-        ' removes the trailing space and any (n) photo count. Example: 予備1：足場 (2) with 足場 typed
-        ' gives 足場, so nothing is renamed.
+        ' This finds the last space in the node text, then drops the level prefix. 予備n： is four
+        ' characters; the other prefixes, such as 工種：, are three. Cutting before that space
+        ' removes it and any (n) photo count. Example: 予備1：足場 (2) gives 足場, so typing 足場
+        ' renames nothing.
         For k = 1 To CShort(Me.tv_Folder.SelectedNode.Text.Length)
             Fname = Me.tv_Folder.SelectedNode.Text
             If Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Right(Fname, k), 1) = " " Then
@@ -854,7 +858,7 @@ Public Class FrmFolderADD
 
                 End If
 
-                Fname = Microsoft.VisualBasic.Left(Fname, txt_FolderName.TextLength)
+                Fname = Microsoft.VisualBasic.Left(Fname, Fname.Length - k)
                 Exit For
 
             End If
@@ -1369,11 +1373,12 @@ Public Class FrmFolderADD
             ' 未分類フォルダのDataフォルダのNO最大値を求める（画像参照）
             Dim dataDirectoryInfo As New System.IO.DirectoryInfo(NodeX2.Name)
             For Each D As System.IO.FileInfo In dataDirectoryInfo.GetFiles()
-                ' Every file directly in the folder must have digits after its first character, or
-                ' Int32.Parse throws. Example: a name whose tail is 0000012 marks PhotoNo(12).
+                ' A file without digits after its first character is not a photo of this folder and
+                ' is skipped. Example: a name whose tail is 0000012 marks PhotoNo(12).
                 ' MaxPhotoNo ends as the highest number plus one, and ReDim Preserve grows the
                 ' array while keeping earlier marks.
-                Dim NO As Short = CShort(System.Int32.Parse(Microsoft.VisualBasic.Mid(System.IO.Path.GetFileNameWithoutExtension(D.Name), 2)))
+                Dim NO As Short
+                If Not Short.TryParse(Microsoft.VisualBasic.Mid(System.IO.Path.GetFileNameWithoutExtension(D.Name), 2), NO) Then Continue For
                 If MaxPhotoNo <= NO Then
                     MaxPhotoNo = CShort(NO + 1)
                     ReDim Preserve PhotoNo(MaxPhotoNo)
@@ -1388,7 +1393,8 @@ Public Class FrmFolderADD
 
                 ' Inside PhotoData, only names starting with D are counted.
                 If Microsoft.VisualBasic.Left(pD.Name, 1) = "D" Then
-                    Dim NO As Short = CShort(System.Int32.Parse(Microsoft.VisualBasic.Mid(System.IO.Path.GetFileNameWithoutExtension(pD.Name), 2)))
+                    Dim NO As Short
+                    If Not Short.TryParse(Microsoft.VisualBasic.Mid(System.IO.Path.GetFileNameWithoutExtension(pD.Name), 2), NO) Then Continue For
                     If MaxSankoNo <= NO Then
                         MaxSankoNo = CShort(NO + 1)
                         ReDim Preserve SankoNo(MaxSankoNo)
@@ -1633,7 +1639,8 @@ Public Class FrmFolderADD
 
             ' フォルダのDataフォルダのNO最大値を求める（画像参照）
             For Each D As System.IO.FileInfo In dataDirectoryInfo.GetFiles()
-                Dim NO As Short = CShort(System.Int32.Parse(Mid(System.IO.Path.GetFileNameWithoutExtension(D.Name), 2)))
+                Dim NO As Short
+                If Not Short.TryParse(Mid(System.IO.Path.GetFileNameWithoutExtension(D.Name), 2), NO) Then Continue For
                 If MaxPhotoNo <= NO Then
                     MaxPhotoNo = CShort(NO + 1)
                     ReDim Preserve PhotoNo(MaxPhotoNo)
@@ -1647,7 +1654,8 @@ Public Class FrmFolderADD
 
                 If Microsoft.VisualBasic.Left(pD.Name, 1) = "D" Then
 
-                    Dim NO As Short = CShort(System.Int32.Parse(Mid(System.IO.Path.GetFileNameWithoutExtension(pD.Name), 2)))
+                    Dim NO As Short
+                    If Not Short.TryParse(Mid(System.IO.Path.GetFileNameWithoutExtension(pD.Name), 2), NO) Then Continue For
                     If MaxSankoNo <= NO Then
                         MaxSankoNo = CShort(NO + 1)
                         ReDim Preserve SankoNo(MaxSankoNo)

@@ -30,10 +30,10 @@ Partial Public Class FrmMain
             Dim NOfile As FileInfo
             Dim NoVal As Short
             For Each NOfile In DInfo.GetFiles
-                ' The name without extension, minus its first character, must be a whole number
-                ' from 0 to 32767. Otherwise Integer.Parse or CShort throws, and here no Try
-                ' catches it. Example: "P0012.jpg" gives "0012", then 12.
-                NoVal = CShort(Integer.Parse(Mid(Path.GetFileNameWithoutExtension(NOfile.Name), 2)))
+                ' The name without extension, minus its first character, is a whole number from 0
+                ' to 32767; a file whose name is not is no photo of the folder and is skipped.
+                ' Example: "P0012.jpg" gives "0012", then 12.
+                If Not Short.TryParse(Mid(Path.GetFileNameWithoutExtension(NOfile.Name), 2), NoVal) Then Continue For
                 If MaxPhotoNo <= NoVal Then
                     ' The flag array grows so that index NoVal fits. With MaxPhotoNo 5 and NoVal
                     ' 12, MaxPhotoNo becomes 13 and PhotoNo gets bounds 0 to 13. It only grows,
@@ -54,7 +54,7 @@ Partial Public Class FrmMain
                 ' Only files whose name starts with "D" count towards SankoNo. Other files in
                 ' PhotoData are ignored.
                 If Not (Strings.Left(NosanFile.Name, 1) = "D") Then Continue For
-                NosanNoVal = CShort(Integer.Parse(Mid(Path.GetFileNameWithoutExtension(NosanFile.Name), 2)))
+                If Not Short.TryParse(Mid(Path.GetFileNameWithoutExtension(NosanFile.Name), 2), NosanNoVal) Then Continue For
                 If MaxSankoNo <= NosanNoVal Then
                     MaxSankoNo = CShort(NosanNoVal + 1)
                     ReDim Preserve SankoNo(MaxSankoNo)
@@ -215,9 +215,8 @@ Partial Public Class FrmMain
             Dim NosanFile As FileInfo
             Dim NosanNoVal As Short
             For Each NOfile In DInfo.GetFiles
-                ' Same numbering rule as in tv_folderLoad. Here an exception ends the caller's
-                ' whole tree walk.
-                NoVal = CShort(Integer.Parse(Mid(Path.GetFileNameWithoutExtension(NOfile.Name), 2)))
+                ' Same numbering rule as in tv_folderLoad.
+                If Not Short.TryParse(Mid(Path.GetFileNameWithoutExtension(NOfile.Name), 2), NoVal) Then Continue For
                 If MaxPhotoNo <= NoVal Then
                     MaxPhotoNo = CShort(NoVal + 1)
                     ReDim Preserve PhotoNo(MaxPhotoNo)
@@ -228,7 +227,7 @@ Partial Public Class FrmMain
             PhotoDataInfo = New DirectoryInfo(SubNode.Name & "\PhotoData")
             For Each NosanFile In PhotoDataInfo.GetFiles
                 If Strings.Left(NosanFile.Name, 1) = "D" Then
-                    NosanNoVal = CShort(Integer.Parse(Mid(Path.GetFileNameWithoutExtension(NosanFile.Name), 2)))
+                    If Not Short.TryParse(Mid(Path.GetFileNameWithoutExtension(NosanFile.Name), 2), NosanNoVal) Then Continue For
                     If MaxSankoNo <= NosanNoVal Then
                         MaxSankoNo = CShort(NosanNoVal + 1)
                         ReDim Preserve SankoNo(MaxSankoNo)

@@ -175,9 +175,14 @@ Partial Public Class FrmMain
         tabDoboku20_5.Visible = False
 
         i = FreeFile()
-        FileOpen(i, PathName, OpenMode.Input)
-        ' Only the first line is read, as the version tag.
-        tempVer = LineInput(i)
+        ' Only the first line is read, as the version tag. A file that can't be read gives no tag
+        ' and ends in the format error below.
+        Try
+            FileOpen(i, PathName, OpenMode.Input)
+            tempVer = LineInput(i)
+        Catch ex As Exception
+            tempVer = ""
+        End Try
 
         ' wpf6 tags are renamed to their wpf5 equivalents because the loader Select below has no
         ' wpf6 cases. Without this mapping, wpf6 files would fall through to the format error.
@@ -394,7 +399,6 @@ Partial Public Class FrmMain
 
                     Dim strStream As New FileStream(FilePath(Btn_No, Page), FileMode.Open, FileAccess.Read)
                     Dim img As Bitmap = System.Drawing.Image.FromStream(strStream)
-                    strStream.Close()
 
                     ' Rotation is applied before the ratio is taken, so turns 1 and 3 swap width
                     ' and height.
@@ -409,6 +413,8 @@ Partial Public Class FrmMain
                     ' frame ratio. A 3000x2000 photo gives h 0.667, so DW 1584 and DH 1056. A
                     ' 2000x3000 photo gives h 1.5, so DW 792 and DH 1188.
                     Dim h As Single = CSng(img.Height / img.Width)
+                    ' The image reads from its stream until here, so the stream is closed only now.
+                    strStream.Close()
 
                     Dim DW As Short
                     Dim DH As Short
@@ -424,7 +430,9 @@ Partial Public Class FrmMain
                     '写真枠の縦横が既定値(横1584，縦1188)である場合に，画像の縦横をチェック，大きい寸法を抽出し，それを枠の寸法とする．
 
                     Dim strStream_D As New FileStream(DrawPath(Btn_No, Page), FileMode.Open, FileAccess.Read)
-                    Dim imgD As Bitmap = System.Drawing.Image.FromStream(strStream_D)
+                    ' A copy, so that the overlay can still be read after its stream is closed and
+                    ' its file is overwritten below.
+                    Dim imgD As Bitmap = New Bitmap(System.Drawing.Image.FromStream(strStream_D))
                     strStream_D.Close()
 
                     ' Only overlays still at the default 1584x1188 are cropped, so an overlay that

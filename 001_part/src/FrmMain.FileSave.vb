@@ -174,10 +174,10 @@ Partial Public Class FrmMain
                 Next
             Next
             If DrawData = True Then
-                ' With D_SaveOPT set, foldername is left as it is, so draw data goes into the same
-                ' folder as the images. In that case tmpPathName already lies in foldername and
-                ' stays unchanged.
-                If D_SaveOPT Then
+                ' When the images were written above (D_SaveOPT, or outside 工事写真モード),
+                ' foldername is left as it is, so draw data goes into the same folder as the
+                ' images. In that case tmpPathName already lies in foldername and stays unchanged.
+                If foldername <> "" Then
                 Else
                     MsgBox("写真データに描画データもしくはトリミングデータが含まれているため、ファイル名と同名のフォルダ内に写真帳ファイルと描画データを保存します。", MsgBoxStyle.Information)
                     foldername = System.IO.Path.GetDirectoryName(tmpPathName) & "\" & System.IO.Path.GetFileNameWithoutExtension(tmpPathName)

@@ -292,6 +292,7 @@ Partial Public Class FrmMain
         KanriTMP(1) = ""
         KanriTMP(2) = ""
         KanriTMP(3) = ""
+        KanriTMP(4) = ""
     End Sub
 
     ''' <summary>

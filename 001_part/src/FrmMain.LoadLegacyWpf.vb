@@ -306,9 +306,9 @@ GetNext:
 
             PathData = LineInput(FNo)
             ' Relative photo paths resolve against the location recorded in the file, not against
-            ' where the file is opened now. Both branches give that same text.
+            ' where the file is opened now. An empty line falls back to where it is opened now.
             OldPathName = PathData '記録元ファイル位置（なければ初期化 ＞＞ 今のファイルの場所）
-            If OldPathName <> PathName Then
+            If OldPathName <> "" Then
                 FileData = OldPathName
             Else
                 FileData = PathName

@@ -82,9 +82,9 @@ Partial Public Class FrmMain
             tStr = LineInput(i4)
             OldPathName = tStr
 
-            ' Both branches leave oldPath equal to OldPathName, the path stored in the file when
-            ' it was saved.
-            If OldPathName <> PathName Then
+            ' oldPath is OldPathName, the path stored in the file when it was saved. An empty line
+            ' falls back to where the file is opened now.
+            If OldPathName <> "" Then
                 oldPath = OldPathName
             Else
                 oldPath = PathName

@@ -125,9 +125,9 @@ Partial Public Class FrmMain
 
             fName = LineInput(ii)
             OldPathName = fName
-            ' Both branches give tmpFp the stored path. Photo and Mame names therefore resolve
-            ' relative to where the album was saved, not where it is opened from.
-            If OldPathName <> PathName Then
+            ' tmpFp is the stored path, or where the album is opened from when that line is empty.
+            ' Photo and Mame names therefore resolve relative to where the album was saved.
+            If OldPathName <> "" Then
                 tmpFp = OldPathName
             Else
                 tmpFp = PathName

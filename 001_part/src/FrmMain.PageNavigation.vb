@@ -729,6 +729,7 @@ Partial Public Class FrmMain
                     Else
                         MametmpImg(Btn_No) = New Bitmap(sfile, 80 * pcX, 80)
                     End If
+                    sfile.Dispose()
 
                 End Using
 
@@ -742,6 +743,7 @@ Partial Public Class FrmMain
                 Else
                     MametmpImg(Btn_No) = New Bitmap(sfile2, 80 * pcX, 80)
                 End If
+                sfile2.Dispose()
 
             End If
 
@@ -759,9 +761,10 @@ Partial Public Class FrmMain
         Catch ex As Exception
             Activate()
             MsgBox("未対応の形式です。", MsgBoxStyle.Exclamation + MsgBoxStyle.MsgBoxSetForeground, "読み込みエラー")
-            ' The inset path is cleared after a failure, so later refreshes do not try the same
-            ' file again.
+            ' The inset path and image are cleared after a failure, so later refreshes do not try
+            ' the same file again or show the slot's earlier inset.
             MamePath(Btn_No, Page) = ""
+            MametmpImg(Btn_No) = Nothing
         End Try
 
     End Sub
@@ -807,7 +810,7 @@ Partial Public Class FrmMain
             Btn_No = 0
             MameImgred()
             PctMame1.Image = MametmpImg(0)
-            MameSize(0, Page) = Format(FileLen(MamePath(0, Page)), "0,0")
+            If MamePath(0, Page) <> "" Then MameSize(0, Page) = Format(FileLen(MamePath(0, Page)), "0,0")
         Else
             PctMame1.Image = Nothing
         End If
@@ -816,7 +819,7 @@ Partial Public Class FrmMain
             Btn_No = 1
             MameImgred()
             PctMame2.Image = MametmpImg(1)
-            MameSize(1, Page) = Format(FileLen(MamePath(1, Page)), "0,0")
+            If MamePath(1, Page) <> "" Then MameSize(1, Page) = Format(FileLen(MamePath(1, Page)), "0,0")
         Else
             PctMame2.Image = Nothing
         End If
@@ -825,7 +828,7 @@ Partial Public Class FrmMain
             Btn_No = 2
             MameImgred()
             PctMame3.Image = MametmpImg(2)
-            MameSize(2, Page) = Format(FileLen(MamePath(2, Page)), "0,0")
+            If MamePath(2, Page) <> "" Then MameSize(2, Page) = Format(FileLen(MamePath(2, Page)), "0,0")
         Else
             PctMame3.Image = Nothing
         End If

@@ -100,6 +100,7 @@ Partial Public Class FrmMain
                     Else
                         tmpImg(Btn_No) = New Bitmap(img, 208 * RatioH, 208)
                     End If
+                    img.Dispose()
                 End Using
 
             Else

@@ -51,6 +51,9 @@ Partial Public Class FrmMain
 
         For Each fInfo1 As System.IO.FileInfo In files1
 
+            ' A file without its .dta in PhotoData is not a photo of this folder.
+            If Not System.IO.File.Exists(fInfo1.DirectoryName & "\PhotoData\" & System.IO.Path.GetFileNameWithoutExtension(fInfo1.Name) & ".dta") Then Continue For
+
             ' Page 301 means all 300 pages are full. The check runs before a file is loaded, so
             ' the 301st page never gets data. Cxl makes the message show once; later files and
             ' calls exit quietly.
@@ -384,7 +387,7 @@ Partial Public Class FrmMain
         L_K6.Text = "請負者名"
         btnHC.Location = New System.Drawing.Point(204, 26)
         txtHNo.Size = New Point(97, 20)
-        txtHNo.Text = Microsoft.VisualBasic.Left(txtHNo.Text, 8)
+        If DN_G <> "工事完成22.9" Then txtHNo.Text = Microsoft.VisualBasic.Left(txtHNo.Text, 8)
         txtHNo.MaxLength = 8
         txtHNo.TextAlign = HorizontalAlignment.Center
         L_K7.Text = "施設名称"
@@ -405,8 +408,8 @@ Partial Public Class FrmMain
             If DN_G = "工事完成22.9" Then
                 btnHC.Location = New System.Drawing.Point(406, 26)
                 txtHNo.Size = New Point(299, 20)
-                ' 工事完成22.9 widens the field to 127 characters but keeps text already truncated to
-                ' 8 by the reset above.
+                ' 工事完成22.9 widens the field to 127 characters, and the reset above keeps its text
+                ' whole.
                 txtHNo.MaxLength = 127
                 txtHNo.TextAlign = HorizontalAlignment.Left
             Else

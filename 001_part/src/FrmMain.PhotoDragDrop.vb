@@ -402,11 +402,11 @@ Partial Public Class FrmMain
         If DN <> " 【工事写真モード】" Then
             e.Effect = DragDropEffects.None
         Else
-            ' Both branches allow Copy, so any data format is accepted once the mode matches.
-            If e.Data.GetDataPresent(DataFormats.FileDrop) Then
+            ' Files from outside and a drag from LstFile (which sets Dragpath) are accepted.
+            If e.Data.GetDataPresent(DataFormats.FileDrop) Or Dragpath <> "" Then
                 e.Effect = DragDropEffects.Copy
             Else
-                e.Effect = DragDropEffects.Copy
+                e.Effect = DragDropEffects.None
             End If
         End If
     End Sub
@@ -501,10 +501,10 @@ Partial Public Class FrmMain
         If DN <> " 【工事写真モード】" Then
             e.Effect = DragDropEffects.None
         Else
-            If e.Data.GetDataPresent(DataFormats.FileDrop) Then
+            If e.Data.GetDataPresent(DataFormats.FileDrop) Or Dragpath <> "" Then
                 e.Effect = DragDropEffects.Copy
             Else
-                e.Effect = DragDropEffects.Copy
+                e.Effect = DragDropEffects.None
             End If
         End If
     End Sub
@@ -599,10 +599,10 @@ Partial Public Class FrmMain
         If DN <> " 【工事写真モード】" Then
             e.Effect = DragDropEffects.None
         Else
-            If e.Data.GetDataPresent(DataFormats.FileDrop) Then
+            If e.Data.GetDataPresent(DataFormats.FileDrop) Or Dragpath <> "" Then
                 e.Effect = DragDropEffects.Copy
             Else
-                e.Effect = DragDropEffects.Copy
+                e.Effect = DragDropEffects.None
             End If
         End If
     End Sub
@@ -616,6 +616,8 @@ Partial Public Class FrmMain
 
         'ここにコピー元のファイル名を入れる
         LstFile.DoDragDrop(Dragpath, DragDropEffects.All)
+        ' A drag dropped elsewhere or cancelled leaves no path for a later drop from outside.
+        Dragpath = ""
 
     End Sub
 

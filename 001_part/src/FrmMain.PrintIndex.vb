@@ -74,6 +74,7 @@ Partial Public Class FrmMain
                         '写真＆描画
                         On Error GoTo Err_Renamed
                         If FilePath(PhotoCount, PrtPage) <> "" Then
+                            tmpImg(PhotoCount) = Nothing
                             PhotoBitmap = New Bitmap(IoPath(FilePath(PhotoCount, PrtPage)))
                             ' Scales the photo to 200 * PrintImgQ pixels wide, keeping its aspect.
                             ' For example, PrintImgQ 2 and a 3000 by 2000 photo give 400 by about
@@ -150,6 +151,7 @@ Partial Public Class FrmMain
                         '写真＆描画
                         On Error GoTo Err_Renamed
                         If FilePath(PhotoCount, PrtPage) <> "" Then
+                            tmpImg(PhotoCount) = Nothing
                             PhotoBitmap = New Bitmap(IoPath(FilePath(PhotoCount, PrtPage)))
                             tmpImg(PhotoCount) = New Bitmap(PhotoBitmap, 200 * PrintImgQ, 200 * PrintImgQ / (PhotoBitmap.Width / PhotoBitmap.Height))
                             Select Case PhotoTurn(PhotoCount, PrtPage)
@@ -216,6 +218,7 @@ Partial Public Class FrmMain
                     '写真＆描画
                     On Error GoTo Err_Renamed
                     If FilePath(PhotoCount, PrtPage) <> "" Then
+                        tmpImg(PhotoCount) = Nothing
                         PhotoBitmap = New Bitmap(IoPath(FilePath(PhotoCount, PrtPage)))
                         tmpImg(PhotoCount) = New Bitmap(PhotoBitmap, 200 * PrintImgQ, 200 * PrintImgQ / (PhotoBitmap.Width / PhotoBitmap.Height))
                         Select Case PhotoTurn(PhotoCount, PrtPage)
@@ -269,6 +272,7 @@ Partial Public Class FrmMain
                     '写真＆描画
                     On Error GoTo Err_Renamed
                     If FilePath(PhotoCount, PrtPage) <> "" Then
+                        tmpImg(PhotoCount) = Nothing
                         PhotoBitmap = New Bitmap(IoPath(FilePath(PhotoCount, PrtPage)))
                         tmpImg(PhotoCount) = New Bitmap(PhotoBitmap, 200 * PrintImgQ, 200 * PrintImgQ / (PhotoBitmap.Width / PhotoBitmap.Height))
                         Select Case PhotoTurn(PhotoCount, PrtPage)
@@ -324,6 +328,7 @@ Partial Public Class FrmMain
                     '写真＆描画
                     On Error GoTo Err_Renamed
                     If FilePath(PhotoCount, PrtPage) <> "" Then
+                        tmpImg(PhotoCount) = Nothing
                         PhotoBitmap = New Bitmap(IoPath(FilePath(PhotoCount, PrtPage)))
                         tmpImg(PhotoCount) = New Bitmap(PhotoBitmap, 200 * PrintImgQ, 200 * PrintImgQ / (PhotoBitmap.Width / PhotoBitmap.Height))
                         Select Case PhotoTurn(PhotoCount, PrtPage)
@@ -374,6 +379,7 @@ Partial Public Class FrmMain
                     '写真＆描画
                     On Error GoTo Err_Renamed
                     If FilePath(PhotoCount, PrtPage) <> "" Then
+                        tmpImg(PhotoCount) = Nothing
                         PhotoBitmap = New Bitmap(IoPath(FilePath(PhotoCount, PrtPage)))
                         tmpImg(PhotoCount) = New Bitmap(PhotoBitmap, 200 * PrintImgQ, 200 * PrintImgQ / (PhotoBitmap.Width / PhotoBitmap.Height))
                         Select Case PhotoTurn(PhotoCount, PrtPage)

@@ -282,6 +282,7 @@ Partial Public Class FrmMain
 
                         If FilePath(i, PrtPage) <> "" Then
                             Dim bFile As Bitmap
+                            tmpImg(i) = Nothing
                             bFile = New Bitmap(IoPath(FilePath(i, PrtPage)))
                             ' The photo is resampled to 400 × PrintImgQ pixels wide with its
                             ' aspect ratio kept. For example, a 4000 × 3000 source with PrintImgQ
@@ -374,6 +375,7 @@ Partial Public Class FrmMain
                         '番号
                         If MamePath(i, PrtPage) <> "" And Mamezu(i, PrtPage) = 1 Then
                             Dim bFile As Bitmap
+                            tmpImg(i) = Nothing
                             bFile = New Bitmap(IoPath(MamePath(i, PrtPage)))
                             ' Reference images are resampled to 320 × PrintImgQ pixels wide,
                             ' smaller than photos, and reuse tmpImg for the same slot.
@@ -444,6 +446,7 @@ Partial Public Class FrmMain
 
                         If FilePath(i, PrtPage) <> "" Then
                             Dim bFile As Bitmap
+                            tmpImg(i) = Nothing
                             bFile = New Bitmap(IoPath(FilePath(i, PrtPage)))
                             tmpImg(i) = New Bitmap(bFile, 400 * PrintImgQ, 400 * PrintImgQ / (bFile.Width / bFile.Height))
 
@@ -529,6 +532,7 @@ Partial Public Class FrmMain
                         '番号
                         If MamePath(i, PrtPage) <> "" And Mamezu(i, PrtPage) = 1 Then
                             Dim bFile As Bitmap
+                            tmpImg(i) = Nothing
                             bFile = New Bitmap(IoPath(MamePath(i, PrtPage)))
                             tmpImg(i) = New Bitmap(bFile, 320 * PrintImgQ, 320 * PrintImgQ / (bFile.Width / bFile.Height))
                             bFile.Dispose()
@@ -701,6 +705,7 @@ Partial Public Class FrmMain
                         End If
 
                         Dim bFile As Bitmap
+                        tmpImg(0) = Nothing
                         bFile = New Bitmap(IoPath(FilePath(0, PrtPage)))
                         tmpImg(0) = New Bitmap(bFile, 400 * PrintImgQ, 400 * PrintImgQ / (bFile.Width / bFile.Height))
 
@@ -757,6 +762,7 @@ Partial Public Class FrmMain
                         End If
 
                         Dim bFile As Bitmap
+                        tmpImg(1) = Nothing
                         bFile = New Bitmap(IoPath(FilePath(1, PrtPage)))
                         tmpImg(1) = New Bitmap(bFile, 400 * PrintImgQ, 400 * PrintImgQ / (bFile.Width / bFile.Height))
                         bFile.Dispose()
@@ -873,6 +879,7 @@ Partial Public Class FrmMain
 
                     If MamePath(0, PrtPage) <> "" And Mamezu(0, PrtPage) = 1 Then
                         Dim bFile As Bitmap
+                        tmpImg(0) = Nothing
                         bFile = New Bitmap(IoPath(MamePath(0, PrtPage)))
                         tmpImg(0) = New Bitmap(bFile, 320 * PrintImgQ, 320 * PrintImgQ / (bFile.Width / bFile.Height))
                         bFile.Dispose()
@@ -914,6 +921,7 @@ Partial Public Class FrmMain
                     '番号枠
                     If MamePath(1, PrtPage) <> "" And Mamezu(1, PrtPage) = 1 Then
                         Dim bFile As Bitmap
+                        tmpImg(1) = Nothing
                         bFile = New Bitmap(IoPath(MamePath(1, PrtPage)))
                         tmpImg(1) = New Bitmap(bFile, 320 * PrintImgQ, 320 * PrintImgQ / (bFile.Width / bFile.Height))
                         bFile.Dispose()
@@ -1088,6 +1096,7 @@ Partial Public Class FrmMain
                         End If
 
                         Dim bFile As Bitmap
+                        tmpImg(0) = Nothing
                         bFile = New Bitmap(IoPath(FilePath(0, PrtPage)))
                         tmpImg(0) = New Bitmap(bFile, 400 * PrintImgQ, 400 * PrintImgQ / (bFile.Width / bFile.Height))
                         '写真回転
@@ -1143,6 +1152,7 @@ Partial Public Class FrmMain
                         End If
 
                         Dim bFile As Bitmap
+                        tmpImg(1) = Nothing
                         bFile = New Bitmap(IoPath(FilePath(1, PrtPage)))
                         tmpImg(1) = New Bitmap(bFile, 400 * PrintImgQ, 400 * PrintImgQ / (bFile.Width / bFile.Height))
 
@@ -1255,6 +1265,7 @@ Partial Public Class FrmMain
                     End If
                     If MamePath(0, PrtPage) <> "" And Mamezu(0, PrtPage) = 1 Then
                         Dim bFile As Bitmap
+                        tmpImg(0) = Nothing
                         bFile = New Bitmap(IoPath(MamePath(0, PrtPage)))
                         tmpImg(0) = New Bitmap(bFile, 320 * PrintImgQ, 320 * PrintImgQ / (bFile.Width / bFile.Height))
                         bFile.Dispose()
@@ -1299,6 +1310,7 @@ Partial Public Class FrmMain
 
                     If MamePath(1, PrtPage) <> "" And Mamezu(1, PrtPage) = 1 Then
                         Dim bFile As Bitmap
+                        tmpImg(1) = Nothing
                         bFile = New Bitmap(IoPath(MamePath(1, PrtPage)))
                         tmpImg(1) = New Bitmap(bFile, 320 * PrintImgQ, 320 * PrintImgQ / (bFile.Width / bFile.Height))
                         bFile.Dispose()

@@ -1162,6 +1162,7 @@ Public Class FrmTextEdit
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Dragpath = lblTan1.Text
             Me.lblTan1.DoDragDrop(Me.lblTan1.Text, DragDropEffects.All)
+            Dragpath = ""
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
             Tanchange()
         End If
@@ -1171,6 +1172,7 @@ Public Class FrmTextEdit
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Dragpath = lblTan2.Text
             Me.lblTan2.DoDragDrop(Me.lblTan2.Text, DragDropEffects.All)
+            Dragpath = ""
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
             Tanchange()
         End If
@@ -1180,6 +1182,7 @@ Public Class FrmTextEdit
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Dragpath = lblTan3.Text
             Me.lblTan3.DoDragDrop(Me.lblTan3.Text, DragDropEffects.All)
+            Dragpath = ""
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
             Tanchange()
         End If
@@ -1189,6 +1192,7 @@ Public Class FrmTextEdit
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Dragpath = lblTan4.Text
             Me.lblTan4.DoDragDrop(Me.lblTan4.Text, DragDropEffects.All)
+            Dragpath = ""
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
             Tanchange()
         End If
@@ -1198,6 +1202,7 @@ Public Class FrmTextEdit
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Dragpath = lblTan5.Text
             Me.lblTan5.DoDragDrop(Me.lblTan5.Text, DragDropEffects.All)
+            Dragpath = ""
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
             Tanchange()
         End If
@@ -1207,6 +1212,7 @@ Public Class FrmTextEdit
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Dragpath = lblTan6.Text
             Me.lblTan6.DoDragDrop(Me.lblTan6.Text, DragDropEffects.All)
+            Dragpath = ""
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
             Tanchange()
         End If
@@ -1216,6 +1222,7 @@ Public Class FrmTextEdit
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Dragpath = lblTan7.Text
             Me.lblTan7.DoDragDrop(Me.lblTan7.Text, DragDropEffects.All)
+            Dragpath = ""
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
             Tanchange()
         End If
@@ -1225,6 +1232,7 @@ Public Class FrmTextEdit
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Dragpath = lblTan8.Text
             Me.lblTan8.DoDragDrop(Me.lblTan8.Text, DragDropEffects.All)
+            Dragpath = ""
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
             Tanchange()
         End If
@@ -1234,6 +1242,7 @@ Public Class FrmTextEdit
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Dragpath = lblTan9.Text
             Me.lblTan9.DoDragDrop(Me.lblTan9.Text, DragDropEffects.All)
+            Dragpath = ""
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
             Tanchange()
         End If
@@ -1243,6 +1252,7 @@ Public Class FrmTextEdit
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Dragpath = lblTan10.Text
             Me.lblTan10.DoDragDrop(Me.lblTan10.Text, DragDropEffects.All)
+            Dragpath = ""
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
             Tanchange()
         End If
@@ -1252,6 +1262,7 @@ Public Class FrmTextEdit
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Dragpath = lblTan11.Text
             Me.lblTan11.DoDragDrop(Me.lblTan11.Text, DragDropEffects.All)
+            Dragpath = ""
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
             Tanchange()
         End If
@@ -1261,6 +1272,7 @@ Public Class FrmTextEdit
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Dragpath = lblTan12.Text
             Me.lblTan12.DoDragDrop(Me.lblTan12.Text, DragDropEffects.All)
+            Dragpath = ""
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
             Tanchange()
         End If
@@ -1270,6 +1282,7 @@ Public Class FrmTextEdit
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Dragpath = lblTan13.Text
             Me.lblTan13.DoDragDrop(Me.lblTan13.Text, DragDropEffects.All)
+            Dragpath = ""
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
             Tanchange()
         End If
@@ -1279,6 +1292,7 @@ Public Class FrmTextEdit
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Dragpath = lblTan14.Text
             Me.lblTan14.DoDragDrop(Me.lblTan14.Text, DragDropEffects.All)
+            Dragpath = ""
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
             Tanchange()
         End If
@@ -1288,6 +1302,7 @@ Public Class FrmTextEdit
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Dragpath = lblTan15.Text
             Me.lblTan15.DoDragDrop(Me.lblTan15.Text, DragDropEffects.All)
+            Dragpath = ""
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
             Tanchange()
         End If
@@ -1297,6 +1312,7 @@ Public Class FrmTextEdit
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Dragpath = lblTan16.Text
             Me.lblTan16.DoDragDrop(Me.lblTan16.Text, DragDropEffects.All)
+            Dragpath = ""
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
             Tanchange()
         End If
@@ -1306,6 +1322,7 @@ Public Class FrmTextEdit
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Dragpath = lblTan17.Text
             Me.lblTan17.DoDragDrop(Me.lblTan17.Text, DragDropEffects.All)
+            Dragpath = ""
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
             Tanchange()
         End If
@@ -1315,6 +1332,7 @@ Public Class FrmTextEdit
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Dragpath = lblTan18.Text
             Me.lblTan18.DoDragDrop(Me.lblTan18.Text, DragDropEffects.All)
+            Dragpath = ""
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
             Tanchange()
         End If
@@ -1324,6 +1342,7 @@ Public Class FrmTextEdit
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Dragpath = lblTan19.Text
             Me.lblTan19.DoDragDrop(Me.lblTan19.Text, DragDropEffects.All)
+            Dragpath = ""
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
             Tanchange()
         End If
@@ -1333,6 +1352,7 @@ Public Class FrmTextEdit
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Dragpath = lblTan20.Text
             Me.lblTan20.DoDragDrop(Me.lblTan20.Text, DragDropEffects.All)
+            Dragpath = ""
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
             Tanchange()
         End If
@@ -1342,6 +1362,7 @@ Public Class FrmTextEdit
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Dragpath = lblTan21.Text
             Me.lblTan21.DoDragDrop(Me.lblTan21.Text, DragDropEffects.All)
+            Dragpath = ""
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
             Tanchange()
         End If
@@ -1351,6 +1372,7 @@ Public Class FrmTextEdit
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Dragpath = lblTan22.Text
             Me.lblTan22.DoDragDrop(Me.lblTan22.Text, DragDropEffects.All)
+            Dragpath = ""
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
             Tanchange()
         End If
@@ -1360,6 +1382,7 @@ Public Class FrmTextEdit
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Dragpath = lblTan23.Text
             Me.lblTan23.DoDragDrop(Me.lblTan23.Text, DragDropEffects.All)
+            Dragpath = ""
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
             Tanchange()
         End If
@@ -1369,6 +1392,7 @@ Public Class FrmTextEdit
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Dragpath = lblTan24.Text
             Me.lblTan24.DoDragDrop(Me.lblTan24.Text, DragDropEffects.All)
+            Dragpath = ""
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
             Tanchange()
         End If
