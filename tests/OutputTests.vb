@@ -159,8 +159,6 @@ Public Class OutputTests
     Public Sub PrintLeavesTheSlotOfAMissingPhotoEmpty()
         Album()
         File.Delete(Path.Combine(Ui(Function() Frm.TxtFilePath.Text), "p3.jpg"))
-        ' pdfimages lists one row per image, its page number first.
-        Dim images As Func(Of String, String()) = Function(pdf) Run("pdfimages", "-list """ & pdf & """").Split(ChrW(10)).Skip(2).Select(Function(l) l.Trim().Split(" "c)(0)).ToArray()
         ' Page 2 alone first: the bitmaps still hold page 1's photos as the screen shows them.
         Dim pdfs As String() = Print(Sub(p)
                                          p.RdbSitei.Checked = True
@@ -168,15 +166,15 @@ Public Class OutputTests
                                          p.numLpage.Value = 2
                                      End Sub, 1)
         Assert.Contains("埋戻し完了", Words(pdfs(0)))
-        Assert.Empty(images(pdfs(0)))
+        Assert.Empty(ImagePages(pdfs(0)))
         pdfs = Print(Sub(p)
                          p.rdbIndexY.Checked = True
                          p.RdbAll.Checked = True
                      End Sub, 3)
         Assert.Equal(3, pdfs.Length)
         ' Page 1's two photos, in the index and on the photo pages, and no third.
-        Assert.Equal({"1", "1"}, images(pdfs(1)))
-        Assert.Equal({"1", "1"}, images(pdfs(2)))
+        Assert.Equal({"1", "1"}, ImagePages(pdfs(1)))
+        Assert.Equal({"1", "1"}, ImagePages(pdfs(2)))
     End Sub
 
     <Fact>

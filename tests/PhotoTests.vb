@@ -67,8 +67,7 @@ Public Class PhotoTests
         Gone(r)
         FileDialog(pdf)
         Assert.Equal("正常に出力されました。", Answer("OK"))
-        ' pdfimages lists one row per image, its page number first.
-        Dim pages As String() = Run("pdfimages", "-list """ & pdf & """").Split(ChrW(10)).Skip(2).Select(Function(l) l.Trim().Split(" "c)(0)).ToArray()
+        Dim pages As String() = ImagePages(pdf)
         Assert.Contains("1", pages)
         Assert.DoesNotContain("2", pages)
     End Sub

@@ -41,6 +41,11 @@ Public Module Proc
         End Using
     End Function
 
+    ''' <summary>The page number of each image in a PDF: pdfimages -list gives one row per image, its page first.</summary>
+    Public Function ImagePages(ByVal pdf As String) As String()
+        Return Run("pdfimages", "-list """ & pdf & """").Split(ChrW(10)).Skip(2).Select(Function(l) l.Trim().Split(" "c)(0)).ToArray()
+    End Function
+
     Public Function Xdo(ByVal args As String) As String
         Dim psi As New ProcessStartInfo("xdotool", args)
         psi.UseShellExecute = False

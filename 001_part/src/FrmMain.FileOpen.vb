@@ -432,7 +432,10 @@ Partial Public Class FrmMain
                     Dim strStream_D As New FileStream(DrawPath(Btn_No, Page), FileMode.Open, FileAccess.Read)
                     ' A copy, so that the overlay can still be read after its stream is closed and
                     ' its file is overwritten below.
-                    Dim imgD As Bitmap = New Bitmap(System.Drawing.Image.FromStream(strStream_D))
+                    Dim imgD As Bitmap
+                    Using src As System.Drawing.Image = System.Drawing.Image.FromStream(strStream_D)
+                        imgD = New Bitmap(src)
+                    End Using
                     strStream_D.Close()
 
                     ' Only overlays still at the default 1584x1188 are cropped, so an overlay that

@@ -51,8 +51,10 @@ Partial Public Class FrmMain
 
         For Each fInfo1 As System.IO.FileInfo In files1
 
-            ' A file without its .dta in PhotoData is not a photo of this folder.
-            If Not System.IO.File.Exists(fInfo1.DirectoryName & "\PhotoData\" & System.IO.Path.GetFileNameWithoutExtension(fInfo1.Name) & ".dta") Then Continue For
+            ' Each photo's text lives in PhotoData\<same base name>.dta beside the photo. A file
+            ' without one is not a photo of this folder.
+            DTAFileName = fInfo1.DirectoryName & "\PhotoData\" & System.IO.Path.GetFileNameWithoutExtension(fInfo1.Name) & ".dta"
+            If Not System.IO.File.Exists(DTAFileName) Then Continue For
 
             ' Page 301 means all 300 pages are full. The check runs before a file is loaded, so
             ' the 301st page never gets data. Cxl makes the message show once; later files and
@@ -105,8 +107,6 @@ Partial Public Class FrmMain
 
             ReDim TMPStr(14)
             FNum = FreeFile()
-            ' Each photo's text lives in PhotoData\<same base name>.dta beside the photo.
-            DTAFileName = fInfo1.DirectoryName & "\PhotoData\" & System.IO.Path.GetFileNameWithoutExtension(fInfo1.Name) & ".dta"
             strBox = ""
 
             FileOpen(FNum, DTAFileName, OpenMode.Input)
